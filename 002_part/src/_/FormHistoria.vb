@@ -1,0 +1,63 @@
+Namespace 넆
+Public Class FormHistoria
+
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click
+        Close()
+    End Sub
+
+    Private Sub dgHistoria_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgHistoria.CellContentClick
+
+    End Sub
+
+    ''' <summary>
+    ''' Column indices follow the designer order: 1 Typ, 2 Status, 3 Opoznienie, 4 Wartosc, 5
+    ''' WartoscPierwotna, 6 Stanowisko. Reordering columns there shifts every style set below.
+    ''' </summary>
+    Private Sub dgHistoria_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgHistoria.DataBindingComplete
+        ' A null Status or a non-numeric Opoznienie raises an error in this handler. The error is
+        ' passed over and the handler carries on, so the bind does not fail.
+        On Error Resume Next
+
+        dgHistoria.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgHistoria.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgHistoria.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+        For i As Integer = 0 To dgHistoria.Rows.Count - 1
+            ' The check ignores case. Only "ok" and "nowy" are shown green; every other status is
+            ' shown red.
+            If dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = "ok" Or dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = "nowy" Then
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(CType(CType(223, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(191, Byte), Integer))
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(CType(CType(79, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(16, Byte), Integer))
+            Else
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(12, Byte), Integer))
+            End If
+
+            ' A positive delay is shown red and a negative one green. Zero keeps the default
+            ' colour.
+            If Integer.Parse(CStr(dgHistoria.Rows(i).Cells(3).Value)) > 0 Then
+                dgHistoria.Rows(i).Cells(3).Style.ForeColor = Color.Red
+            ElseIf Integer.Parse(CStr(dgHistoria.Rows(i).Cells(3).Value)) < 0 Then
+                dgHistoria.Rows(i).Cells(3).Style.ForeColor = Color.Green
+            End If
+        Next
+
+    End Sub
+
+    Private Sub FormHistoria_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    ''' <summary>
+    ''' This also works while the grid has focus, because KeyPreview is on.
+    ''' </summary>
+    Private Sub FormHistoria_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Close()
+        End If
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,600 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Runtime.InteropServices
+
+Namespace 넆
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Holds the sender last started by either send worker. Every run replaces it, and the cancel
+    ''' and close code act on this one.
+    ''' </summary>
+    Public senderProcess As Process
+    ''' <summary>
+    ''' Read by sendWorker_DoWork to choose the sender arguments. Any value other than the two
+    ''' modes, including Nothing, uses the other argument set.
+    ''' </summary>
+    Public mailType As String
+    ''' <summary>
+    ''' Shared by all workers. Each start creates a new window and each completion disposes it.
+    ''' </summary>
+    Public progressWindow As ProgressForm
+
+    ''' <summary>
+    ''' These console functions are used only to send Ctrl+C to the windowless sender process and to
+    ''' undo the console changes afterwards.
+    ''' </summary>
+    <DllImport("kernel32.dll")>
+    Private Shared Function GenerateConsoleCtrlEvent(ByVal sigevent As ConsoleCtrlEvent, ByVal dwProcessGroupId As Integer) As Boolean
+    End Function
+
+    <DllImport("kernel32.dll")>
+    Private Shared Function FreeConsole() As Boolean
+    End Function
+
+    <DllImport("kernel32.dll")>
+    Private Shared Function AttachConsole(ByVal dwProcessId As Integer) As Boolean
+    End Function
+
+    <DllImport("kernel32.dll")>
+    Private Shared Function SetConsoleCtrlHandler(ByVal handlerRoutine As ConsoleCtrlHandler, ByVal add As Boolean) As Boolean
+    End Function
+
+    Private Sub btnLoadOutbox_Click(ByVal sender As Object, ByVal e As EventArgs)  'LOAD OUTBOX Button
+        Dim filterText As Object = New Object
+        If grpFilter.Enabled Then filterText = New With {.DateFrom = datFilterFrom.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .DateTo = datFilterTo.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .OverdueFrom = numOverdueFrom.Value, .OverdueTo = numOverdueTo.Value, .Text = txtFilterText.Text}
+        Try
+            ' The grid is cleared first, so an empty result or a failed load leaves it empty
+            ' rather than showing the old rows.
+            dataGridViewMails.DataSource = Nothing
+            ' The filter is passed only while the filter group is enabled. Otherwise Nothing means
+            ' no filtering.
+            Dim OdebraneMaile As DataTable = Common.MailDb.LoadMails(cmbMailbox.SelectedIndex, If(grpFilter.Enabled, filterText, Nothing))
+            If OdebraneMaile.Rows.Count > 0 Then
+                dataGridViewMails.DataSource = OdebraneMaile
+                ' These indexes assume the column layout returned by LoadMails. Hidden column 1
+                ' holds the id that the edit handlers read.
+                dataGridViewMails.Columns(1).Visible = False
+                dataGridViewMails.Columns(4).FillWeight = 150
+                dataGridViewMails.Columns(5).FillWeight = 250
+                dataGridViewMails.Columns(6).FillWeight = 130
+                dataGridViewMails.Columns(7).FillWeight = 100
+                dataGridViewMails.Columns(9).Visible = CBool(Common.Settings.GetValue(Strings2.ShowStatusColumnKey))
+                dataGridViewMails.Columns(10).FillWeight = 95
+                dataGridViewMails.Columns(11).FillWeight = 95
+                lblMailsCounter.Text = Common.GetSelected(dataGridViewMails, 0, True) & Strings2.CounterSeparator & dataGridViewMails.RowCount
+                ' Saved widths are restored after the default fill weights so that they take
+                ' precedence.
+                Common.RestoreColumnLayout(dataGridViewMails, Common.Settings.GetValue(Strings2.MailsColumnWidthsKey))
+                Dim column As DataGridViewColumn = dataGridViewMails.Columns(CInt(Common.Settings.GetValue(Strings2.MailsSortColumnKey)))
+                Dim order As SortOrder = CType(Common.Settings.GetValue(Strings2.MailsSortOrderKey), SortOrder)
+                ' The stored value is a SortOrder (Ascending 1, Descending 2), and subtracting 1
+                ' turns it into ListSortDirection (Ascending 0, Descending 1). For example, a
+                ' stored 2 becomes Descending.
+                dataGridViewMails.Sort(column, order - 1)
+
+                Dim sumOdeslane As Decimal = 0
+                Dim sumOdeslaneSaved As Decimal = 0
+                Dim sumZasobnik As Decimal = 0
+                Dim sumZasobnikSaved As Decimal = 0
+
+                For Each dr As DataRow In OdebraneMaile.Rows
+                    ' Each of table columns 9 to 12 is summed over every loaded row. A value that
+                    ' cannot convert to Decimal throws and ends up in the Catch.
+                    sumOdeslane += dr(9)
+                    sumOdeslaneSaved += dr(10)
+                    sumZasobnik += dr(11)
+                    sumZasobnikSaved += dr(12)
+                Next
+
+                WindowsToolStripLabel1.Text = sumOdeslane
+                StoredToolStripLabel1.Text = sumOdeslaneSaved
+                WindowsToolStripLabel.Text = sumZasobnik
+                StoredToolStripLabel.Text = sumZasobnikSaved
+
+                UpdateTotals(Nothing, Nothing)
+            Else
+                ' With no rows, the toolbar totals keep the values from the previous load.
+                MsgBox(Strings2.NoMailsMessage, MsgBoxStyle.Information)
+            End If
+        Catch ex As Exception
+            MsgBox(Strings2.LoadErrorMessage, MsgBoxStyle.Exclamation)
+            MsgBox(ex.Message)
+            MsgBox(ex.StackTrace)
+        End Try
+    End Sub
+
+    Private Sub btnExportOutbox_Click(ByVal sender As Object, ByVal e As EventArgs)  'EXPORT EXCEL button
+        Dim sfD As New SaveFileDialog
+        sfD.Filter = Strings2.ExcelFilter
+        sfD.Title = Strings2.ExportDialogTitle
+        ' The default name is the date, the export name, the profile name and the extension.
+        sfD.FileName = Format(DateTime.Now, Strings2.ExportDateFormat) + Strings2.OutboxExportName + Common.CurrentProfile.Name + Strings2.ExcelExtension
+        If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
+            Common.ExportToExcel(dataGridViewMails, sfD.FileName, 0)
+            sfD.Dispose()
+            MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
+        End If
+    End Sub
+
+    Private Sub dataGridViewMails_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)  'COUNTER current
+        lblMailsCounter.Text = Common.GetSelected(dataGridViewMails, 0, True) & Strings2.CounterSeparator & dataGridViewMails.RowCount
+    End Sub
+
+    Private Sub btnSend_Click(ByVal sender As Object, ByVal e As EventArgs) 'SEND EMAILS Button
+        ' No progress window or worker is created unless these stored account settings pass the
+        ' check.
+        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
+            MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
+        End If
+        If MessageBox.Show(Strings2.SendOutboxQuestion + Common.CurrentProfile.Name, Strings2.SendOutboxTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        ' The window must exist before the worker starts, because the ProgressChanged handlers
+        ' write straight to its bar.
+        progressWindow = New ProgressForm
+        progressWindow.Show()
+        progressWindow.TopMost = True
+        sendWorker.RunWorkerAsync()
+    End Sub
+
+    Private Sub dataGridViewMails_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) 'editing results
+        If e.RowIndex = -1 Then Exit Sub 'click on column header
+        Dim typMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(4).Value.ToString
+        Dim nowaWartosc As String = dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
+        Dim idMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
+        ' Empty text after trimming is never written to the database.
+        If nowaWartosc = Strings2.EmptyText Then Exit Sub
+        If e.ColumnIndex = 6 Then
+            ' Text with any separator is split on space, semicolon and comma, and every part must
+            ' validate. One bad part blanks the cell and nothing is stored.
+            If TextUtil.ContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
+                For Each a As String In nowaWartosc.Split(" "c, ";"c, ","c)
+                    If Not Common.EmailValidator.IsValid(a.Trim) Then
+                        dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                        Exit Sub
+                    End If
+                Next
+            ElseIf Not Common.EmailValidator.IsValid(nowaWartosc) Then
+                dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                Exit Sub
+            End If
+            ' Column 4's prefix decides whether the outbox or the queue record is updated.
+            If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxRecipient(idMaila, nowaWartosc) Else Common.MailDb.SetQueueRecipient(idMaila, nowaWartosc)
+        End If
+        If e.ColumnIndex = 7 Then
+            ' Validation runs on the normalized text, but the trimmed text as typed is what gets
+            ' stored.
+            If Validation.IsValid(Validation.Normalize(nowaWartosc)) Then
+                If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxSendDate(idMaila, nowaWartosc) Else Common.MailDb.SetQueueSendDate(idMaila, nowaWartosc)
+            End If
+        End If
+        Try
+            ' AndAlso keeps CInt from running on other columns. Non-numeric text throws and is
+            ' swallowed, negative numbers are skipped, and 0 or more is stored.
+            If e.ColumnIndex = 9 AndAlso CInt(nowaWartosc) >= 0 Then
+                Common.MailDb.SetPriority(idMaila, nowaWartosc)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Uses the same recipient handling as CellEndEdit. This handler does not store priority.
+    ''' </summary>
+    Private Sub dataGridViewMails_CellEditSm(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) 'editing SM results
+        Dim typMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(4).Value.ToString
+        Dim nowaWartosc As String = dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
+        Dim idMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
+        If nowaWartosc = Strings2.EmptyText Then Exit Sub
+        If e.ColumnIndex = 6 Then
+            If TextUtil.ContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
+                For Each a As String In nowaWartosc.Split(" "c, ";"c, ","c)
+                    If Not Common.EmailValidator.IsValid(a.Trim) Then
+                        dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                        Exit Sub
+                    End If
+                Next
+            ElseIf Not Common.EmailValidator.IsValid(nowaWartosc) Then
+                dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                Exit Sub
+            End If
+            If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxRecipient(idMaila, nowaWartosc) Else Common.MailDb.SetQueueRecipient(idMaila, nowaWartosc)
+        End If
+        If e.ColumnIndex = 7 Then
+            If Validation.IsValid(Validation.Normalize(nowaWartosc)) = False Then
+                If typMaila.StartsWith(Strings2.OutboxPrefix) Then
+                    Common.MailDb.SetOutboxSendDate(idMaila, nowaWartosc)
+                Else
+                    Common.MailDb.SetQueueSendDate(idMaila, nowaWartosc)
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub dgvHistory_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) 'counter search
+        lblHistoryCounter.Text = dgvHistory.SelectedRows.Count & Strings2.CounterSeparator & dgvHistory.Rows.Count
+    End Sub
+
+    Private Sub dgvHistory_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs)  'SEARCH Button
+        lblHistoryCounter.Text = dgvHistory.SelectedRows.Count & Strings2.CounterSeparator & dgvHistory.Rows.Count
+        dgvHistory.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgvHistory.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgvHistory.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgvHistory.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgvHistory.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgvHistory.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        For i As Integer = 0 To dgvHistory.Rows.Count - 1
+            ' The status comparison ignores case. Any status other than the two success values
+            ' gets the red style.
+            If dgvHistory.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusOk Or dgvHistory.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusSent Then
+                dgvHistory.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(223, 242, 191)
+                dgvHistory.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
+            Else
+                dgvHistory.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(255, 186, 186)
+                dgvHistory.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(216, 0, 12)
+            End If
+            ' Positive values show red, negative values show green, and zero keeps the default
+            ' colour. A non-integer value makes Integer.Parse throw.
+            If Integer.Parse(dgvHistory.Rows(i).Cells(7).Value) > 0 Then
+                dgvHistory.Rows(i).Cells(7).Style.ForeColor = Color.Red
+            ElseIf Integer.Parse(dgvHistory.Rows(i).Cells(7).Value) < 0 Then
+                dgvHistory.Rows(i).Cells(7).Style.ForeColor = Color.Green
+            End If
+        Next
+    End Sub
+
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) 'SEARCH Button 
+        Dim OdebraneMaile As DataTable = Common.SentLog.Search(datHistoryFrom.Value, datHistoryTo.Value, txtHistoryAddress.Text, txtHistorySubject.Text)
+        ' When there are no matches, the grid keeps the previous results and only the counter is
+        ' refreshed.
+        If OdebraneMaile.Rows.Count > 0 Then
+            dgvHistory.DataSource = OdebraneMaile
+            dgvHistory.Columns(1).FillWeight = 50
+            dgvHistory.Columns(3).Visible = False
+            dgvHistory.Columns(5).FillWeight = 250
+            ' Every search result is sorted descending on column 0.
+            dgvHistory.Sort(dgvHistory.Columns(0), ListSortDirection.Descending)
+        End If
+        lblHistoryCounter.Text = dgvHistory.SelectedRows.Count & Strings2.CounterSeparator & dgvHistory.RowCount
+    End Sub
+
+    Private Sub btnSendAll_Click(sender As Object, e As EventArgs) 'SEND EMAILS Button  
+        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
+            MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
+        End If
+        If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.Name, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        progressWindow = New ProgressForm
+        progressWindow.Show()
+        progressWindow.TopMost = True
+        sendAllWorker.RunWorkerAsync()
+    End Sub
+
+    Private Sub btnExportHistory_Click(ByVal sender As Object, ByVal e As EventArgs)  'EXPORT EXCEL button 
+        Dim sfD As New SaveFileDialog
+        sfD.Filter = Strings2.ExcelFilter
+        sfD.Title = Strings2.ExportDialogTitle
+        sfD.FileName = Common.CurrentProfile.Name + Strings2.HistoryExportName
+        If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
+            Common.ExportToExcel(dgvHistory, sfD.FileName, -1)
+            sfD.Dispose()
+            MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
+        End If
+    End Sub
+
+    Private Sub btnDeleteHistory_Click(ByVal sender As Object, ByVal e As EventArgs)  'DELETE ALL button
+        ' Only No aborts. Yes clears the whole sent log for good.
+        If MessageBox.Show(Strings2.DeleteHistoryQuestion, Strings2.DeleteHistoryTitle, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
+        Common.SentLog.Clear()
+        dgvHistory.DataSource = Nothing
+        lblHistoryCounter.Text = Strings2.EmptyCounterText
+    End Sub
+
+
+    Private Sub mnuAccountSettings_Click(ByVal sender As Object, ByVal e As EventArgs) 'EMAIL Account Settings
+        My.Forms.EmailAccountForm.ShowDialog()
+    End Sub
+
+    Private Sub mnuUpdateSettings_Click(ByVal sender As Object, ByVal e As EventArgs) ' Update settings
+        My.Forms.UpdateSettingsForm.ShowDialog()
+    End Sub
+
+
+    Private Sub sendAllWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        senderProcess = New Process()
+        Dim exeGViewsInfo As ProcessStartInfo = New ProcessStartInfo()
+        ' LocalPath turns the file URI into a plain path. The sender name is appended with no
+        ' separator added.
+        exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
+        exeGViewsInfo.Arguments = Strings2.SendAllArguments & Common.CurrentProfile.Name & Strings2.Quote
+        ' UseShellExecute must be False for standard output to be redirected. CreateNoWindow keeps
+        ' the sender's console hidden.
+        exeGViewsInfo.UseShellExecute = False
+        exeGViewsInfo.RedirectStandardOutput = True
+        exeGViewsInfo.CreateNoWindow = True
+        senderProcess.StartInfo = exeGViewsInfo
+        senderProcess.Start()
+
+        ' The Using block disposes the reader when output ends and also on the Exit Sub taken
+        ' after cancelling.
+        Using reader As StreamReader = senderProcess.StandardOutput
+            ' The first output line is the total count and each later line is the count done so
+            ' far. For example, 10 of 40 reports 25. Math.Round rounds halves to even, so 1 of 8
+            ' (12.5) reports 12. A total of 0 makes the ratio infinite or NaN, and the conversion
+            ' to Integer throws.
+            Dim val1 = Integer.Parse(reader.ReadLine())
+            Dim line = reader.ReadLine
+            While line IsNot Nothing
+                If sendAllWorker.CancellationPending Then
+                    ' Ignore Ctrl+C in this process first. Group 0 means every process on the
+                    ' attached console, so without this the event would also end this application.
+                    SetConsoleCtrlHandler(Nothing, True)
+
+                    ' Join the sender's console so the event reaches it. The sender runs with no
+                    ' window, so this is the only console it has.
+                    AttachConsole(senderProcess.Id)
+
+                    Try
+                        GenerateConsoleCtrlEvent(ConsoleCtrlEvent.CTRL_C, 0)
+                        senderProcess.WaitForExit()
+                        'ie mam pewności, czy proces się zabił - więc resetuję konsolę do stanu pierwotnego.
+                    Finally
+                        ' Detach in Finally so this process leaves the sender's console even if
+                        ' WaitForExit throws.
+                        FreeConsole()
+                    End Try
+                    ' Restore normal Ctrl+C handling only after detaching from the console.
+                    SetConsoleCtrlHandler(Nothing, False)
+                    Exit Sub
+                End If
+                ' Cancellation is only checked when a new line arrives. If the sender prints
+                ' nothing, the request waits until it does.
+                sendAllWorker.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                line = reader.ReadLine
+            End While
+        End Using
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs on every form close and stops the sender that senderProcess currently refers to.
+    ''' </summary>
+    Public Sub StopSenderProcess() Handles Me.Closing
+        Dim id = senderProcess.Id
+        ' AttachConsole fails while this process already has a console, so any earlier one is
+        ' released first.
+        FreeConsole()
+        If AttachConsole(id) Then
+            SetConsoleCtrlHandler(Nothing, True)
+            GenerateConsoleCtrlEvent(ConsoleCtrlEvent.CTRL_C, 0)
+            ' Stays attached for two seconds so the sender receives the event before this process
+            ' detaches.
+            Threading.Thread.Sleep(2000)
+            FreeConsole()
+        End If
+        ' Closing the form blocks here until the sender has exited.
+        senderProcess.WaitForExit()
+        senderProcess.Close()
+    End Sub
+
+    Private Sub sendAllWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs)
+        progressWindow.ProgressBar1.Value = e.ProgressPercentage
+    End Sub
+
+
+    Private Sub sendAllWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+        ' The bar stays at its last value for half a second before the window is disposed.
+        Threading.Thread.Sleep(500)
+        progressWindow.Dispose()
+
+        txtLog.Text = Common.ReadLog(Common.CurrentProfile.LogPath, 1000)
+
+        ' The history is refreshed first and then the outbox, so both grids show what the sender
+        ' changed.
+        btnSearch_Click(sender, e)
+        btnLoadOutbox_Click(sender, e)
+
+
+    End Sub
+
+    Private Sub sendWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim arr As New List(Of String)
+        ' Column 0 of the selected rows is joined and written to a temporary file. Only that
+        ' file's path goes on the command line, not the list itself.
+        For Each item As Object In Common.GetSelected(dataGridViewMails, 0)
+            Dim a As String
+
+            a = item
+            arr.Add(a.ToString)
+        Next
+        Dim joined As String = String.Join(Strings2.AddressSeparator3, arr)
+
+        ' Write the string to a file.
+        Dim tempFile As String = System.IO.Path.GetTempPath & System.IO.Path.GetRandomFileName()
+        System.IO.File.WriteAllText(tempFile, joined)
+
+        joined = Strings2.Quote & tempFile & Strings2.Quote
+
+        ' With nothing selected, no sender is started. RunWorkerCompleted still runs, so the
+        ' progress window is disposed and both grids are reloaded.
+        If arr.Count = 0 Then
+            MsgBox(Strings2.NoSelectionMessage, MsgBoxStyle.Exclamation)
+            sendWorker.CancelAsync()
+            Exit Sub
+        End If
+
+        Dim typMailaText As String = Strings2.EmptyText
+        Select Case mailType
+            Case Strings2.ModeOutbox
+                typMailaText = Strings2.OutboxArguments
+            Case Strings2.ModeQueue
+                typMailaText = Strings2.QueueArguments
+            Case Else
+                typMailaText = Strings2.OtherArguments
+        End Select
+
+        senderProcess = New Process()
+        Dim exeGViewsInfo As ProcessStartInfo = New ProcessStartInfo()
+        exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
+        ' The sender gets the mode, the profile name and the path of the selection file.
+        exeGViewsInfo.Arguments = typMailaText & Strings2.ProfileArgument & Common.CurrentProfile.Name & Strings2.FileArgument & tempFile & Strings2.Quote
+        exeGViewsInfo.UseShellExecute = False
+        exeGViewsInfo.RedirectStandardOutput = True
+        exeGViewsInfo.CreateNoWindow = True
+        senderProcess.StartInfo = exeGViewsInfo
+        senderProcess.Start()
+
+        Using reader As StreamReader = senderProcess.StandardOutput
+            Dim val1 = Integer.Parse(reader.ReadLine())
+            Dim line = reader.ReadLine
+            While line IsNot Nothing
+                If sendWorker.CancellationPending Then
+                    SetConsoleCtrlHandler(Nothing, True)
+
+                    AttachConsole(senderProcess.Id)
+
+                    Try
+                        GenerateConsoleCtrlEvent(ConsoleCtrlEvent.CTRL_C, 0)
+                        senderProcess.WaitForExit()
+
+                    Finally
+                        FreeConsole()
+                    End Try
+                    SetConsoleCtrlHandler(Nothing, False)
+                    Exit Sub
+                End If
+                sendWorker.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                line = reader.ReadLine
+            End While
+        End Using
+
+
+    End Sub
+
+    Private Sub sendWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs)
+        progressWindow.ProgressBar1.Value = e.ProgressPercentage
+    End Sub
+
+    Private Sub sendWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+        Threading.Thread.Sleep(500)
+        progressWindow.Dispose()
+        txtLog.Text = Common.ReadLog(Common.CurrentProfile.LogPath, 1000)
+        btnSearch_Click(sender, e)
+        btnLoadOutbox_Click(sender, e)
+    End Sub
+
+    Private Sub CloseProgressWindow(sender As Object, e As EventArgs)
+        progressWindow.Dispose()
+    End Sub
+
+    Private Sub btnAddMail_Click(ByVal sender As Object, ByVal e As EventArgs) 'ADD NEW MAIL Button
+        My.Forms.NewMailForm.ShowDialog()
+    End Sub
+
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As EventArgs) ' ABOUT
+        Process.Start(Strings2.AboutUrl)
+    End Sub
+
+
+    Private Sub dataGridViewMails_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs)
+        dataGridViewMails.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dataGridViewMails.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dataGridViewMails.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dataGridViewMails.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+
+        For i As Integer = 0 To dataGridViewMails.Rows.Count - 1
+            ' Same sign colouring as the history grid, applied to column 8 of the mails grid.
+            If Integer.Parse(dataGridViewMails.Rows(i).Cells(8).Value) > 0 Then
+                dataGridViewMails.Rows(i).Cells(8).Style.ForeColor = Color.Red
+            ElseIf Integer.Parse(dataGridViewMails.Rows(i).Cells(8).Value) < 0 Then
+                dataGridViewMails.Rows(i).Cells(8).Style.ForeColor = Color.Green
+            End If
+        Next
+    End Sub
+
+
+    Private Sub btnCheck_Click(ByVal sender As Object, ByVal e As EventArgs)
+        progressWindow = New ProgressForm
+        progressWindow.Show()
+        progressWindow.TopMost = True
+
+        checkWorker.RunWorkerAsync()
+    End Sub
+
+    Private Sub checkWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+        If checkWorker.IsBusy Then Return
+        Try
+
+            Dim itemOkna = New Process()
+            Dim exeGViewsInfo As New ProcessStartInfo()
+            exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
+            exeGViewsInfo.Arguments = Strings2.CheckArguments & Common.CurrentProfile.Name & Strings2.Quote
+            exeGViewsInfo.UseShellExecute = False
+            exeGViewsInfo.RedirectStandardOutput = True
+            exeGViewsInfo.CreateNoWindow = True
+            itemOkna.StartInfo = exeGViewsInfo
+            itemOkna.Start()
+
+            Using reader As System.IO.StreamReader = itemOkna.StandardOutput
+                Dim val1 = Integer.Parse(reader.ReadLine())
+                Dim line = reader.ReadLine
+                While line IsNot Nothing
+                    sendAllWorker.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                    line = reader.ReadLine
+                End While
+            End Using
+
+        Catch
+            MsgBox(Strings2.ErrorTryAgainMessage, MsgBoxStyle.Critical)
+            checkWorker.CancelAsync()
+        End Try
+    End Sub
+
+    Private Sub checkWorker_ProgressChanged(sender As Object, e As ProgressChangedEventArgs)
+        progressWindow.ProgressBar1.Value = e.ProgressPercentage
+    End Sub
+
+    Private Sub checkWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+        Threading.Thread.Sleep(500)
+        progressWindow.Dispose()
+        btnSearch_Click(sender, e)
+    End Sub
+
+    Private Sub btnRefreshHistory_Click(sender As Object, e As EventArgs)
+        btnSearch_Click(sender, e)
+    End Sub
+
+    Private Sub txtLog_TextChanged(sender As Object, e As EventArgs)
+        ' Moving the caret to the end and scrolling keeps the newest log text in view.
+        txtLog.SelectionStart = txtLog.Text.Length
+        txtLog.ScrollToCaret()
+        txtLog.Refresh()
+
+    End Sub
+
+    Private Sub tsbSendAll_Click(sender As Object, e As EventArgs)
+
+        ' Checked before anything else. RunWorkerAsync throws on a busy worker, and a second run
+        ' would replace senderProcess and progressWindow.
+        If sendAllWorker.IsBusy Or sendWorker.IsBusy Then
+            Common.ShowStatus(Strings2.WorkerBusyMessage)
+            Exit Sub
+        End If
+
+        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
+            MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
+        End If
+
+        If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.Name, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+
+        progressWindow = New ProgressForm
+        progressWindow.Message = Strings2.ProgressTitle
+        progressWindow.Show()
+        progressWindow.TopMost = True
+        sendAllWorker.RunWorkerAsync()
+
+
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,205 @@
+Imports System.ComponentModel
+Imports System.Text.RegularExpressions
+
+Namespace 넆
+    <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+    Partial Public Class MainForm
+        Inherits System.Windows.Forms.Form
+
+        Public Profile As ProfileData
+
+        Public ProfileName As String = Strings2.InitialProfileName()
+        Public Parameters As New Dictionary(Of String, String)
+        Public Replacements As New Dictionary(Of String, String)
+
+        Public ProfileChanged As Boolean = False
+        Public IsClosing As Boolean = False
+
+        Public WorkFolder As String = Strings2.InitialWorkFolder()
+
+        Public ChildProcess As Process
+        Public FirstRun As Boolean = True
+        Public LastFilter As String = Strings2.DefaultText()
+
+        Private components As IContainer
+        Friend WithEvents TabControl1 As Windows.Forms.TabControl
+        Friend WithEvents TabPage2 As Windows.Forms.TabPage
+        Friend WithEvents txtLogFile As Windows.Forms.TextBox
+        Dim HeaderCheckBox As New CheckBox
+        Public ColumnSelection As PresentationControls.ListSelectionWrapper(Of WindowsApplication1.IColumn)
+
+
+        ''' <summary>
+        ''' These kernel32 calls are the pieces for delivering a console control event to another
+        ''' process. GenerateConsoleCtrlEvent reaches only processes that share the caller's
+        ''' console, so the caller has to free its own console and attach to the target's first.
+        ''' SetConsoleCtrlHandler can make the caller ignore the event it raises itself.
+        ''' </summary>
+        Private Declare Function GenerateConsoleCtrlEvent Lib "kernel32.dll" (ctrlEvent As ConsoleCtrlEvent, processGroupId As Integer) As Boolean
+        Private Declare Function FreeConsole Lib "kernel32.dll" () As Boolean
+        Private Declare Function AttachConsole Lib "kernel32.dll" (processId As Integer) As Boolean
+        Private Declare Function SetConsoleCtrlHandler Lib "kernel32.dll" (handler As ConsoleCtrlHandler, enable As Boolean) As Boolean
+        Friend WithEvents MenuStrip1 As Windows.Forms.MenuStrip
+        Friend WithEvents ProfileToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents NowyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents HelpToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents IndexToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents toolStripSeparator5 As Windows.Forms.ToolStripSeparator
+        Friend WithEvents AboutToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator1 As Windows.Forms.ToolStripSeparator
+        Friend WithEvents TabPage5 As Windows.Forms.TabPage
+        Friend WithEvents dgNaleznosci As Windows.Forms.DataGridView
+        Friend WithEvents TabPage6 As Windows.Forms.TabPage
+        Friend WithEvents dgHistoria As Windows.Forms.DataGridView
+        Friend WithEvents lblNaleznosciCount As Windows.Forms.Label
+        Friend WithEvents lblHistoryCount As Windows.Forms.Label
+        Friend WithEvents lblProfile As Windows.Forms.Label
+        Friend WithEvents LicencjaToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents bgSendNow As BackgroundWorker
+        Friend WithEvents bgSendSelected As BackgroundWorker
+        Friend WithEvents Panel As Windows.Forms.Panel
+        Friend WithEvents Label17 As Windows.Forms.Label
+        Friend WithEvents PictureBox1 As Windows.Forms.PictureBox
+        Friend WithEvents Label18 As Windows.Forms.Label
+        Friend WithEvents TematyPomocyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents btnHistoryFilter As Windows.Forms.Button
+        Friend WithEvents selHistoryType As Windows.Forms.ComboBox
+        Friend WithEvents Label28 As Windows.Forms.Label
+        Friend WithEvents datHistoryTo As Windows.Forms.DateTimePicker
+        Friend WithEvents Label27 As Windows.Forms.Label
+        Friend WithEvents datHistoryFrom As Windows.Forms.DateTimePicker
+        Friend WithEvents Label26 As Windows.Forms.Label
+        Friend WithEvents bgGetSMSStatus As BackgroundWorker
+        Friend WithEvents AktualizacjaMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents btnSend As SplitButton.SplitButton
+        Friend WithEvents cmsSend As Windows.Forms.ContextMenuStrip
+        Friend WithEvents menuSendAll As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents menuSendSelectedOnly As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents menuSendSelectedEmail As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents menuSendSelectedSMS As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents selHistoryFilter As Windows.Forms.TextBox
+        Friend WithEvents Label22 As Windows.Forms.Label
+        Friend WithEvents UpdateCheckWorker As BackgroundWorker
+        Friend WithEvents UpdateCheck As Windows.Forms.Timer
+        Friend WithEvents menuNaleznosci As Windows.Forms.ContextMenuStrip
+        Friend WithEvents menuHistory As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator2 As Windows.Forms.ToolStripSeparator
+        Friend WithEvents menuSendSelected As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents menuSendEmail As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents menuSendSms As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents colDataWys As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colTyp As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colStatus As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colIDX As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colDokumentNr As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colKlientNazwa As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colTermin As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colOpoznienie As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colWartosc2 As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents colWartoscPierwotna As Windows.Forms.DataGridViewTextBoxColumn
+        Friend WithEvents PanelNaleznosci As Windows.Forms.Panel
+        Friend WithEvents PanelHistory As Windows.Forms.Panel
+        Friend WithEvents PanelLog As Windows.Forms.Panel
+        Friend WithEvents cbNaleznosciFilter As Windows.Forms.ComboBox
+        Friend WithEvents Label34 As Windows.Forms.Label
+        Friend WithEvents txtFilter As Windows.Forms.TextBox
+        Friend WithEvents Label38 As Windows.Forms.Label
+        Friend WithEvents numFilterOverdueTo As Windows.Forms.NumericUpDown
+        Friend WithEvents numFilterOverdueFrom As Windows.Forms.NumericUpDown
+        Friend WithEvents Label37 As Windows.Forms.Label
+        Friend WithEvents dtFilterTo As Windows.Forms.DateTimePicker
+        Friend WithEvents dtFilterFrom As Windows.Forms.DateTimePicker
+        Friend WithEvents Label36 As Windows.Forms.Label
+        Friend WithEvents ToolTip1 As Windows.Forms.ToolTip
+        Friend WithEvents ToolStripSeparator3 As Windows.Forms.ToolStripSeparator
+        Friend WithEvents menuListSettings As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents menuRefresh As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ProfileManagerMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripMenuItem1 As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents DatabseMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents GeneralSettingsMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents TemplatesMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents EmailSettingsMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents SMSSettingsMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents SchedulerMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents PasswordMenuItem As Windows.Forms.ToolStripMenuItem
+        Friend WithEvents btnSettlementsExport As FontAwesome.Sharp.IconButton
+
+        ''' <summary>
+        ''' InitializeComponent must run before any control field above is used; until then those
+        ''' fields are Nothing.
+        ''' </summary>
+        Public Sub New()
+            InitializeComponent()
+        End Sub
+
+        Private Sub ShowLog(sender As Object, e As EventArgs)
+            txtLogFile.Text = CStr(Common.ReadLog(Common.Settings.LogFile, 1000))
+            ' Moving the caret to the end and scrolling to it keeps the last lines of the log in
+            ' view after each load.
+            txtLogFile.SelectionStart = txtLogFile.Text.Length
+            txtLogFile.ScrollToCaret()
+            txtLogFile.Refresh()
+        End Sub
+
+        Private Sub ClearLog(sender As Object, e As EventArgs)
+            ' Only Yes and No are offered, so any result other than No is taken as consent to
+            ' clear.
+            If MessageBox.Show(Strings2.ClearLogQuestion(), Strings2.ClearLogTitle(), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.No Then
+                Common.ClearLog(Common.Settings.LogFile)
+                ' The log is read again after clearing so the box shows what the file now holds
+                ' instead of the old text.
+                txtLogFile.Text = CStr(Common.ReadLog(Common.Settings.LogFile, 1000))
+            End If
+        End Sub
+
+        Private Sub NewProfile(sender As Object, e As EventArgs)
+            ' The limit is checked before the prompt, so the user is never asked for a name that
+            ' could not be used.
+            If Not Common.IsProfileCreationAllowed() Then
+                MsgBox(Strings2.ProfileLimitMessage(), MsgBoxStyle.Exclamation)
+                Return
+            End If
+            Dim newProfileName As String = InputBox(Strings2.NewProfilePrompt(), Strings2.NewProfileTitle(), Strings2.DefaultText())
+            ' InputBox returns an empty string when the user cancels, so a cancel and an empty
+            ' name both end here without the invalid-name message.
+            If newProfileName.Length <> 0 Then
+                ' Nothing is created unless the name matches the pattern; a failed match falls
+                ' through to the message below.
+                If Regex.IsMatch(newProfileName, Strings2.ProfileNamePattern()) Then
+                    Common.Settings.CreateProfile(newProfileName)
+                    ' Each pass removes whatever sits at index 2, so the first two entries stay
+                    ' and every profile entry after them goes. The bound is read once, giving
+                    ' Count minus 2 passes; with two or fewer entries the loop does not run.
+                    For i As Integer = 2 To ProfileToolStripMenuItem.DropDownItems.Count - 1
+                        ProfileToolStripMenuItem.DropDownItems.RemoveAt(2)
+                    Next
+                    Dim profiles As Object = Common.Settings.GetProfiles(False)
+                    ' The profiles come back as Object and are enumerated late-bound, with each
+                    ' entry converted to String; an entry that cannot be converted throws here.
+                    For Each profileEntry As String In profiles
+                        Dim item As New ToolStripMenuItem(profileEntry)
+                        ' Only the new profile's item is checked and all others are created
+                        ' unchecked, so no earlier check mark survives the rebuild.
+                        If profileEntry = newProfileName Then
+                            item.Checked = True
+                        End If
+                        ProfileToolStripMenuItem.DropDownItems.Add(item)
+                        ' The old items were removed together with their handlers, so each rebuild
+                        ' leaves exactly one Click handler on each current item.
+                        AddHandler item.Click, AddressOf ProfileItem_Click
+                    Next
+                    ' The new profile is made current before LoadProfile runs, and that order has
+                    ' to stay.
+                    Common.Settings.SetProfile(newProfileName)
+                    LoadProfile(True, True)
+                    ' Cleared after loading so a newly created profile starts out counted as
+                    ' unchanged.
+                    ProfileChanged = False
+                    Return
+                End If
+                MsgBox(Strings2.InvalidProfileNameMessage(), MsgBoxStyle.Exclamation)
+            End If
+        End Sub
+    End Class
+End Namespace
