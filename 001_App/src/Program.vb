@@ -3,12 +3,12 @@ Imports System.Reflection
 Imports System.Threading
 Imports App.Text
 
-Module Program
+Public Module Program
 
     Private templateValues As Dictionary(Of String, String)
     Public Settings As New Dictionary(Of String, String)
-    Public Encryptor As New Encryption
-    Public Config As New ConfigFile
+    Public Encryptor As New App.Settings.TextCipher
+    Public Config As New App.Settings.PluginSettings
     Public License As New LicenseCheck
     Public Unlicensed As Boolean = False
     Public ComputerName As String = Environment.MachineName()
@@ -71,10 +71,10 @@ Module Program
             If args(0) = StringTable.CmdEncrypt AndAlso args(1).Length > 0 Then
                 Console.WriteLine(Encryptor.Encrypt(args(1).ToString()))
                 Exit Sub
-            ElseIf args(0) = StringTable.CmdStatus AndAlso Config.Load(args(1).ToString()) Then
-                Config.Apply()
+            ElseIf args(0) = StringTable.CmdStatus AndAlso Config.SelectPlugin(args(1).ToString()) Then
+                Config.LoadSettings()
                 Console.WriteLine(StringTable.Separator)
-                Log(StringTable.LogStatusCheck + Config.FileName)
+                Log(StringTable.LogStatusCheck + Config.PluginName)
                 Dim pendingIds As List(Of String) = Database.GetPendingSmsIds()
                 Console.WriteLine(StringTable.CheckingStatuses)
                 Dim statuses As Dictionary(Of String, String) = SmsGateway.GetStatuses(pendingIds)
@@ -84,10 +84,10 @@ Module Program
                 Log(StringTable.LogEnd)
             End If
 
-            ' Config.Load is called only for these three commands. If it fails, the program ends
+            ' Config.SelectPlugin is called only for these three commands. If it fails, the program ends
             ' with no log line.
-            If (args(0) = StringTable.CmdRun Or args(0) = StringTable.CmdEmail Or args(0) = StringTable.CmdSms) AndAlso Config.Load(args(1).ToString()) Then
-                Config.Apply()
+            If (args(0) = StringTable.CmdRun Or args(0) = StringTable.CmdEmail Or args(0) = StringTable.CmdSms) AndAlso Config.SelectPlugin(args(1).ToString()) Then
+                Config.LoadSettings()
                 templateValues = Common.LoadTemplateValues()
                 Dim version As String = Common.GetServerVersion()
                 If version <> StringTable.Blank Then
@@ -112,7 +112,7 @@ Module Program
                     Settings(StringTable.KeyMode) = StringTable.Sms
                 End If
 
-                Log(StringTable.LogStart + Config.FileName)
+                Log(StringTable.LogStart + Config.PluginName)
 
                 ' Here the flag produces only a log line.
                 If CBool(Settings(StringTable.KeyTestMode)) Or Unlicensed = True Then Log(StringTable.TestModeNotice)
@@ -549,7 +549,7 @@ Module Program
     Public Sub Log(message As String)
         ' Opens and closes the file on every call, so each line is on disk even if the process
         ' exits right after.
-        Using writer As StreamWriter = IO.File.AppendText(Config.Folder & StringTable.LogFileName)
+        Using writer As StreamWriter = IO.File.AppendText(Config.PluginPath & StringTable.LogFileName)
             writer.WriteLine(StringTable.LogLineFormat, Now.ToLongTimeString, Now.ToLongDateString, message)
         End Using
     End Sub
@@ -559,7 +559,7 @@ Module Program
     ''' if the file is missing, but Log has already written to it earlier in the run.
     ''' </summary>
     Public Sub TrimLog()
-        Dim path As String = Config.Folder & StringTable.LogFileName
+        Dim path As String = Config.PluginPath & StringTable.LogFileName
         Dim lineCount As Integer = IO.File.ReadAllLines(path).Length
         If lineCount > 1000 Then
             Dim excess As Integer = lineCount - 1000

@@ -1,0 +1,222 @@
+Namespace Text
+    ''' <summary>
+    ''' The program's named strings. A settings key that Program reads returns the hidden key that
+    ''' PluginSettings.LoadSettings fills for that use.
+    ''' </summary>
+    Partial Public Class StringTable
+        ' Usage, commands and console output
+        Public Const VersionLabel As String = "Version "
+        Public Const Description As String = "Sends payment reminders for receivables by e-mail and SMS."
+        Public Const Blank As String = ""
+        Public Const UsagePrefix As String = "Usage: "
+        Public Const UsageArgs As String = " encrypt TEXT | status PROFILE | run|email|sms PROFILE [IDS|FILE]"
+        Public Const UnlicensedNotice As String = "Unlicensed copy: runs in test mode."
+        Public Const CmdEncrypt As String = "encrypt"
+        Public Const CmdStatus As String = "status"
+        Public Const CmdRun As String = "run"
+        Public Const CmdEmail As String = "email"
+        Public Const CmdSms As String = "sms"
+        Public Const Separator As String = "----------------------------------------"
+        Public Const CheckingStatuses As String = "Checking SMS statuses..."
+        Public Const SavingStatuses As String = "Saving SMS statuses..."
+
+        ' Log
+        Public Const LogFileName As String = "/log.txt"
+        Public Const LogLineFormat As String = "{0} {1}: {2}"
+        Public Const LogStart As String = "Start, profile "
+        Public Const LogEnd As String = "End"
+        Public Const LogStatusCheck As String = "SMS status check, profile "
+        Public Const LogMode As String = "Mode: "
+        Public Const LogManualRun As String = "Manual run, invoices: "
+        Public Const CancelledByUser As String = "Cancelled by the user"
+        Public Const TestModeNotice As String = "Test mode"
+        Public Const OldServerVersion As String = "The database server is older than version 11"
+        Public Const MailSettingsMissing As String = "E-mail settings are incomplete: no e-mails are sent"
+        Public Const SmsProviderMissing As String = "No SMS provider is set: no SMS are sent"
+        Public Const SmsApiSettingsMissing As String = "SMS gateway settings are incomplete: no SMS are sent"
+        Public Const ModemSettingsMissing As String = "No modem port is set: no SMS are sent"
+        Public Const SendLimitReached As String = "The send limit is reached"
+        Public Const NoEmailFor As String = "No e-mail address for "
+        Public Const NoPhoneFor As String = "No valid phone number for "
+        Public Const AlreadySentFormat As String = "Invoice {0} was already reminded within {1} days"
+        Public Const ErrorPrefix As String = "Error: "
+        Public Const LicenseFileName As String = "/license.key"
+        Public Const DateFormat As String = "yyyy-MM-dd"
+        Public Const DateTimeFormat As String = "yyyy-MM-dd HH:mm"
+
+        ' Settings keys (the keys LoadSettings fills)
+        Public Shared ReadOnly KeyTestMode As String = 됈()
+        Public Shared ReadOnly KeyDbServer As String = 뎦()
+        Public Shared ReadOnly KeyDbName As String = 돰()
+        Public Shared ReadOnly KeyDbUser As String = 됙()
+        Public Shared ReadOnly KeyDbPassword As String = 뎨()
+        Public Shared ReadOnly KeyMailServer As String = 됙뎩()
+        Public Shared ReadOnly KeyMailPort As String = 됙돴()
+        Public Shared ReadOnly KeyMailUser As String = 됙뎲()
+        Public Shared ReadOnly KeyMailPassword As String = 됙돆()
+        Public Shared ReadOnly KeyMailFrom As String = 됙뎟()
+        Public Shared ReadOnly KeyMailFromName As String = 됙돫()
+        Public Shared ReadOnly KeyMailSecure As String = 됙돦()
+        Public Shared ReadOnly MailSecureOn As String = 됈돔()
+        Public Shared ReadOnly KeyReportRecipient As String = 됙돘()
+        Public Shared ReadOnly KeyLimitSends As String = 됙돠()
+        Public Shared ReadOnly KeyThrottle As String = 됙돒()
+        Public Shared ReadOnly KeySendLimit As String = 돰뎨()
+        Public Shared ReadOnly KeyThrottleSeconds As String = 돰돰()
+        Public Shared ReadOnly KeySmsProvider As String = 돰됍()
+        Public Shared ReadOnly KeySmsLogin As String = 됈됄()
+        Public Shared ReadOnly KeySmsPassword As String = 됈돖()
+        Public Shared ReadOnly KeySmsSender As String = 됈돈()
+        Public Shared ReadOnly KeySmsApi As String = 됈돴()
+        Public Shared ReadOnly KeySmsApiUrl As String = 돰뎻()
+        Public Shared ReadOnly KeySmsApiUrlB As String = 도()
+        Public Shared ReadOnly KeyModemPort As String = 돰돗()
+        Public Shared ReadOnly KeyModemOption1 As String = 돰돯()
+        Public Shared ReadOnly KeyModemOption2 As String = 돰됇()
+        Public Shared ReadOnly KeyMode As String = 뎨뎳()
+        Public Shared ReadOnly KeyMarkReminded As String = 됈돾()
+        Public Shared ReadOnly KeyOverdueFrom As String = 됙돎()
+        Public Shared ReadOnly KeyOverdueTo As String = 됙됕()
+        Public Shared ReadOnly KeyMinDays As String = 됙돋()
+        Public Shared ReadOnly KeyOverdueDays As String = 돰돸()
+        Public Shared ReadOnly KeyPerCustomerDays As String = 뎨뎪()
+        Public Shared ReadOnly KeyResendDays As String = 뎨돱()
+        Public Shared ReadOnly KeyUseAttachments As String = 돰됉()
+        Public Shared ReadOnly KeySubjectDueToday As String = 돰돊()
+        Public Shared ReadOnly KeySubjectNotYetDue As String = 돰된()
+        Public Shared ReadOnly KeySubjectOverdue As String = 돰뎮()
+        Public Shared ReadOnly KeySubjectRecentlyOverdue As String = 돰됊()
+        Public Shared ReadOnly KeySmsDueToday As String = 돰뎿()
+        Public Shared ReadOnly KeySmsNotYetDue As String = 돰뎞()
+        Public Shared ReadOnly KeySmsOverdue As String = 돰뎣()
+        Public Shared ReadOnly KeySmsRecentlyOverdue As String = 돰돲()
+        Public Shared ReadOnly KeyGroupSubject As String = 돰뎬()
+        Public Shared ReadOnly KeyGroupSmsText As String = 돰돇()
+
+        ' Modes, channels and providers
+        Public Const ModeAll As String = "all"
+        Public Const Email As String = "email"
+        Public Const Sms As String = "sms"
+        Public Const EmailKind As String = "email"
+        Public Const ModeList As String = "list"
+        Public Const GroupMarker As String = "group"
+        Public Const ModeGroupedAll As String = "group"
+        Public Const ModeGroupedEmail As String = "group-email"
+        Public Const ModeGroupedSms As String = "group-sms"
+        Public Const SmsApiA As String = "apia"
+        Public Const SmsApiB As String = "apib"
+        Public Const SmsModem As String = "modem"
+        Public Const ReminderKindEmail As String = "RemindedEmail"
+        Public Const ReminderKindSms As String = "RemindedSms"
+
+        ' Receivable columns
+        Public Const ColInvoiceId As String = "InvoiceId"
+        Public Const ColInvoiceNumber As String = "InvoiceNumber"
+        Public Const ColCustomerId As String = "CustomerId"
+        Public Const ColCustomer As String = "Customer"
+        Public Const ColPhone As String = "Phone"
+        Public Const ColDueDate As String = "DueDate"
+        Public Const ColAmount As String = "Amount"
+        Public Const ColBalance As String = "Balance"
+        Public Const ColCurrency As String = "Currency"
+        Public Const ColCurrencyAmount As String = "CurrencyAmount"
+        Public Const ColReminderDays As String = "ReminderDays"
+        Public Const ColAttachment As String = "Attachment"
+        Public Const ListSeparator As String = ","
+
+        ' Late-bound member names
+        Public Const RowsMember As String = "Rows"
+        Public Const CountMember As String = "Count"
+        Public Const DaysMember As String = "Days"
+        Public Const RoundMethod As String = "Round"
+
+        ' Results and states
+        Public Const ResultOk As String = "OK"
+        Public Const ResultError As String = "ERROR"
+        Public Const ResultSeparator As String = ", "
+        Public Const StatusSent As String = "sent"
+        Public Const StatusFailed As String = "failed"
+        Public Const DueToday As String = "due today"
+        Public Const NotYetDue As String = "not yet due"
+        Public Const Overdue As String = "overdue"
+        Public Const Never As String = "never"
+        Public Const SmsErrorPrefix As String = "error ("
+        Public Const SmsErrorSuffix As String = ")"
+
+        ' Templates (files in the profile folder) and placeholders
+        Public Const MailTemplateDueToday As String = "due_today.html"
+        Public Const MailTemplateNotYetDue As String = "not_yet_due.html"
+        Public Const MailTemplateOverdue As String = "overdue.html"
+        Public Const MailTemplateRecentlyOverdue As String = "recently_overdue.html"
+        Public Const GroupMailTemplate As String = "group.html"
+        Public Const PlaceholderOpen As String = "{"
+        Public Const PlaceholderClose As String = "}"
+        Public Const TplList1 As String = "List1"
+        Public Const TplList2 As String = "List2"
+        Public Const TplList3 As String = "List3"
+        Public Const TplList4 As String = "List4"
+        Public Const TplList5 As String = "List5"
+        Public Const TplList6 As String = "List6"
+        Public Const TplList7 As String = "List7"
+        Public Const TplList8 As String = "List8"
+        Public Const TplInvoiceNumbers As String = "InvoiceNumbers"
+        Public Const TplTotalAmount As String = "TotalAmount"
+        Public Const TplInterest As String = "Interest"
+        Public Const TplCurrencyTotals As String = "CurrencyTotals"
+
+        ' Report lines ({Column} is filled from the row)
+        Public Const ListReportTitle As String = "Receivables report"
+        Public Const ReportSubject As String = "Reminder report"
+        Public Const ListLinePrefix As String = "{InvoiceNumber} {Customer}, due {DueDate}, {Balance} {Currency}: "
+        Public Const ListLineMiddle As String = "; "
+        Public Const LastSentPrefix As String = "last e-mail: "
+        Public Const LastSentSmsPrefix As String = ", last SMS: "
+        Public Const LineSuffix As String = ""
+        Public Const TotalPrefix As String = "Total: "
+        Public Const TotalSuffix As String = ""
+        Public Const MailLogPrefix As String = "E-mail {InvoiceNumber} {Customer} <{Email}> "
+        Public Const MailLogMiddle As String = ": "
+        Public Const MailLogNoEmail As String = ": no e-mail address"
+        Public Const SmsLogPrefix As String = "SMS {InvoiceNumber} {Customer} {Phone} "
+        Public Const SmsLogMiddle As String = ": "
+        Public Const SmsLogNoPhone As String = ": no valid phone number"
+        Public Const GroupMailLogPrefix As String = "E-mail {InvoiceNumbers} {Customer} <{Email}>: "
+        Public Const GroupSmsLogPrefix As String = "SMS {InvoiceNumbers} {Customer} {Phone}: "
+        Public Const GroupNoEmail As String = "E-mail {InvoiceNumbers} {Customer}: no e-mail address"
+        Public Const GroupNoPhone As String = "SMS {InvoiceNumbers} {Customer}: no valid phone number"
+
+        ' Grouped message lists
+        Public Const DueTodayText2 As String = "is due today"
+        Public Const DueTodayText3 As String = "please pay today"
+        Public Const DueTodayText4 As String = "payable today"
+        Public Const NotYetDueText2 As String = "falls due soon"
+        Public Const NotYetDueText3 As String = "please pay on time"
+        Public Const NotYetDueText4 As String = "payable on the due date"
+        Public Const OverdueText2 As String = "is overdue"
+        Public Const OverdueText3 As String = "please pay at once"
+        Public Const OverdueText4 As String = "payable now"
+        Public Const ItemPrefix As String = "<li>{InvoiceNumber}, "
+        Public Const ItemSuffix As String = ": {Balance} {Currency}, due {DueDate}</li>"
+        Public Const ItemSuffixShort As String = ": {Balance} {Currency}</li>"
+        Public Const ItemSuffixShort2 As String = "</li>"
+        Public Const ItemSeparator As String = ""
+        Public Const ListOpen1 As String = "<ul>"
+        Public Const ListOpen2 As String = "<ul>"
+        Public Const ListOpen3 As String = "<ul>"
+        Public Const ListOpen4 As String = "<ul>"
+        Public Const ListOpen5 As String = "<ul>"
+        Public Const ListOpen6 As String = "<ul>"
+        Public Const ListOpen7 As String = "<ul>"
+        Public Const ListOpen8 As String = "<ul>"
+        Public Const ListClose As String = "</ul>"
+        Public Const SummaryRow1 As String = "<li>Total: "
+        Public Const SummaryRow2 As String = "<li>Total overdue: "
+        Public Const SummaryRow3 As String = "<li>Total to pay: "
+        Public Const SummaryRow4 As String = "<li>Total payable: "
+        Public Const SummaryRow5 As String = "<li>Total: "
+        Public Const SummaryRow6 As String = "<li>Total to pay: "
+        Public Const SummaryRow7 As String = "<li>Total overdue: "
+        Public Const SummaryRow8 As String = "<li>Total payable: "
+        Public Const SummaryRowSuffix As String = "</li>"
+    End Class
+End Namespace
