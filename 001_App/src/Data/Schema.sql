@@ -15,7 +15,6 @@ CREATE TABLE IF NOT EXISTS Receivables (
     CurrencyBalance money NOT NULL,
     CurrencyAmount money NOT NULL,
     Currency nvarchar(3) NOT NULL,
-    Interest money NOT NULL DEFAULT 0,
     Attachment nvarchar(260) NULL,
     RemindedEmail datetime NULL,
     RemindedSms datetime NULL

@@ -13,7 +13,7 @@ Public Class PluginSettings
     Public PluginInfo As String
     Public PluginName As String
     Private dataFolder As String
-    Private pluginRoot As Object
+    Public pluginRoot As Object
     Public WorkFolder As Object
 
     Public Sub New()

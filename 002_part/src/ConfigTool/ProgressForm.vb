@@ -10,6 +10,15 @@ Public Class ProgressForm
     ''' </summary>
     Public ActiveWorker As String = Strings2.NoValue
 
+    ''' <summary>
+    ''' The text shown in the window while the worker runs.
+    ''' </summary>
+    Public WriteOnly Property Message As String
+        Set(value As String)
+            lblDescription.Text = value
+        End Set
+    End Property
+
     Public Sub New()
 
         ' This call is required by the designer.
@@ -42,9 +51,9 @@ Public Class ProgressForm
             If ActiveWorker = Strings2.WorkerName1 Then
                 ' CancelAsync only requests cancellation; the worker must check
                 ' CancellationPending and end itself.
-                My.Forms.MainForm.BackgroundWorker1.CancelAsync()
+                My.Forms.MainForm.bgSendNow.CancelAsync()
             ElseIf ActiveWorker = Strings2.WorkerName2 Then
-                My.Forms.MainForm.BackgroundWorker2.CancelAsync()
+                My.Forms.MainForm.bgSendSelected.CancelAsync()
             End If
             ' Disabled so the cancel request is sent only once.
             btnInterrupt.Enabled = False

@@ -33,7 +33,7 @@ Public Class TranscodingSettings
 
         ' If the profile matches none of the groups, the dictionary ends up empty and
         ' ConfigControlList keeps its previous value.
-        If Globals.ConfigValues.Value(Strings2.ProfileKey) = Strings2.ProfileGroup1A Or Globals.ConfigValues.Value(Strings2.ProfileKey) = Strings2.ControlType2 Or Globals.ConfigValues.Value(Strings2.ProfileKey) = Strings2.ProfileGroup1C Then
+        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1A Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ControlType2 Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1C Then
 
             SetsDictionary.Add(Strings2.Config1Key, {Strings2.Config1File, Strings2.ControlType1, Strings2.Config1Default})
             SetsDictionary.Add(Strings2.Config2Key, {Strings2.Config2File, Strings2.ControlType1, Strings2.Config2Default})
@@ -53,7 +53,7 @@ Public Class TranscodingSettings
              Strings2.ConfigName32, Strings2.ConfigName33, Strings2.ConfigName34, Strings2.ConfigName35, Strings2.ConfigName36, Strings2.ConfigName37, Strings2.ConfigName38, Strings2.ConfigName39, Strings2.ConfigName40, Strings2.ConfigName41, Strings2.ConfigName42, Strings2.ConfigName43, Strings2.ConfigName44, Strings2.ConfigName45, Strings2.ConfigName46, Strings2.ConfigName47, Strings2.ConfigName48, Strings2.ConfigName49, Strings2.ConfigName50, Strings2.ConfigName51, Strings2.ConfigName52}
         End If
 
-        If Globals.ConfigValues.Value(Strings2.ProfileKey) = Strings2.ProfileGroup2A Or Globals.ConfigValues.Value(Strings2.ProfileKey) = Strings2.ProfileGroup2B Or Globals.ConfigValues.Value(Strings2.ProfileKey) = Strings2.ProfileGroup2C Then
+        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup2A Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup2B Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup2C Then
 
             SetsDictionary.Add(Strings2.Config9Key, {Strings2.Config9File, Strings2.ControlType1, Strings2.Config9Default})
             SetsDictionary.Add(Strings2.Config10Key, {Strings2.NoValue, Strings2.ControlType2, Strings2.Config10Default})
@@ -64,7 +64,7 @@ Public Class TranscodingSettings
         End If
 
         ' Empty config values
-        If Globals.ConfigValues.Value(Strings2.ProfileKey) = Strings2.ProfileEmpty Then
+        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileEmpty Then
 
             ' A single placeholder entry keyed by NoValue keeps lookups with NoValue from failing
             ' on the empty profile.
@@ -102,8 +102,8 @@ Public Class TranscodingSettings
                 If IO.File.Exists(strExeFilePath & Strings2.PathSeparator & configGroup(0)) Then
                     ' Delete comes first because CopyFile without overwrite throws when the target
                     ' already exists.
-                    My.Computer.FileSystem.DeleteFile(Globals.AppPaths.ConfigFolder & Strings2.PathSeparator & configGroup(0))
-                    My.Computer.FileSystem.CopyFile(strExeFilePath & Strings2.PathSeparator & configGroup(0), Globals.AppPaths.ConfigFolder & Strings2.PathSeparator & configGroup(0))
+                    My.Computer.FileSystem.DeleteFile(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0))
+                    My.Computer.FileSystem.CopyFile(strExeFilePath & Strings2.PathSeparator & configGroup(0), Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0))
                 End If
             End If
 
@@ -113,8 +113,8 @@ Public Class TranscodingSettings
             ds.ReadXml(New XmlTextReader(New System.IO.StringReader(xml.DocumentElement.OuterXml)))
 
             ' Takes the first row of the default table and the column named after the config.
-            Globals.ConfigValues.Value(File, ds.Tables(Strings2.DefaultConfigTable).Rows(0).Item(File).ToString)
-            Globals.ConfigStore.Save(False)
+            Common.Settings.SetValue(File, ds.Tables(Strings2.DefaultConfigTable).Rows(0).Item(File).ToString)
+            Common.Settings.Save(False)
 
         Catch ex As Exception
             ' A file copied above stays copied even when restoring the value fails.
@@ -139,8 +139,8 @@ Public Class TranscodingSettings
         ' The result always holds the type, value and attributes keys.
         ret.Add(Strings2.TypeKey, configGroup(1))
 
-        If Globals.ConfigValues.ContainsKey(File) Then
-            ret.Add(Strings2.ValueKey, Globals.ConfigValues.Value(File))
+        If Common.Settings.ContainsKey(File) Then
+            ret.Add(Strings2.ValueKey, Common.Settings.GetValue(File))
         Else
             ret.Add(Strings2.ValueKey, Strings2.NoValue)
         End If
@@ -148,23 +148,23 @@ Public Class TranscodingSettings
         Try
             If configGroup(0).Length > 0 Then
                 ' Copy default config file to the config folder if missing
-                If Not IO.File.Exists(Globals.AppPaths.ConfigFolder & Strings2.PathSeparator & configGroup(0)) Then
+                If Not IO.File.Exists(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0)) Then
                     Dim strExeFilePath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
                     strExeFilePath = New Uri(strExeFilePath).LocalPath
                     ' A missing attribute file is seeded from the program folder before it is
                     ' read.
-                    My.Computer.FileSystem.CopyFile(strExeFilePath & Strings2.PathSeparator & configGroup(0), Globals.AppPaths.ConfigFolder & Strings2.PathSeparator & configGroup(0), True)
+                    My.Computer.FileSystem.CopyFile(strExeFilePath & Strings2.PathSeparator & configGroup(0), Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0), True)
                 End If
 
-                If IO.File.Exists(Globals.AppPaths.ConfigFolder & Strings2.PathSeparator & configGroup(0)) Then
-                    ret.Add(Strings2.AttributesKey, IO.File.ReadAllText(Globals.AppPaths.ConfigFolder & Strings2.PathSeparator & configGroup(0)))
+                If IO.File.Exists(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0)) Then
+                    ret.Add(Strings2.AttributesKey, IO.File.ReadAllText(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0)))
                 End If
             End If
 
         Catch ex As Exception
             ' Read errors are only logged; the caller still gets a dictionary with a placeholder
             ' for the attributes.
-            Globals.Log(Strings2.ReadErrorPrefix & File & Strings2.ReadErrorSeparator & ex.Message)
+            Program.Log(Strings2.ReadErrorPrefix & File & Strings2.ReadErrorSeparator & ex.Message)
         End Try
 
         ' Safe check
@@ -187,12 +187,12 @@ Public Class TranscodingSettings
         ' The value is saved before the attribute file is written, so a failed write leaves the
         ' new value stored and throws to the caller.
         Dim configGroup() As String = ConfigControlDefaultDictionary(File)
-        Globals.ConfigValues.Value(File, Value)
-        Globals.ConfigStore.Save(False)
+        Common.Settings.SetValue(File, Value)
+        Common.Settings.Save(False)
 
         If configGroup(0).Length > 0 Then
             ' Replaces the whole file, ending it with one newline.
-            System.IO.File.WriteAllText(Globals.AppPaths.ConfigFolder & Strings2.PathSeparator & configGroup(0), Attr + Environment.NewLine)
+            System.IO.File.WriteAllText(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0), Attr + Environment.NewLine)
         End If
 
         Return True

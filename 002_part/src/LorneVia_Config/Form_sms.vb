@@ -28,8 +28,8 @@ Public Class Form_sms
 
         ' This must come after ValueMember is set, or the saved mode is not matched against the
         ' item values.
-        selSMSMode.SelectedValue = AppGlobals.Settings.GetValue(My.Resources.config_sms_account)
-        txtSMSPhone.Text = AppGlobals.Settings.GetValue(My.Resources.config_sms_phone)
+        selSMSMode.SelectedValue = Common.Settings.GetValue(My.Resources.config_sms_account)
+        txtSMSPhone.Text = Common.Settings.GetValue(My.Resources.config_sms_phone)
     End Sub
 
     Private Sub btnSMSSettings_Click(sender As Object, e As EventArgs) Handles btnSMSSettings.Click
@@ -51,13 +51,13 @@ Public Class Form_sms
 
         If selSMSMode.SelectedValue = My.Resources.email Then
             Try
-                Dim output = SmsEmail.Send(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
+                Dim output = SmsGateway.Send(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
                 ' Element 0 holds the success flag. For e-mail, element 1 is an error code that is
                 ' turned into a message.
                 If output(0) = My.Resources.success Then
                     MsgBox(My.Resources.sms_success, MsgBoxStyle.Information)
                 Else
-                    MsgBox(SmsEmail.GetErrorMessage(CInt(output(1))), MsgBoxStyle.Exclamation)
+                    MsgBox(SmsGateway.DescribeError(CInt(output(1))), MsgBoxStyle.Exclamation)
                 End If
             Catch
             End Try
@@ -65,7 +65,7 @@ Public Class Form_sms
 
         If selSMSMode.SelectedValue = My.Resources.facebook_post Then
             Try
-                Dim output = SmsFacebookPost.Send(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
+                Dim output = SmsGatewayAlt.Send(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
                 If output(0) = My.Resources.success Then
                     MsgBox(My.Resources.sms_success, MsgBoxStyle.Information)
                 Else
@@ -80,10 +80,10 @@ Public Class Form_sms
             Try
                 ' The login data comes from the saved settings. Only the target is taken from the
                 ' unsaved text box.
-                Dim fbMessage = New FacebookMessenger(AppGlobals.Settings.GetValue(My.Resources.config_sms_account_user), AppGlobals.Settings.GetValue(My.Resources.config_sms_account_password), AppGlobals.Settings.GetValue(My.Resources.config_sms_account_token), 5000)
-                fbMessage.Login()
-                Dim isSuccess = fbMessage.SendMessage(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
-                fbMessage.Logout()
+                Dim fbMessage = New GsmModem(Common.Settings.GetValue(My.Resources.config_sms_account_user), Common.Settings.GetValue(My.Resources.config_sms_account_password), Common.Settings.GetValue(My.Resources.config_sms_account_token), 5000)
+                fbMessage.Open()
+                Dim isSuccess = fbMessage.Send(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
+                fbMessage.Close()
                 If isSuccess = True Then
                     MsgBox(My.Resources.sms_success, MsgBoxStyle.Information)
                 Else
@@ -100,13 +100,13 @@ Public Class Form_sms
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         ' An empty value is stored when no mode is selected.
         If selSMSMode.SelectedValue IsNot Nothing And selSMSMode.SelectedValue <> My.Resources.empty Then
-            AppGlobals.Settings.SetValue(My.Resources.config_sms_account, CStr(selSMSMode.SelectedValue))
+            Common.Settings.SetValue(My.Resources.config_sms_account, CStr(selSMSMode.SelectedValue))
         Else
-            AppGlobals.Settings.SetValue(My.Resources.config_sms_account, My.Resources.empty)
+            Common.Settings.SetValue(My.Resources.config_sms_account, My.Resources.empty)
         End If
-        AppGlobals.Settings.SetValue(My.Resources.config_sms_phone, txtSMSPhone.Text)
+        Common.Settings.SetValue(My.Resources.config_sms_phone, txtSMSPhone.Text)
 
-        AppGlobals.SettingsStore.Save(False)
+        Common.Settings.Save(False)
         Me.Close()
     End Sub
 

@@ -18,7 +18,7 @@ Namespace 넆
             ' A statement that throws is skipped and loading carries on. For example, a stored
             ' value outside a NumericUpDown's range leaves that control at its designer value.
             On Error Resume Next
-            selMode.DataSource = New BindingSource(ConfigurationDialog.clientTypes, Nothing)
+            selMode.DataSource = New BindingSource(My.Forms.MainForm.Parameters, Nothing)
             selMode.DisplayMember = "Value"
             selMode.ValueMember = "Key"
 
@@ -30,7 +30,7 @@ Namespace 넆
             dtSource.PrimaryKey = {dtSource.Columns(0)}
 
 
-            For Each i In ConfigurationDialog.emailVariables
+            For Each i In My.Forms.MainForm.Replacements
                 dtSource.Rows.Add(i.Key, i.Value, False)
             Next
 
@@ -39,7 +39,7 @@ Namespace 넆
             ' This replaces the table created on the line above.
             dtDestination = dtSource.Clone
 
-            selContactSource.DataSource = New BindingSource(ConfigurationDialog.emailVariables, Nothing)
+            selContactSource.DataSource = New BindingSource(My.Forms.MainForm.Replacements, Nothing)
             selContactSource.DisplayMember = "Value"
             selContactSource.ValueMember = "Key"
 
@@ -54,12 +54,12 @@ Namespace 넆
             selBankAccount.DataSource = Nothing
 
             Dim selValue As List(Of String)
-            If settings.vars("selCompany").Length > 0 And settings.vars("selBankAcct").Length > 0 Then
-                selValue = settings.getActiveBankAccounts(settings.vars("selCompany"), settings.vars("selMode"), settings.vars("selBankAcct"), settings.vars("selCashAcct"), CBool(settings.vars("includeDecom")))
+            If Common.Settings("selCompany").Length > 0 And Common.Settings("selBankAcct").Length > 0 Then
+                selValue = Common.MailDb.GetActiveBankAccounts(Common.Settings("selCompany"), Common.Settings("selMode"), Common.Settings("selBankAcct"), Common.Settings("selCashAcct"), CBool(Common.Settings("includeDecom")))
 
                 ' The saved account name is added if missing so the Text assignment further down
                 ' can show it.
-                If Not selValue.Contains(settings.vars("selBankAcctName")) Then selValue.Add(settings.vars("selBankAcctName"))
+                If Not selValue.Contains(Common.Settings("selBankAcctName")) Then selValue.Add(Common.Settings("selBankAcctName"))
 
                 selBankAccount.DataSource = selValue
 
@@ -69,42 +69,42 @@ Namespace 넆
 
             ' Without encryption, test mode is forced on. The CheckedChanged handler also
             ' re-checks it when the saved setting is loaded below.
-            If settings.license.hasEncryption = False Then
+            If Program.License.IsValid() = False Then
                 chkTestmode.Checked = True
                 chkTestmode.ForeColor = Color.Red
             End If
 
             ' Setting the mode raises SelectedIndexChanged, which may clear and disable flood
             ' protection before the flood setting is loaded.
-            selMode.SelectedValue = settings.vars("selMode")
-            selContactSource.SelectedValue = settings.vars("selContactSource")
-            chkSendCCtoManager.Checked = CBool(settings.vars("notifySender"))
-            chkIncludeZK.Checked = CBool(settings.vars("includeZK"))
+            selMode.SelectedValue = Common.Settings("selMode")
+            selContactSource.SelectedValue = Common.Settings("selContactSource")
+            chkSendCCtoManager.Checked = CBool(Common.Settings("notifySender"))
+            chkIncludeZK.Checked = CBool(Common.Settings("includeZK"))
 
             ' Ranges: MinOverdue -60..999, MaxOverdue -6..9999, MinInvoiceAmount 0..9999,
             ' minDemand 1..9999.
-            txtMinOverdue.Value = CDec(settings.vars("MinOverdue"))
-            txtMaxOverdue.Value = CDec(settings.vars("MaxOverdue"))
-            txtMinAmount.Value = CDec(settings.vars("MinInvoiceAmount"))
-            txtMinDemand.Value = CDec(settings.vars("minDemand"))
+            txtMinOverdue.Value = CDec(Common.Settings("MinOverdue"))
+            txtMaxOverdue.Value = CDec(Common.Settings("MaxOverdue"))
+            txtMinAmount.Value = CDec(Common.Settings("MinInvoiceAmount"))
+            txtMinDemand.Value = CDec(Common.Settings("minDemand"))
 
             ' Changing this box resets the overdue fields to 0 and 365, overwriting the values
             ' loaded just above.
-            chkUseInternalOverdue.Checked = CBool(settings.vars("useInternalOverdue"))
-            chkOmitUnenforcable.Checked = CBool(settings.vars("omitEnforced"))
-            chkAddInterest.Checked = CBool(settings.vars("addInterestRate"))
-            chkPreventFlood.Checked = CBool(settings.vars("floodEnabled"))
-            numPreventFlood.Value = CDec(settings.vars("FloodInterval"))
-            chkCreateJob.Checked = CBool(settings.vars("createSingleJobs"))
-            chkTestmode.Checked = CBool(settings.vars("testMode"))
+            chkUseInternalOverdue.Checked = CBool(Common.Settings("useInternalOverdue"))
+            chkOmitUnenforcable.Checked = CBool(Common.Settings("omitEnforced"))
+            chkAddInterest.Checked = CBool(Common.Settings("addInterestRate"))
+            chkPreventFlood.Checked = CBool(Common.Settings("floodEnabled"))
+            numPreventFlood.Value = CDec(Common.Settings("FloodInterval"))
+            chkCreateJob.Checked = CBool(Common.Settings("createSingleJobs"))
+            chkTestmode.Checked = CBool(Common.Settings("testMode"))
 
-            selBankAccount.Text = settings.vars("selBankAcctName")
+            selBankAccount.Text = Common.Settings("selBankAcctName")
 
-            chkClientContactSupplemental.Checked = CBool(settings.vars("supplementalEmailEnabled"))
+            chkClientContactSupplemental.Checked = CBool(Common.Settings("supplementalEmailEnabled"))
 
             ' The setting is a comma-separated address list. Addresses are moved in stored order,
             ' so the saved ordering is restored.
-            Dim sEmailList As List(Of String) = settings.vars("supplementalEmails").Split(","c).ToList
+            Dim sEmailList As List(Of String) = Common.Settings("supplementalEmails").Split(","c).ToList
 
             For Each em In sEmailList
                 Dim srcRow As DataRow = dtSource.Rows.Find(em)
@@ -125,23 +125,23 @@ Namespace 넆
             If txtMaxOverdue.Text = "-Inf" Then txtMaxOverdue.Text = 730
             If txtMinDemand.Text = "-Inf" Then txtMinDemand.Text = 30
 
-            settings.vars("selMode") = selMode.SelectedValue
-            settings.vars("selContactSource") = selContactSource.SelectedValue
-            settings.vars("notifySender") = chkSendCCtoManager.Checked
-            settings.vars("selBankAcctName") = selBankAccount.Text
+            Common.Settings("selMode") = selMode.SelectedValue
+            Common.Settings("selContactSource") = selContactSource.SelectedValue
+            Common.Settings("notifySender") = chkSendCCtoManager.Checked
+            Common.Settings("selBankAcctName") = selBankAccount.Text
             ' The control text is stored, not Value.
-            settings.vars("MinOverdue") = txtMinOverdue.Text
-            settings.vars("MaxOverdue") = txtMaxOverdue.Text
-            settings.vars("MinInvoiceAmount") = txtMinAmount.Text
-            settings.vars("minDemand") = txtMinDemand.Text
-            settings.vars("useInternalOverdue") = chkUseInternalOverdue.Checked
-            settings.vars("createSingleJobs") = chkCreateJob.Checked
-            settings.vars("includeZK") = chkIncludeZK.Checked
-            settings.vars("omitEnforced") = chkOmitUnenforcable.Checked
-            settings.vars("floodEnabled") = chkPreventFlood.Checked
-            settings.vars("addInterestRate") = chkAddInterest.Checked
-            settings.vars("FloodInterval") = numPreventFlood.Text
-            settings.vars("testMode") = chkTestmode.Checked
+            Common.Settings("MinOverdue") = txtMinOverdue.Text
+            Common.Settings("MaxOverdue") = txtMaxOverdue.Text
+            Common.Settings("MinInvoiceAmount") = txtMinAmount.Text
+            Common.Settings("minDemand") = txtMinDemand.Text
+            Common.Settings("useInternalOverdue") = chkUseInternalOverdue.Checked
+            Common.Settings("createSingleJobs") = chkCreateJob.Checked
+            Common.Settings("includeZK") = chkIncludeZK.Checked
+            Common.Settings("omitEnforced") = chkOmitUnenforcable.Checked
+            Common.Settings("floodEnabled") = chkPreventFlood.Checked
+            Common.Settings("addInterestRate") = chkAddInterest.Checked
+            Common.Settings("FloodInterval") = numPreventFlood.Text
+            Common.Settings("testMode") = chkTestmode.Checked
 
             Dim selValue As New List(Of String)
 
@@ -149,15 +149,14 @@ Namespace 넆
             For Each i As DataRow In dtDestination.Rows
                 selValue.Add(i.Item("Email"))
             Next
-            settings.vars("supplementalEmailEnabled") = chkClientContactSupplemental.Checked
-            settings.vars("supplementalEmails") = String.Join(",", selValue.ToArray)
+            Common.Settings("supplementalEmailEnabled") = chkClientContactSupplemental.Checked
+            Common.Settings("supplementalEmails") = String.Join(",", selValue.ToArray)
 
-            ' Sync, then save, then reload the parent's overdue settings, so it sees the new
-            ' values.
-            settings.syncSettings.OverdueSettings(True)
-            settings.syncSettings.saveSettings()
+            ' Save (reloading the sender's settings), then reload the parent's overdue settings, so it
+            ' sees the new values.
+            Common.Settings.Save(True)
 
-            ConfigurationDialog.loadOverdueSettings(False, False)
+            My.Forms.MainForm.LoadProfile(False, False)
             Me.Close()
         End Sub
 
@@ -187,7 +186,7 @@ Namespace 넆
         End Sub
 
         Private Sub chkTestmode_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkTestmode.CheckedChanged
-            If settings.license.hasEncryption = False Then
+            If Program.License.IsValid() = False Then
                 chkTestmode.Checked = True
             End If
         End Sub

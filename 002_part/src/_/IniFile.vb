@@ -14,11 +14,11 @@ Public Class IniFile
            ByVal INIFile As String) As Long
 
     ''' <summary>
-    ''' The literal "Default" stands for Globals.Ustawienia.IniPath, so a file actually named
+    ''' The literal "Default" stands for Common.Settings.IniPath, so a file actually named
     ''' Default cannot be passed.
     ''' </summary>
     Public Shared Function ReadValue(ByVal section As String, ByVal key As String, Optional ByVal iniPath As String = "Default") As String
-        If iniPath = "Default" Then iniPath = Globals.Ustawienia.IniPath
+        If iniPath = "Default" Then iniPath = Common.Settings.IniPath
 
         ' At most 149 characters come back, because one slot holds the terminating null. Longer
         ' values are cut off.
@@ -31,7 +31,7 @@ Public Class IniFile
     End Function
 
     Public Shared Function WriteValue(ByVal section As String, ByVal key As String, ByVal value As String, Optional ByVal iniPath As String = "Default") As Boolean
-        If iniPath = "Default" Then iniPath = Globals.Ustawienia.IniPath
+        If iniPath = "Default" Then iniPath = Common.Settings.IniPath
         Dim buffer As String = New String(" "c, 150)
         Dim result As String = New String(" "c, 150)
 

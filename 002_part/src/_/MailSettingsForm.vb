@@ -11,7 +11,6 @@ Namespace 넆
         End Sub
 
         Private Sub MailConfigButton_Click(sender As Object, e As EventArgs) Handles btnMailTest.Click
-            Dim EMail As New 샘플
             Dim ReceiverEMailAddresses As New List(Of String)
 
 
@@ -24,13 +23,13 @@ Namespace 넆
 
             ' This reads the saved report setting, not txtReportEmail, so unsaved edits to that
             ' box do not affect the test.
-            If 정보.Settings.GetValue("ReportReceipient").Length > 0 Then
-                Dim TempReceiverList As String() = 정보.Settings.GetValue("ReportReceipient").Split(New Char() {" "c, ";"c, ","c})
+            If Common.Settings.GetValue("ReportReceipient").Length > 0 Then
+                Dim TempReceiverList As String() = Common.Settings.GetValue("ReportReceipient").Split(New Char() {" "c, ";"c, ","c})
                 For Each TempReceiver As String In TempReceiverList
-                    If EMail.IsValidEMailAddress(TempReceiver.Trim) Then ReceiverEMailAddresses.Add(TempReceiver.Trim)
+                    If Common.EmailValidator.IsValid(TempReceiver.Trim) Then ReceiverEMailAddresses.Add(TempReceiver.Trim)
                 Next
 
-            ElseIf ReceiverEMailAddresses.Count = 0 AndAlso EMail.IsValidEMailAddress(txtMailAddress.Text) Then
+            ElseIf ReceiverEMailAddresses.Count = 0 AndAlso Common.EmailValidator.IsValid(txtMailAddress.Text) Then
                 ReceiverEMailAddresses.Add(txtMailAddress.Text)
 
             Else
@@ -39,7 +38,7 @@ Namespace 넆
 
             End If
 
-            If ReceiverEMailAddresses.Count = 0 And 정보.Settings.GetValue("ReportReceipient").Length = 0 Then
+            If ReceiverEMailAddresses.Count = 0 And Common.Settings.GetValue("ReportReceipient").Length = 0 Then
                 MsgBox("수신메일주소에 오류가 있을 수 있습니다.", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -51,21 +50,21 @@ Namespace 넆
                 Dim mailmessage As New MimeMessage()
 
                 '보낸사람 설정
-                mailmessage.From.Add(New MailboxAddress(txtMailFrom.Text, If(EMail.IsValidEMailAddress(txtMailAddress.Text), txtMailAddress.Text, txtMailUsername.Text)))
+                mailmessage.From.Add(New MailboxAddress(txtMailFrom.Text, If(Common.EmailValidator.IsValid(txtMailAddress.Text), txtMailAddress.Text, txtMailUsername.Text)))
 
                 '받을사람 설정
                 For Each TempReceiver In ReceiverEMailAddresses
-                    mailmessage.To.Add(New MailboxAddress(TempReceiver.Trim))
+                    mailmessage.To.Add(New MailboxAddress(String.Empty, TempReceiver.Trim))
                 Next
 
                 '답장받을 이메일 주소
-                If txtMailRespondTo.Text.Length > 0 AndAlso EMail.IsValidEMailAddress(txtMailRespondTo.Text) Then mailmessage.ReplyTo.Add(New MailboxAddress(txtMailRespondTo.Text))
+                If txtMailRespondTo.Text.Length > 0 AndAlso Common.EmailValidator.IsValid(txtMailRespondTo.Text) Then mailmessage.ReplyTo.Add(New MailboxAddress(String.Empty, txtMailRespondTo.Text))
 
                 '참조인 이메일 주소
                 If txtMailCC.Text.Length > 0 Then
                     Dim lstMailCC As String() = txtMailCC.Text.Split(New Char() {" "c, ";"c, ","c})
                     For Each tempMailCC As String In lstMailCC
-                        If EMail.IsValidEMailAddress(tempMailCC.Trim) Then mailmessage.Cc.Add(New MailboxAddress(tempMailCC.Trim))
+                        If Common.EmailValidator.IsValid(tempMailCC.Trim) Then mailmessage.Cc.Add(New MailboxAddress(String.Empty, tempMailCC.Trim))
                     Next
                 End If
 
@@ -73,7 +72,7 @@ Namespace 넆
                 If chkRequireMDN.Checked Then
                     ' The receipt goes to the same address chosen for From: the sender address if
                     ' valid, otherwise the login name.
-                    mailmessage.Headers(HeaderId.DispositionNotificationTo) = New MailboxAddress(If(EMail.IsValidEMailAddress(txtMailAddress.Text), txtMailAddress.Text, txtMailUsername.Text)).ToString()
+                    mailmessage.Headers(HeaderId.DispositionNotificationTo) = New MailboxAddress(String.Empty, If(Common.EmailValidator.IsValid(txtMailAddress.Text), txtMailAddress.Text, txtMailUsername.Text)).ToString()
                 End If
 
                 mailmessage.Subject = "PGT_결과파일 첨부"
@@ -110,20 +109,20 @@ Namespace 넆
                 client.Send(mailmessage)
                 client.Disconnect(True)
                 MsgBox("메일을 발송하였습니다.", MsgBoxStyle.Information)
-                정보.ReportLog(vbTab & String.Join("; ", ReceiverEMailAddresses) & " 님에게 메일 발송 테스트")
+                Program.Log(vbTab & String.Join("; ", ReceiverEMailAddresses) & " 님에게 메일 발송 테스트")
 
             Catch ex As MailKit.Security.AuthenticationException
                 MsgBox("인증키 오류입니다.", MsgBoxStyle.Critical)
-                정보.ReportLog("예외 : " & ex.ToString)
+                Program.Log("예외 : " & ex.ToString)
 
             Catch ex As SslHandshakeException
 
                 MsgBox("인증서가 유효하지 않습니다.", MsgBoxStyle.Critical)
-                정보.ReportLog("예외 : " & ex.ToString)
+                Program.Log("예외 : " & ex.ToString)
 
             Catch ex As Exception
                 MsgBox("다음과 같은 문제가 있습니다 " & ex.Message, MsgBoxStyle.Critical)
-                정보.ReportLog("예외 : " & ex.ToString)
+                Program.Log("예외 : " & ex.ToString)
 
             End Try
             ' This sits after the Try so the cursor is restored after success or any caught
@@ -148,47 +147,47 @@ Namespace 넆
             cmbMailEncryption.ValueMember = "Key"
             cmbMailEncryption.DisplayMember = "Value"
 
-            txtMailServer.Text = 정보.Settings.GetValue("MailServerAddress")
-            txtMailPort.Text = 정보.Settings.GetValue("MailServerPort")
-            txtMailUsername.Text = 정보.Settings.GetValue("MailUsername")
-            txtMailPassword.Text = 정보.Settings.GetValue("MailPassword")
-            txtMailFrom.Text = 정보.Settings.GetValue("MailFrom")
+            txtMailServer.Text = Common.Settings.GetValue("MailServerAddress")
+            txtMailPort.Text = Common.Settings.GetValue("MailServerPort")
+            txtMailUsername.Text = Common.Settings.GetValue("MailUsername")
+            txtMailPassword.Text = Common.Settings.GetValue("MailPassword")
+            txtMailFrom.Text = Common.Settings.GetValue("MailFrom")
             ' This has to run after the binding above, because SelectedValue only resolves once
             ' ValueMember is set.
-            cmbMailEncryption.SelectedValue = CInt(정보.Settings.GetValue("MailEncryption"))
-            cmbMailPriority.SelectedIndex = CInt(정보.Settings.GetValue("MailPriority"))
-            txtReportEmail.Text = 정보.Settings.GetValue("ReportReceipient")
-            txtMailAddress.Text = 정보.Settings.GetValue("MailAddress")
-            txtMailRespondTo.Text = 정보.Settings.GetValue("MailRespondTo")
-            txtMailCC.Text = 정보.Settings.GetValue("MailCC")
-            chkRequireDSN.Checked = CBool(정보.Settings.GetValue("MailRequireDSN"))
-            chkRequireMDN.Checked = CBool(정보.Settings.GetValue("MailRequireMDN"))
-            numMailInterval.Value = CDec(정보.Settings.GetValue("MailEmailInterval"))
-            numMailLimit.Value = CDec(정보.Settings.GetValue("MailLimit"))
-            chkMailInterval.Checked = CBool(정보.Settings.GetValue("MailIntervalChecked"))
-            chkMailLimit.Checked = CBool(정보.Settings.GetValue("MailLimitChecked"))
+            cmbMailEncryption.SelectedValue = CInt(Common.Settings.GetValue("MailEncryption"))
+            cmbMailPriority.SelectedIndex = CInt(Common.Settings.GetValue("MailPriority"))
+            txtReportEmail.Text = Common.Settings.GetValue("ReportReceipient")
+            txtMailAddress.Text = Common.Settings.GetValue("MailAddress")
+            txtMailRespondTo.Text = Common.Settings.GetValue("MailRespondTo")
+            txtMailCC.Text = Common.Settings.GetValue("MailCC")
+            chkRequireDSN.Checked = CBool(Common.Settings.GetValue("MailRequireDSN"))
+            chkRequireMDN.Checked = CBool(Common.Settings.GetValue("MailRequireMDN"))
+            numMailInterval.Value = CDec(Common.Settings.GetValue("MailEmailInterval"))
+            numMailLimit.Value = CDec(Common.Settings.GetValue("MailLimit"))
+            chkMailInterval.Checked = CBool(Common.Settings.GetValue("MailIntervalChecked"))
+            chkMailLimit.Checked = CBool(Common.Settings.GetValue("MailLimitChecked"))
         End Sub
 
         Private Sub MailConfigSaveButton_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-            정보.Settings.SetValue("MailServerAddress", txtMailServer.Text)
-            정보.Settings.SetValue("MailUsername", txtMailUsername.Text)
-            정보.Settings.SetValue("MailPassword", txtMailPassword.Text)
-            정보.Settings.SetValue("MailFrom", txtMailFrom.Text)
-            정보.Settings.SetValue("MailEncryption", CStr(cmbMailEncryption.SelectedValue))
-            정보.Settings.SetValue("MailServerPort", txtMailPort.Text)
-            정보.Settings.SetValue("MailPriority", CStr(cmbMailPriority.SelectedIndex))
-            정보.Settings.SetValue("MailAddress", txtMailAddress.Text)
-            정보.Settings.SetValue("MailRespondTo", txtMailRespondTo.Text)
-            정보.Settings.SetValue("MailCC", txtMailCC.Text)
-            정보.Settings.SetValue("MailRequireDSN", CStr(chkRequireDSN.Checked))
-            정보.Settings.SetValue("MailRequireMDN", CStr(chkRequireMDN.Checked))
-            정보.Settings.SetValue("MailLimitChecked", CStr(chkMailLimit.Checked))
-            정보.Settings.SetValue("MailIntervalChecked", CStr(chkMailInterval.Checked))
-            정보.Settings.SetValue("MailEmailInterval", CStr(numMailInterval.Value))
-            정보.Settings.SetValue("MailLimit", CStr(numMailLimit.Value))
-            정보.Settings.SetValue("ReportReceipient", txtReportEmail.Text)
+            Common.Settings.SetValue("MailServerAddress", txtMailServer.Text)
+            Common.Settings.SetValue("MailUsername", txtMailUsername.Text)
+            Common.Settings.SetValue("MailPassword", txtMailPassword.Text)
+            Common.Settings.SetValue("MailFrom", txtMailFrom.Text)
+            Common.Settings.SetValue("MailEncryption", CStr(cmbMailEncryption.SelectedValue))
+            Common.Settings.SetValue("MailServerPort", txtMailPort.Text)
+            Common.Settings.SetValue("MailPriority", CStr(cmbMailPriority.SelectedIndex))
+            Common.Settings.SetValue("MailAddress", txtMailAddress.Text)
+            Common.Settings.SetValue("MailRespondTo", txtMailRespondTo.Text)
+            Common.Settings.SetValue("MailCC", txtMailCC.Text)
+            Common.Settings.SetValue("MailRequireDSN", CStr(chkRequireDSN.Checked))
+            Common.Settings.SetValue("MailRequireMDN", CStr(chkRequireMDN.Checked))
+            Common.Settings.SetValue("MailLimitChecked", CStr(chkMailLimit.Checked))
+            Common.Settings.SetValue("MailIntervalChecked", CStr(chkMailInterval.Checked))
+            Common.Settings.SetValue("MailEmailInterval", CStr(numMailInterval.Value))
+            Common.Settings.SetValue("MailLimit", CStr(numMailLimit.Value))
+            Common.Settings.SetValue("ReportReceipient", txtReportEmail.Text)
 
-            정보.즐겨찾기.저장(False)
+            Common.Settings.Save(False)
             ' Closing here sets no DialogResult.
             Me.Close()
         End Sub

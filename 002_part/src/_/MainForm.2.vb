@@ -19,60 +19,40 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Shared by all workers. Each start creates a new window and each completion disposes it.
     ''' </summary>
-    Public progressWindow As ProgressForm
+    Public progressWindow As ConfigTool.ProgressForm
 
-    ''' <summary>
-    ''' These console functions are used only to send Ctrl+C to the windowless sender process and to
-    ''' undo the console changes afterwards.
-    ''' </summary>
-    <DllImport("kernel32.dll")>
-    Private Shared Function GenerateConsoleCtrlEvent(ByVal sigevent As ConsoleCtrlEvent, ByVal dwProcessGroupId As Integer) As Boolean
-    End Function
-
-    <DllImport("kernel32.dll")>
-    Private Shared Function FreeConsole() As Boolean
-    End Function
-
-    <DllImport("kernel32.dll")>
-    Private Shared Function AttachConsole(ByVal dwProcessId As Integer) As Boolean
-    End Function
-
-    <DllImport("kernel32.dll")>
-    Private Shared Function SetConsoleCtrlHandler(ByVal handlerRoutine As ConsoleCtrlHandler, ByVal add As Boolean) As Boolean
-    End Function
-
-    Private Sub btnLoadOutbox_Click(ByVal sender As Object, ByVal e As EventArgs)  'LOAD OUTBOX Button
+    Private Sub btnLoadOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFilter.Click, btnRefreshSettlements.Click  'LOAD OUTBOX Button
         Dim filterText As Object = New Object
-        If grpFilter.Enabled Then filterText = New With {.DateFrom = datFilterFrom.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .DateTo = datFilterTo.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .OverdueFrom = numOverdueFrom.Value, .OverdueTo = numOverdueTo.Value, .Text = txtFilterText.Text}
+        If TabPage5.Enabled Then filterText = New With {.DateFrom = dtFilterFrom.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .DateTo = dtFilterTo.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .OverdueFrom = numFilterOverdueFrom.Value, .OverdueTo = numFilterOverdueTo.Value, .Text = txtFilter.Text}
         Try
             ' The grid is cleared first, so an empty result or a failed load leaves it empty
             ' rather than showing the old rows.
-            dataGridViewMails.DataSource = Nothing
+            dgNaleznosci.DataSource = Nothing
             ' The filter is passed only while the filter group is enabled. Otherwise Nothing means
             ' no filtering.
-            Dim OdebraneMaile As DataTable = Common.MailDb.LoadMails(cmbMailbox.SelectedIndex, If(grpFilter.Enabled, filterText, Nothing))
+            Dim OdebraneMaile As DataTable = Common.MailDb.LoadMails(cbNaleznosciFilter.SelectedIndex, If(TabPage5.Enabled, filterText, Nothing))
             If OdebraneMaile.Rows.Count > 0 Then
-                dataGridViewMails.DataSource = OdebraneMaile
+                dgNaleznosci.DataSource = OdebraneMaile
                 ' These indexes assume the column layout returned by LoadMails. Hidden column 1
                 ' holds the id that the edit handlers read.
-                dataGridViewMails.Columns(1).Visible = False
-                dataGridViewMails.Columns(4).FillWeight = 150
-                dataGridViewMails.Columns(5).FillWeight = 250
-                dataGridViewMails.Columns(6).FillWeight = 130
-                dataGridViewMails.Columns(7).FillWeight = 100
-                dataGridViewMails.Columns(9).Visible = CBool(Common.Settings.GetValue(Strings2.ShowStatusColumnKey))
-                dataGridViewMails.Columns(10).FillWeight = 95
-                dataGridViewMails.Columns(11).FillWeight = 95
-                lblMailsCounter.Text = Common.GetSelected(dataGridViewMails, 0, True) & Strings2.CounterSeparator & dataGridViewMails.RowCount
+                dgNaleznosci.Columns(1).Visible = False
+                dgNaleznosci.Columns(4).FillWeight = 150
+                dgNaleznosci.Columns(5).FillWeight = 250
+                dgNaleznosci.Columns(6).FillWeight = 130
+                dgNaleznosci.Columns(7).FillWeight = 100
+                dgNaleznosci.Columns(9).Visible = CBool(Common.Settings.GetValue(Strings2.ShowStatusColumnKey))
+                dgNaleznosci.Columns(10).FillWeight = 95
+                dgNaleznosci.Columns(11).FillWeight = 95
+                lblNaleznosciCount.Text = Common.GetSelected(dgNaleznosci, 0, True) & Strings2.CounterSeparator & dgNaleznosci.RowCount
                 ' Saved widths are restored after the default fill weights so that they take
                 ' precedence.
-                Common.RestoreColumnLayout(dataGridViewMails, Common.Settings.GetValue(Strings2.MailsColumnWidthsKey))
-                Dim column As DataGridViewColumn = dataGridViewMails.Columns(CInt(Common.Settings.GetValue(Strings2.MailsSortColumnKey)))
+                Common.RestoreColumnLayout(dgNaleznosci, Common.Settings.GetValue(Strings2.MailsColumnWidthsKey))
+                Dim column As DataGridViewColumn = dgNaleznosci.Columns(CInt(Common.Settings.GetValue(Strings2.MailsSortColumnKey)))
                 Dim order As SortOrder = CType(Common.Settings.GetValue(Strings2.MailsSortOrderKey), SortOrder)
                 ' The stored value is a SortOrder (Ascending 1, Descending 2), and subtracting 1
                 ' turns it into ListSortDirection (Ascending 0, Descending 1). For example, a
                 ' stored 2 becomes Descending.
-                dataGridViewMails.Sort(column, order - 1)
+                dgNaleznosci.Sort(column, order - 1)
 
                 Dim sumOdeslane As Decimal = 0
                 Dim sumOdeslaneSaved As Decimal = 0
@@ -88,10 +68,10 @@ Partial Public Class MainForm
                     sumZasobnikSaved += dr(12)
                 Next
 
-                WindowsToolStripLabel1.Text = sumOdeslane
-                StoredToolStripLabel1.Text = sumOdeslaneSaved
-                WindowsToolStripLabel.Text = sumZasobnik
-                StoredToolStripLabel.Text = sumZasobnikSaved
+                txtSumToPay.Text = sumOdeslane
+                txtSumTotal.Text = sumOdeslaneSaved
+                txtSumToPayCurrency.Text = sumZasobnik
+                txtSumTotalCurrency.Text = sumZasobnikSaved
 
                 UpdateTotals(Nothing, Nothing)
             Else
@@ -105,21 +85,21 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub btnExportOutbox_Click(ByVal sender As Object, ByVal e As EventArgs)  'EXPORT EXCEL button
+    Private Sub btnExportOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettlementsExport.Click  'EXPORT EXCEL button
         Dim sfD As New SaveFileDialog
         sfD.Filter = Strings2.ExcelFilter
         sfD.Title = Strings2.ExportDialogTitle
         ' The default name is the date, the export name, the profile name and the extension.
-        sfD.FileName = Format(DateTime.Now, Strings2.ExportDateFormat) + Strings2.OutboxExportName + Common.CurrentProfile.Name + Strings2.ExcelExtension
+        sfD.FileName = Format(DateTime.Now, Strings2.ExportDateFormat) + Strings2.OutboxExportName + Common.CurrentProfile.PluginName + Strings2.ExcelExtension
         If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
-            Common.ExportToExcel(dataGridViewMails, sfD.FileName, 0)
+            Common.ExportToExcel(dgNaleznosci, sfD.FileName, 0)
             sfD.Dispose()
             MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
         End If
     End Sub
 
-    Private Sub dataGridViewMails_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)  'COUNTER current
-        lblMailsCounter.Text = Common.GetSelected(dataGridViewMails, 0, True) & Strings2.CounterSeparator & dataGridViewMails.RowCount
+    Private Sub dataGridViewMails_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgNaleznosci.SelectionChanged  'COUNTER current
+        lblNaleznosciCount.Text = Common.GetSelected(dgNaleznosci, 0, True) & Strings2.CounterSeparator & dgNaleznosci.RowCount
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As EventArgs) 'SEND EMAILS Button
@@ -128,34 +108,50 @@ Partial Public Class MainForm
         If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
             MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
         End If
-        If MessageBox.Show(Strings2.SendOutboxQuestion + Common.CurrentProfile.Name, Strings2.SendOutboxTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        If MessageBox.Show(Strings2.SendOutboxQuestion + Common.CurrentProfile.PluginName, Strings2.SendOutboxTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         ' The window must exist before the worker starts, because the ProgressChanged handlers
         ' write straight to its bar.
-        progressWindow = New ProgressForm
+        progressWindow = New ConfigTool.ProgressForm
+        progressWindow.ActiveWorker = Strings2.WorkerName2
         progressWindow.Show()
         progressWindow.TopMost = True
-        sendWorker.RunWorkerAsync()
+        bgSendSelected.RunWorkerAsync()
     End Sub
 
-    Private Sub dataGridViewMails_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) 'editing results
+    Private Sub menuSendSelectedOnly_Click(sender As Object, e As EventArgs) Handles menuSendSelectedOnly.Click, menuSendSelected.Click
+        mailType = Nothing
+        btnSend_Click(sender, e)
+    End Sub
+
+    Private Sub menuSendSelectedEmail_Click(sender As Object, e As EventArgs) Handles menuSendSelectedEmail.Click, menuSendEmail.Click
+        mailType = Strings2.ModeOutbox
+        btnSend_Click(sender, e)
+    End Sub
+
+    Private Sub menuSendSelectedSMS_Click(sender As Object, e As EventArgs) Handles menuSendSelectedSMS.Click, menuSendSms.Click
+        mailType = Strings2.ModeQueue
+        btnSend_Click(sender, e)
+    End Sub
+
+    Private Sub dataGridViewMails_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgNaleznosci.CellEndEdit 'editing results
         If e.RowIndex = -1 Then Exit Sub 'click on column header
-        Dim typMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(4).Value.ToString
-        Dim nowaWartosc As String = dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
-        Dim idMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
+        Dim typMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(4).Value.ToString
+        Dim nowaWartosc As String = dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
+        Dim idMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
         ' Empty text after trimming is never written to the database.
         If nowaWartosc = Strings2.EmptyText Then Exit Sub
         If e.ColumnIndex = 6 Then
             ' Text with any separator is split on space, semicolon and comma, and every part must
             ' validate. One bad part blanks the cell and nothing is stored.
-            If TextUtil.ContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
+            If CheckContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
                 For Each a As String In nowaWartosc.Split(" "c, ";"c, ","c)
                     If Not Common.EmailValidator.IsValid(a.Trim) Then
-                        dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                        dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                         Exit Sub
                     End If
                 Next
             ElseIf Not Common.EmailValidator.IsValid(nowaWartosc) Then
-                dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                 Exit Sub
             End If
             ' Column 4's prefix decides whether the outbox or the queue record is updated.
@@ -164,7 +160,7 @@ Partial Public Class MainForm
         If e.ColumnIndex = 7 Then
             ' Validation runs on the normalized text, but the trimmed text as typed is what gets
             ' stored.
-            If Validation.IsValid(Validation.Normalize(nowaWartosc)) Then
+            If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(nowaWartosc)) Then
                 If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxSendDate(idMaila, nowaWartosc) Else Common.MailDb.SetQueueSendDate(idMaila, nowaWartosc)
             End If
         End If
@@ -182,26 +178,26 @@ Partial Public Class MainForm
     ''' Uses the same recipient handling as CellEndEdit. This handler does not store priority.
     ''' </summary>
     Private Sub dataGridViewMails_CellEditSm(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) 'editing SM results
-        Dim typMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(4).Value.ToString
-        Dim nowaWartosc As String = dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
-        Dim idMaila As String = dataGridViewMails.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
+        Dim typMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(4).Value.ToString
+        Dim nowaWartosc As String = dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
+        Dim idMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
         If nowaWartosc = Strings2.EmptyText Then Exit Sub
         If e.ColumnIndex = 6 Then
-            If TextUtil.ContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
+            If CheckContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
                 For Each a As String In nowaWartosc.Split(" "c, ";"c, ","c)
                     If Not Common.EmailValidator.IsValid(a.Trim) Then
-                        dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                        dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                         Exit Sub
                     End If
                 Next
             ElseIf Not Common.EmailValidator.IsValid(nowaWartosc) Then
-                dataGridViewMails.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                 Exit Sub
             End If
             If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxRecipient(idMaila, nowaWartosc) Else Common.MailDb.SetQueueRecipient(idMaila, nowaWartosc)
         End If
         If e.ColumnIndex = 7 Then
-            If Validation.IsValid(Validation.Normalize(nowaWartosc)) = False Then
+            If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(nowaWartosc)) = False Then
                 If typMaila.StartsWith(Strings2.OutboxPrefix) Then
                     Common.MailDb.SetOutboxSendDate(idMaila, nowaWartosc)
                 Else
@@ -211,101 +207,102 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub dgvHistory_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) 'counter search
-        lblHistoryCounter.Text = dgvHistory.SelectedRows.Count & Strings2.CounterSeparator & dgvHistory.Rows.Count
+    Private Sub dgvHistory_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgHistoria.SelectionChanged 'counter search
+        lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.Rows.Count
     End Sub
 
-    Private Sub dgvHistory_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs)  'SEARCH Button
-        lblHistoryCounter.Text = dgvHistory.SelectedRows.Count & Strings2.CounterSeparator & dgvHistory.Rows.Count
-        dgvHistory.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dgvHistory.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dgvHistory.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dgvHistory.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dgvHistory.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgvHistory.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        For i As Integer = 0 To dgvHistory.Rows.Count - 1
+    Private Sub dgvHistory_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgHistoria.DataBindingComplete  'SEARCH Button
+        lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.Rows.Count
+        dgHistoria.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgHistoria.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        For i As Integer = 0 To dgHistoria.Rows.Count - 1
             ' The status comparison ignores case. Any status other than the two success values
             ' gets the red style.
-            If dgvHistory.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusOk Or dgvHistory.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusSent Then
-                dgvHistory.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(223, 242, 191)
-                dgvHistory.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
+            If dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusOk Or dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusSent Then
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(223, 242, 191)
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
             Else
-                dgvHistory.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(255, 186, 186)
-                dgvHistory.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(216, 0, 12)
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(255, 186, 186)
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(216, 0, 12)
             End If
             ' Positive values show red, negative values show green, and zero keeps the default
             ' colour. A non-integer value makes Integer.Parse throw.
-            If Integer.Parse(dgvHistory.Rows(i).Cells(7).Value) > 0 Then
-                dgvHistory.Rows(i).Cells(7).Style.ForeColor = Color.Red
-            ElseIf Integer.Parse(dgvHistory.Rows(i).Cells(7).Value) < 0 Then
-                dgvHistory.Rows(i).Cells(7).Style.ForeColor = Color.Green
+            If Integer.Parse(dgHistoria.Rows(i).Cells(7).Value) > 0 Then
+                dgHistoria.Rows(i).Cells(7).Style.ForeColor = Color.Red
+            ElseIf Integer.Parse(dgHistoria.Rows(i).Cells(7).Value) < 0 Then
+                dgHistoria.Rows(i).Cells(7).Style.ForeColor = Color.Green
             End If
         Next
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) 'SEARCH Button 
-        Dim OdebraneMaile As DataTable = Common.SentLog.Search(datHistoryFrom.Value, datHistoryTo.Value, txtHistoryAddress.Text, txtHistorySubject.Text)
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryFilter.Click 'SEARCH Button 
+        Dim OdebraneMaile As DataTable = Common.SentLog.Search(datHistoryFrom.Value, datHistoryTo.Value, selHistoryFilter.Text, selHistoryType.Text)
         ' When there are no matches, the grid keeps the previous results and only the counter is
         ' refreshed.
         If OdebraneMaile.Rows.Count > 0 Then
-            dgvHistory.DataSource = OdebraneMaile
-            dgvHistory.Columns(1).FillWeight = 50
-            dgvHistory.Columns(3).Visible = False
-            dgvHistory.Columns(5).FillWeight = 250
+            dgHistoria.DataSource = OdebraneMaile
+            dgHistoria.Columns(1).FillWeight = 50
+            dgHistoria.Columns(3).Visible = False
+            dgHistoria.Columns(5).FillWeight = 250
             ' Every search result is sorted descending on column 0.
-            dgvHistory.Sort(dgvHistory.Columns(0), ListSortDirection.Descending)
+            dgHistoria.Sort(dgHistoria.Columns(0), ListSortDirection.Descending)
         End If
-        lblHistoryCounter.Text = dgvHistory.SelectedRows.Count & Strings2.CounterSeparator & dgvHistory.RowCount
+        lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.RowCount
     End Sub
 
     Private Sub btnSendAll_Click(sender As Object, e As EventArgs) 'SEND EMAILS Button  
         If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
             MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
         End If
-        If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.Name, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
-        progressWindow = New ProgressForm
+        If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.PluginName, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        progressWindow = New ConfigTool.ProgressForm
+        progressWindow.ActiveWorker = Strings2.WorkerName1
         progressWindow.Show()
         progressWindow.TopMost = True
-        sendAllWorker.RunWorkerAsync()
+        bgSendNow.RunWorkerAsync()
     End Sub
 
-    Private Sub btnExportHistory_Click(ByVal sender As Object, ByVal e As EventArgs)  'EXPORT EXCEL button 
+    Private Sub btnExportHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryExport.Click  'EXPORT EXCEL button 
         Dim sfD As New SaveFileDialog
         sfD.Filter = Strings2.ExcelFilter
         sfD.Title = Strings2.ExportDialogTitle
-        sfD.FileName = Common.CurrentProfile.Name + Strings2.HistoryExportName
+        sfD.FileName = Common.CurrentProfile.PluginName + Strings2.HistoryExportName
         If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
-            Common.ExportToExcel(dgvHistory, sfD.FileName, -1)
+            Common.ExportToExcel(dgHistoria, sfD.FileName, -1)
             sfD.Dispose()
             MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
         End If
     End Sub
 
-    Private Sub btnDeleteHistory_Click(ByVal sender As Object, ByVal e As EventArgs)  'DELETE ALL button
+    Private Sub btnDeleteHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFlushHistory.Click  'DELETE ALL button
         ' Only No aborts. Yes clears the whole sent log for good.
         If MessageBox.Show(Strings2.DeleteHistoryQuestion, Strings2.DeleteHistoryTitle, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
         Common.SentLog.Clear()
-        dgvHistory.DataSource = Nothing
-        lblHistoryCounter.Text = Strings2.EmptyCounterText
+        dgHistoria.DataSource = Nothing
+        lblHistoryCount.Text = Strings2.EmptyCounterText
     End Sub
 
 
-    Private Sub mnuAccountSettings_Click(ByVal sender As Object, ByVal e As EventArgs) 'EMAIL Account Settings
-        My.Forms.EmailAccountForm.ShowDialog()
+    Private Sub mnuAccountSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EmailSettingsMenuItem.Click 'EMAIL Account Settings
+        My.Forms.MailSettingsForm.ShowDialog()
     End Sub
 
-    Private Sub mnuUpdateSettings_Click(ByVal sender As Object, ByVal e As EventArgs) ' Update settings
+    Private Sub mnuUpdateSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AktualizacjaMenuItem.Click ' Update settings
         My.Forms.UpdateSettingsForm.ShowDialog()
     End Sub
 
 
-    Private Sub sendAllWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub sendAllWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgSendNow.DoWork
         senderProcess = New Process()
         Dim exeGViewsInfo As ProcessStartInfo = New ProcessStartInfo()
         ' LocalPath turns the file URI into a plain path. The sender name is appended with no
         ' separator added.
         exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
-        exeGViewsInfo.Arguments = Strings2.SendAllArguments & Common.CurrentProfile.Name & Strings2.Quote
+        exeGViewsInfo.Arguments = Strings2.SendAllArguments & Common.CurrentProfile.PluginName & Strings2.Quote
         ' UseShellExecute must be False for standard output to be redirected. CreateNoWindow keeps
         ' the sender's console hidden.
         exeGViewsInfo.UseShellExecute = False
@@ -324,7 +321,7 @@ Partial Public Class MainForm
             Dim val1 = Integer.Parse(reader.ReadLine())
             Dim line = reader.ReadLine
             While line IsNot Nothing
-                If sendAllWorker.CancellationPending Then
+                If bgSendNow.CancellationPending Then
                     ' Ignore Ctrl+C in this process first. Group 0 means every process on the
                     ' attached console, so without this the event would also end this application.
                     SetConsoleCtrlHandler(Nothing, True)
@@ -348,7 +345,7 @@ Partial Public Class MainForm
                 End If
                 ' Cancellation is only checked when a new line arrives. If the sender prints
                 ' nothing, the request waits until it does.
-                sendAllWorker.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                bgSendNow.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
                 line = reader.ReadLine
             End While
         End Using
@@ -360,6 +357,7 @@ Partial Public Class MainForm
     ''' Runs on every form close and stops the sender that senderProcess currently refers to.
     ''' </summary>
     Public Sub StopSenderProcess() Handles Me.Closing
+        If senderProcess Is Nothing Then Return
         Dim id = senderProcess.Id
         ' AttachConsole fails while this process already has a console, so any earlier one is
         ' released first.
@@ -377,17 +375,17 @@ Partial Public Class MainForm
         senderProcess.Close()
     End Sub
 
-    Private Sub sendAllWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs)
+    Private Sub sendAllWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles bgSendNow.ProgressChanged
         progressWindow.ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
 
-    Private Sub sendAllWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+    Private Sub sendAllWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bgSendNow.RunWorkerCompleted
         ' The bar stays at its last value for half a second before the window is disposed.
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
 
-        txtLog.Text = Common.ReadLog(Common.CurrentProfile.LogPath, 1000)
+        txtLogFile.Text = Common.ReadLog(Common.Settings.LogFile, 1000)
 
         ' The history is refreshed first and then the outbox, so both grids show what the sender
         ' changed.
@@ -397,11 +395,11 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub sendWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub sendWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgSendSelected.DoWork
         Dim arr As New List(Of String)
         ' Column 0 of the selected rows is joined and written to a temporary file. Only that
         ' file's path goes on the command line, not the list itself.
-        For Each item As Object In Common.GetSelected(dataGridViewMails, 0)
+        For Each item As Object In Common.GetSelected(dgNaleznosci, 0)
             Dim a As String
 
             a = item
@@ -419,7 +417,7 @@ Partial Public Class MainForm
         ' progress window is disposed and both grids are reloaded.
         If arr.Count = 0 Then
             MsgBox(Strings2.NoSelectionMessage, MsgBoxStyle.Exclamation)
-            sendWorker.CancelAsync()
+            bgSendSelected.CancelAsync()
             Exit Sub
         End If
 
@@ -437,7 +435,7 @@ Partial Public Class MainForm
         Dim exeGViewsInfo As ProcessStartInfo = New ProcessStartInfo()
         exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
         ' The sender gets the mode, the profile name and the path of the selection file.
-        exeGViewsInfo.Arguments = typMailaText & Strings2.ProfileArgument & Common.CurrentProfile.Name & Strings2.FileArgument & tempFile & Strings2.Quote
+        exeGViewsInfo.Arguments = typMailaText & Strings2.ProfileArgument & Common.CurrentProfile.PluginName & Strings2.FileArgument & tempFile & Strings2.Quote
         exeGViewsInfo.UseShellExecute = False
         exeGViewsInfo.RedirectStandardOutput = True
         exeGViewsInfo.CreateNoWindow = True
@@ -448,7 +446,7 @@ Partial Public Class MainForm
             Dim val1 = Integer.Parse(reader.ReadLine())
             Dim line = reader.ReadLine
             While line IsNot Nothing
-                If sendWorker.CancellationPending Then
+                If bgSendSelected.CancellationPending Then
                     SetConsoleCtrlHandler(Nothing, True)
 
                     AttachConsole(senderProcess.Id)
@@ -463,7 +461,7 @@ Partial Public Class MainForm
                     SetConsoleCtrlHandler(Nothing, False)
                     Exit Sub
                 End If
-                sendWorker.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                bgSendSelected.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
                 line = reader.ReadLine
             End While
         End Using
@@ -471,14 +469,14 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub sendWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs)
+    Private Sub sendWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles bgSendSelected.ProgressChanged
         progressWindow.ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
-    Private Sub sendWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+    Private Sub sendWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bgSendSelected.RunWorkerCompleted
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
-        txtLog.Text = Common.ReadLog(Common.CurrentProfile.LogPath, 1000)
+        txtLogFile.Text = Common.ReadLog(Common.Settings.LogFile, 1000)
         btnSearch_Click(sender, e)
         btnLoadOutbox_Click(sender, e)
     End Sub
@@ -491,44 +489,43 @@ Partial Public Class MainForm
         My.Forms.NewMailForm.ShowDialog()
     End Sub
 
-    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As EventArgs) ' ABOUT
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AboutToolStripMenuItem.Click ' ABOUT
         Process.Start(Strings2.AboutUrl)
     End Sub
 
 
-    Private Sub dataGridViewMails_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs)
-        dataGridViewMails.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dataGridViewMails.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dataGridViewMails.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dataGridViewMails.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+    Private Sub dataGridViewMails_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgNaleznosci.DataBindingComplete
+        dgNaleznosci.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgNaleznosci.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgNaleznosci.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgNaleznosci.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
-        For i As Integer = 0 To dataGridViewMails.Rows.Count - 1
+        For i As Integer = 0 To dgNaleznosci.Rows.Count - 1
             ' Same sign colouring as the history grid, applied to column 8 of the mails grid.
-            If Integer.Parse(dataGridViewMails.Rows(i).Cells(8).Value) > 0 Then
-                dataGridViewMails.Rows(i).Cells(8).Style.ForeColor = Color.Red
-            ElseIf Integer.Parse(dataGridViewMails.Rows(i).Cells(8).Value) < 0 Then
-                dataGridViewMails.Rows(i).Cells(8).Style.ForeColor = Color.Green
+            If Integer.Parse(dgNaleznosci.Rows(i).Cells(8).Value) > 0 Then
+                dgNaleznosci.Rows(i).Cells(8).Style.ForeColor = Color.Red
+            ElseIf Integer.Parse(dgNaleznosci.Rows(i).Cells(8).Value) < 0 Then
+                dgNaleznosci.Rows(i).Cells(8).Style.ForeColor = Color.Green
             End If
         Next
     End Sub
 
 
-    Private Sub btnCheck_Click(ByVal sender As Object, ByVal e As EventArgs)
-        progressWindow = New ProgressForm
+    Private Sub btnCheck_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuRefresh.Click
+        progressWindow = New ConfigTool.ProgressForm
         progressWindow.Show()
         progressWindow.TopMost = True
 
-        checkWorker.RunWorkerAsync()
+        bgGetSMSStatus.RunWorkerAsync()
     End Sub
 
-    Private Sub checkWorker_DoWork(sender As Object, e As DoWorkEventArgs)
-        If checkWorker.IsBusy Then Return
+    Private Sub checkWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles bgGetSMSStatus.DoWork
         Try
 
             Dim itemOkna = New Process()
             Dim exeGViewsInfo As New ProcessStartInfo()
             exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
-            exeGViewsInfo.Arguments = Strings2.CheckArguments & Common.CurrentProfile.Name & Strings2.Quote
+            exeGViewsInfo.Arguments = Strings2.CheckArguments & Common.CurrentProfile.PluginName & Strings2.Quote
             exeGViewsInfo.UseShellExecute = False
             exeGViewsInfo.RedirectStandardOutput = True
             exeGViewsInfo.CreateNoWindow = True
@@ -539,44 +536,44 @@ Partial Public Class MainForm
                 Dim val1 = Integer.Parse(reader.ReadLine())
                 Dim line = reader.ReadLine
                 While line IsNot Nothing
-                    sendAllWorker.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                    bgGetSMSStatus.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
                     line = reader.ReadLine
                 End While
             End Using
 
         Catch
             MsgBox(Strings2.ErrorTryAgainMessage, MsgBoxStyle.Critical)
-            checkWorker.CancelAsync()
+            bgGetSMSStatus.CancelAsync()
         End Try
     End Sub
 
-    Private Sub checkWorker_ProgressChanged(sender As Object, e As ProgressChangedEventArgs)
+    Private Sub checkWorker_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles bgGetSMSStatus.ProgressChanged
         progressWindow.ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
-    Private Sub checkWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub checkWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgGetSMSStatus.RunWorkerCompleted
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
         btnSearch_Click(sender, e)
     End Sub
 
-    Private Sub btnRefreshHistory_Click(sender As Object, e As EventArgs)
+    Private Sub btnRefreshHistory_Click(sender As Object, e As EventArgs) Handles btnHistoryRefresh.Click
         btnSearch_Click(sender, e)
     End Sub
 
-    Private Sub txtLog_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtLog_TextChanged(sender As Object, e As EventArgs) Handles txtLogFile.TextChanged
         ' Moving the caret to the end and scrolling keeps the newest log text in view.
-        txtLog.SelectionStart = txtLog.Text.Length
-        txtLog.ScrollToCaret()
-        txtLog.Refresh()
+        txtLogFile.SelectionStart = txtLogFile.Text.Length
+        txtLogFile.ScrollToCaret()
+        txtLogFile.Refresh()
 
     End Sub
 
-    Private Sub tsbSendAll_Click(sender As Object, e As EventArgs)
+    Private Sub tsbSendAll_Click(sender As Object, e As EventArgs) Handles btnSend.Click, menuSendAll.Click
 
         ' Checked before anything else. RunWorkerAsync throws on a busy worker, and a second run
         ' would replace senderProcess and progressWindow.
-        If sendAllWorker.IsBusy Or sendWorker.IsBusy Then
+        If bgSendNow.IsBusy Or bgSendSelected.IsBusy Then
             Common.ShowStatus(Strings2.WorkerBusyMessage)
             Exit Sub
         End If
@@ -585,13 +582,14 @@ Partial Public Class MainForm
             MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
         End If
 
-        If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.Name, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.PluginName, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
-        progressWindow = New ProgressForm
+        progressWindow = New ConfigTool.ProgressForm
+        progressWindow.ActiveWorker = Strings2.WorkerName1
         progressWindow.Message = Strings2.ProgressTitle
         progressWindow.Show()
         progressWindow.TopMost = True
-        sendAllWorker.RunWorkerAsync()
+        bgSendNow.RunWorkerAsync()
 
 
     End Sub

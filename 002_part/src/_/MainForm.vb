@@ -6,7 +6,7 @@ Namespace 넆
     Partial Public Class MainForm
         Inherits System.Windows.Forms.Form
 
-        Public Profile As ProfileData
+        Public Profile As App.Settings.PluginSettings
 
         Public ProfileName As String = Strings2.InitialProfileName()
         Public Parameters As New Dictionary(Of String, String)
@@ -29,16 +29,6 @@ Namespace 넆
         Public ColumnSelection As PresentationControls.ListSelectionWrapper(Of WindowsApplication1.IColumn)
 
 
-        ''' <summary>
-        ''' These kernel32 calls are the pieces for delivering a console control event to another
-        ''' process. GenerateConsoleCtrlEvent reaches only processes that share the caller's
-        ''' console, so the caller has to free its own console and attach to the target's first.
-        ''' SetConsoleCtrlHandler can make the caller ignore the event it raises itself.
-        ''' </summary>
-        Private Declare Function GenerateConsoleCtrlEvent Lib "kernel32.dll" (ctrlEvent As ConsoleCtrlEvent, processGroupId As Integer) As Boolean
-        Private Declare Function FreeConsole Lib "kernel32.dll" () As Boolean
-        Private Declare Function AttachConsole Lib "kernel32.dll" (processId As Integer) As Boolean
-        Private Declare Function SetConsoleCtrlHandler Lib "kernel32.dll" (handler As ConsoleCtrlHandler, enable As Boolean) As Boolean
         Friend WithEvents MenuStrip1 As Windows.Forms.MenuStrip
         Friend WithEvents ProfileToolStripMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents NowyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
@@ -133,7 +123,7 @@ Namespace 넆
             InitializeComponent()
         End Sub
 
-        Private Sub ShowLog(sender As Object, e As EventArgs)
+        Private Sub ShowLog(sender As Object, e As EventArgs) Handles btnGetLog.Click
             txtLogFile.Text = CStr(Common.ReadLog(Common.Settings.LogFile, 1000))
             ' Moving the caret to the end and scrolling to it keeps the last lines of the log in
             ' view after each load.
@@ -142,7 +132,7 @@ Namespace 넆
             txtLogFile.Refresh()
         End Sub
 
-        Private Sub ClearLog(sender As Object, e As EventArgs)
+        Private Sub ClearLog(sender As Object, e As EventArgs) Handles btn_FlushLog.Click
             ' Only Yes and No are offered, so any result other than No is taken as consent to
             ' clear.
             If MessageBox.Show(Strings2.ClearLogQuestion(), Strings2.ClearLogTitle(), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.No Then
@@ -153,7 +143,7 @@ Namespace 넆
             End If
         End Sub
 
-        Private Sub NewProfile(sender As Object, e As EventArgs)
+        Private Sub NewProfile(sender As Object, e As EventArgs) Handles NowyToolStripMenuItem.Click
             ' The limit is checked before the prompt, so the user is never asked for a name that
             ' could not be used.
             If Not Common.IsProfileCreationAllowed() Then
@@ -200,6 +190,81 @@ Namespace 넆
                 End If
                 MsgBox(Strings2.InvalidProfileNameMessage(), MsgBoxStyle.Exclamation)
             End If
+        End Sub
+        ''' <summary>
+        ''' Opens the current profile (creating the default one on the first start) and lists the
+        ''' profiles in the Profile menu.
+        ''' </summary>
+        Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+            If Common.Settings.GetProfiles(False).Count = 0 Then Common.Settings.CreateProfile(ProfileName)
+            For Each profileEntry As String In Common.Settings.GetProfiles(False)
+                Dim item As New ToolStripMenuItem(profileEntry) With {.Checked = (profileEntry = ProfileName)}
+                ProfileToolStripMenuItem.DropDownItems.Add(item)
+                AddHandler item.Click, AddressOf ProfileItem_Click
+            Next
+            Common.Settings.SetProfile(ProfileName)
+            LoadProfile(True, True)
+        End Sub
+
+        Private Sub ProfileItem_Click(sender As Object, e As EventArgs)
+            For Each item As ToolStripItem In ProfileToolStripMenuItem.DropDownItems
+                If TypeOf item Is ToolStripMenuItem Then CType(item, ToolStripMenuItem).Checked = (item Is sender)
+            Next
+            Common.Settings.SetProfile(CType(sender, ToolStripMenuItem).Text)
+            LoadProfile(True, True)
+            ProfileChanged = True
+        End Sub
+
+        ''' <summary>
+        ''' Takes over the current profile: its name, the reminder modes and the address sources of
+        ''' the reminder settings; loadGrids reloads receivables and history, loadLog the log.
+        ''' </summary>
+        Public Sub LoadProfile(loadGrids As Boolean, loadLog As Boolean)
+            Profile = Common.CurrentProfile
+            ProfileName = Profile.PluginName
+            lblProfile.Text = ProfileName
+            Parameters.Clear()
+            For Each mode As String In {StringTable.ModeAll, StringTable.Email, StringTable.Sms, StringTable.ModeList, StringTable.ModeGroupedAll, StringTable.ModeGroupedEmail, StringTable.ModeGroupedSms}
+                Parameters.Add(mode, Strings2.ModeLabel(mode))
+            Next
+            Replacements.Clear()
+            For Each source As String In {StringTable.KeyReportRecipient, StringTable.KeyMailFrom}
+                If Program.Settings.ContainsKey(source) AndAlso Common.EmailValidator.IsValid(Program.Settings(source)) Then Replacements(Program.Settings(source)) = Program.Settings(source)
+            Next
+            If loadGrids Then
+                btnLoadOutbox_Click(Me, EventArgs.Empty)
+                btnSearch_Click(Me, EventArgs.Empty)
+            End If
+            If loadLog Then ShowLog(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>
+        ''' Counts the checked receivables after a check box changes.
+        ''' </summary>
+        Private Sub UpdateTotals(sender As Object, e As EventArgs) Handles dgNaleznosci.CellValueChanged
+            lblNaleznosciCount.Text = Common.GetSelected(dgNaleznosci, 0, True) & Strings2.CounterSeparator & dgNaleznosci.RowCount
+        End Sub
+
+        Private Sub dgNaleznosci_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) Handles dgNaleznosci.CurrentCellDirtyStateChanged
+            If dgNaleznosci.CurrentCell IsNot Nothing AndAlso dgNaleznosci.CurrentCell.ColumnIndex = 0 Then dgNaleznosci.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        End Sub
+
+        ''' <summary>
+        ''' Shows what was sent for the receivable under the cursor.
+        ''' </summary>
+        Private Sub menuHistory_Click(sender As Object, e As EventArgs) Handles menuHistory.Click
+            If dgNaleznosci.CurrentRow Is Nothing Then Return
+            Dim history As New FormHistoria
+            history.dgHistoria.DataSource = Common.SentLog.ForInvoice(CInt(dgNaleznosci.CurrentRow.Cells(1).Value))
+            history.ShowDialog()
+        End Sub
+
+        Private Sub GeneralSettings_Click(sender As Object, e As EventArgs) Handles GeneralSettingsMenuItem.Click, menuListSettings.Click
+            My.Forms.ContactSourceSettingsForm.ShowDialog()
+        End Sub
+
+        Private Sub SMSSettingsMenuItem_Click(sender As Object, e As EventArgs) Handles SMSSettingsMenuItem.Click
+            My.Forms.Form_sms.ShowDialog()
         End Sub
     End Class
 End Namespace

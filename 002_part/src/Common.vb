@@ -1,0 +1,297 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
+Imports System.Xml
+
+''' <summary>
+''' The front end's settings store: the plain keys of the current profile, in the profile's INI file.
+''' Changed values are kept until Save writes them. Profiles are PluginSettings' folders.
+''' </summary>
+Public Class SettingsStore
+    Private Const Section As String = "Settings"
+    Private ReadOnly changes As New Dictionary(Of String, String)
+
+    Public ReadOnly Property IniPath As String
+        Get
+            Return Program.Config.PluginPath & Strings2.IniFileName
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The sender's log in the profile folder.
+    ''' </summary>
+    Public ReadOnly Property LogFile As String
+        Get
+            Return Program.Config.PluginPath & StringTable.LogFileName
+        End Get
+    End Property
+
+    Public Function GetValue(key As String) As String
+        If changes.ContainsKey(key) Then Return changes(key)
+        Return IniFile.ReadValue(Section, key)
+    End Function
+
+    Public Sub SetValue(key As String, value As String)
+        changes(key) = value
+    End Sub
+
+    Default Public Property Item(key As String) As String
+        Get
+            Return GetValue(key)
+        End Get
+        Set(value As String)
+            SetValue(key, value)
+        End Set
+    End Property
+
+    Public Function ContainsKey(key As String) As Boolean
+        Return GetValue(key).Length > 0
+    End Function
+
+    ''' <summary>
+    ''' Writes the changed values; reloadSender also reloads the sender's settings of the profile.
+    ''' </summary>
+    Public Sub Save(reloadSender As Boolean)
+        For Each change As KeyValuePair(Of String, String) In changes
+            IniFile.WriteValue(Section, change.Key, change.Value)
+        Next
+        changes.Clear()
+        If reloadSender Then Program.Config.LoadSettings()
+    End Sub
+
+    Private ReadOnly Property ProfilePrefix As String
+        Get
+            Return Program.Config.pluginRoot & StringTable.뎨됐()
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Makes the profile folder with the default profile's files shipped beside the sender.
+    ''' </summary>
+    Public Sub CreateProfile(name As String)
+        Dim folder As String = ProfilePrefix & name
+        Directory.CreateDirectory(folder)
+        For Each source As String In Directory.GetFiles(Path.Combine(New Uri(Common.ExecutableUri).LocalPath, StringTable.DefaultProfileFolder))
+            If Path.GetFileName(source) = StringTable.DefaultSettingsFile Then
+                File.Copy(source, folder & StringTable.뎨돳(), True)
+            Else
+                File.Copy(source, Path.Combine(folder, Path.GetFileName(source)), True)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The profile names, or with fullPaths their folders.
+    ''' </summary>
+    Public Function GetProfiles(fullPaths As Boolean) As List(Of String)
+        Dim folders As String() = Directory.GetDirectories(Path.GetDirectoryName(ProfilePrefix), Path.GetFileName(ProfilePrefix) & "*")
+        Return folders.Select(Function(folder) If(fullPaths, folder, folder.Substring(ProfilePrefix.Length))).OrderBy(Function(name) name).ToList()
+    End Function
+
+    Public Sub SetProfile(name As String)
+        changes.Clear()
+        If Program.Config.SelectPlugin(name) Then Program.Config.LoadSettings()
+    End Sub
+End Class
+
+Public Module Common
+    Public Settings As New SettingsStore
+
+    Public ReadOnly Property CurrentProfile As App.Settings.PluginSettings
+        Get
+            Return Program.Config
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The folder of the running program as a file URI ending with a separator.
+    ''' </summary>
+    Public ReadOnly Property ExecutableUri As String
+        Get
+            Return New Uri(AppDomain.CurrentDomain.BaseDirectory).AbsoluteUri
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The last lines of a log file; a missing file reads as empty.
+    ''' </summary>
+    Public Function ReadLog(path As String, lines As Integer) As String
+        If Not File.Exists(path) Then Return Strings2.EmptyText
+        Dim all As String() = File.ReadAllLines(path)
+        Return String.Join(Environment.NewLine, all.Skip(Math.Max(0, all.Length - lines)))
+    End Function
+
+    Public Sub ClearLog(path As String)
+        File.WriteAllText(path, Strings2.EmptyText)
+    End Sub
+
+    ''' <summary>
+    ''' A licensed copy makes any number of profiles, an unlicensed one up to UnlicensedProfiles.
+    ''' </summary>
+    Public Function IsProfileCreationAllowed() As Boolean
+        Return Program.License.IsValid() OrElse Settings.GetProfiles(False).Count < Strings2.UnlicensedProfiles
+    End Function
+
+    Public Sub ShowStatus(text As String)
+        MsgBox(text, MsgBoxStyle.Information)
+    End Sub
+
+    ''' <summary>
+    ''' The ids (hidden column 1) of the rows checked in column, or with count their number.
+    ''' </summary>
+    Public Function GetSelected(grid As DataGridView, column As Integer, Optional count As Boolean = False) As Object
+        Dim ids As New List(Of String)
+        For Each row As DataGridViewRow In grid.Rows
+            If CBool(If(row.Cells(column).EditedFormattedValue, False)) Then ids.Add(row.Cells(1).Value.ToString())
+        Next
+        If count Then Return ids.Count
+        Return ids
+    End Function
+
+    ''' <summary>
+    ''' Sets the column widths stored as "w1;w2;...".
+    ''' </summary>
+    Public Sub RestoreColumnLayout(grid As DataGridView, layout As String)
+        Dim widths As String() = layout.Split(";"c)
+        For index As Integer = 0 To Math.Min(widths.Length, grid.Columns.Count) - 1
+            Dim width As Integer
+            If Integer.TryParse(widths(index), width) AndAlso width > 0 Then grid.Columns(index).Width = width
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Writes the grid's visible columns after index skipUpTo as a CSV file that Excel opens.
+    ''' </summary>
+    Public Sub ExportToExcel(grid As DataGridView, fileName As String, skipUpTo As Integer)
+        Dim columns = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(column) column.Index > skipUpTo AndAlso column.Visible).OrderBy(Function(column) column.DisplayIndex).ToList()
+        Dim quote As Func(Of Object, String) = Function(value) """" & If(value, "").ToString().Replace("""", """""") & """"
+        Dim lines As New List(Of String) From {String.Join(",", columns.Select(Function(column) quote(column.HeaderText)))}
+        For Each row As DataGridViewRow In grid.Rows
+            If Not row.IsNewRow Then lines.Add(String.Join(",", columns.Select(Function(column) quote(row.Cells(column.Index).FormattedValue))))
+        Next
+        File.WriteAllLines(fileName, lines, New Text.UTF8Encoding(True))
+    End Sub
+
+    ''' <summary>
+    ''' Writes one of the sender's settings into the profile's settings file and reloads them.
+    ''' </summary>
+    Public Sub SaveSenderSetting(table As String, column As String, value As String)
+        Dim document As New XmlDocument
+        document.Load(Program.Config.SettingsFile)
+        document.DocumentElement(table)(column).InnerText = value
+        document.Save(Program.Config.SettingsFile)
+        Program.Config.LoadSettings()
+    End Sub
+
+    Public Class EmailValidator
+        Public Shared Function IsValid(address As String) As Boolean
+            Return Regex.IsMatch(address, "^[^@\s;,<>]+@[^@\s;,<>]+\.[^@\s;,<>]+$")
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' The receivables of the grid, under the grid's DataPropertyNames, and their edits.
+    ''' </summary>
+    Public Class MailDb
+        Private Const SelectReceivables As String = "SELECT InvoiceId AS [ID], IssueDate AS [Nazwa], DueDate AS [Vat_Suma], InvoiceNumber AS [STATUS_wiadomość], Customer AS [Id_Env], " &
+            "Email AS [Opis_Licencji], Phone AS [Data_Ostatniego_Odswiezenia_Statusu], 0 AS [STATUS], ReminderDays AS [Data_Wygasnia], Balance AS [Info_Typ], Amount AS [Suma_Calkowita], " &
+            "CurrencyBalance AS [Plan_Subskrypcji], CurrencyAmount AS [Version], 0.0 AS [Numer_Subskrypcji], Currency AS [Pozostala_liczba_miesiecy], " &
+            "RemindedEmail AS [Pozostala_liczba_miesiecy_pozostala], RemindedSms AS [poz_liczba_miesiecy_svgv] FROM Receivables WHERE Balance > 0"
+
+        ''' <summary>
+        ''' filterIndex: 0 all, 1 not yet due, 2 overdue, 3 not reminded. filter (or Nothing) has
+        ''' DateFrom and DateTo (issue dates), OverdueFrom, OverdueTo (days) and Text.
+        ''' </summary>
+        Public Shared Function LoadMails(filterIndex As Integer, filter As Object) As DataTable
+            Dim sql As String = SelectReceivables & {"", " AND DueDate >= @p0", " AND DueDate < @p0", " AND RemindedEmail IS NULL AND RemindedSms IS NULL"}(Math.Max(0, filterIndex))
+            Dim values As New List(Of Object) From {Today}
+            If filter IsNot Nothing Then
+                sql &= " AND IssueDate >= @p1 AND IssueDate < @p2 AND DueDate >= @p3 AND DueDate <= @p4 AND (InvoiceNumber LIKE @p5 OR Customer LIKE @p5 OR Email LIKE @p5)"
+                values.AddRange({Date.ParseExact(filter.DateFrom, Strings2.DateFilterFormat, Nothing), Date.ParseExact(filter.DateTo, Strings2.DateFilterFormat, Nothing).AddDays(1),
+                                 Today.AddDays(-CInt(filter.OverdueTo)), Today.AddDays(-CInt(filter.OverdueFrom)), "%" & filter.Text & "%"})
+            End If
+            Dim table As DataTable = Database.Query(sql & " ORDER BY DueDate", values.ToArray())
+            Dim interest As New OdpisWartosci
+            For Each row As DataRow In table.Rows
+                row(7) = (Today - CDate(row(2)).Date).Days
+                row(13) = interest.WyliczOdpis(CDate(row(2)), CDec(row(9)))
+            Next
+            Return table
+        End Function
+
+        Public Shared Sub SetOutboxRecipient(id As String, value As String)
+            Database.Execute("UPDATE Receivables SET Email = @p0 WHERE InvoiceId = @p1", value, CInt(id))
+        End Sub
+
+        ''' <summary>
+        ''' The queue setters change the contact of every receivable of the customer.
+        ''' </summary>
+        Public Shared Sub SetQueueRecipient(id As String, value As String)
+            Database.Execute("UPDATE Receivables SET Email = @p0 WHERE CustomerId = (SELECT CustomerId FROM Receivables WHERE InvoiceId = @p1)", value, CInt(id))
+        End Sub
+
+        Public Shared Sub SetOutboxSendDate(id As String, value As String)
+            Database.Execute("UPDATE Receivables SET Phone = @p0 WHERE InvoiceId = @p1", value, CInt(id))
+        End Sub
+
+        Public Shared Sub SetQueueSendDate(id As String, value As String)
+            Database.Execute("UPDATE Receivables SET Phone = @p0 WHERE CustomerId = (SELECT CustomerId FROM Receivables WHERE InvoiceId = @p1)", value, CInt(id))
+        End Sub
+
+        ''' <summary>
+        ''' Sets the days a receivable may be overdue before it is reminded.
+        ''' </summary>
+        Public Shared Sub SetPriority(id As String, value As String)
+            Database.Execute("UPDATE Receivables SET ReminderDays = @p0 WHERE InvoiceId = @p1", CInt(value), CInt(id))
+        End Sub
+
+        ''' <summary>
+        ''' The company's active bank accounts (with includeDecommissioned also the closed ones),
+        ''' and its cash accounts when a cash account is chosen.
+        ''' </summary>
+        Public Shared Function GetActiveBankAccounts(company As String, mode As String, bankAccount As String, cashAccount As String, includeDecommissioned As Boolean) As List(Of String)
+            Return Database.Query("SELECT Account FROM BankAccounts WHERE Company = @p0 AND (Active = 1 OR @p1 = 1) AND (Kind = 'bank' OR @p2 <> '') ORDER BY Account",
+                                  company, If(includeDecommissioned, 1, 0), cashAccount).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString()).ToList()
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' The sent history, under the history grids' DataPropertyNames.
+    ''' </summary>
+    Public Class SentLog
+        Public Shared Function Search(dateFrom As Date, dateTo As Date, text As String, kind As String) As DataTable
+            Return Database.Query("SELECT SentAt AS [Liczba_Dni_Pozostala_Env3], Kind AS [Numer_Licencji], Status AS [Data_Pozyskania], Id AS [Data_Wygasnia], InvoiceNumber AS [AppVer], " &
+                                  "Customer AS [Id_Env], DueDate AS [Vat_Suma], Delay AS [Cena_Bez_Vat], Amount AS [Suma_Calkowita], OriginalAmount AS [Waluta] FROM SentLog " &
+                                  "WHERE SentAt >= @p0 AND SentAt < @p1 AND (InvoiceNumber LIKE @p2 OR Customer LIKE @p2 OR Recipient LIKE @p2) AND Kind LIKE @p3",
+                                  dateFrom.Date, dateTo.Date.AddDays(1), "%" & text & "%", "%" & kind & "%")
+        End Function
+
+        Public Shared Function ForInvoice(invoiceId As Integer) As DataTable
+            Return Database.Query("SELECT SentAt AS DataWys, Kind AS Typ, Status, Delay AS Opoznienie, Amount AS Wartosc, OriginalAmount AS WartoscPierwotna, Workstation AS Stanowisko " &
+                                  "FROM SentLog WHERE InvoiceId = @p0 ORDER BY SentAt DESC", invoiceId)
+        End Function
+
+        Public Shared Sub Clear()
+            Database.Execute("DELETE FROM SentLog")
+        End Sub
+    End Class
+End Module
+
+Public Module Globals
+    Public Sub KomunikatInfo(text As String)
+        Common.ShowStatus(text)
+    End Sub
+End Module
+
+Namespace 넆
+    ''' <summary>
+    ''' An SMTP client that asks the server for delivery status notifications of success, failure
+    ''' and delay for every recipient.
+    ''' </summary>
+    Public Class Is_SmtpClient
+        Inherits MailKit.Net.Smtp.SmtpClient
+
+        Protected Overrides Function GetDeliveryStatusNotifications(message As MimeKit.MimeMessage, mailbox As MimeKit.MailboxAddress) As MailKit.DeliveryStatusNotification?
+            Return MailKit.DeliveryStatusNotification.Success Or MailKit.DeliveryStatusNotification.Failure Or MailKit.DeliveryStatusNotification.Delay
+        End Function
+    End Class
+End Namespace
