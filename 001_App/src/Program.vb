@@ -44,6 +44,7 @@ Public Module Program
         Try
             AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf OnUnhandledException
             AddHandler Console.CancelKeyPress, AddressOf OnCancelKeyPress
+            ConsoleInterrupt.Forward()
             ' With this set, Ctrl+C is read as console input instead of raising CancelKeyPress.
             ' Ctrl+Break still raises the event.
             Console.TreatControlCAsInput = True
@@ -73,14 +74,16 @@ Public Module Program
                 Exit Sub
             ElseIf args(0) = StringTable.CmdStatus AndAlso Config.SelectPlugin(args(1).ToString()) Then
                 Config.LoadSettings()
-                Console.WriteLine(StringTable.Separator)
+                ' The output is the progress the front end reads: the number of steps, then each
+                ' step done.
+                Console.WriteLine(2)
                 Log(StringTable.LogStatusCheck + Config.PluginName)
                 Dim pendingIds As List(Of String) = Database.GetPendingSmsIds()
-                Console.WriteLine(StringTable.CheckingStatuses)
+                Log(StringTable.CheckingStatuses)
                 Dim statuses As Dictionary(Of String, String) = SmsGateway.GetStatuses(pendingIds)
-                Console.WriteLine(StringTable.SavingStatuses)
+                Console.WriteLine(1) : Log(StringTable.SavingStatuses)
                 Database.SaveSmsStatuses(statuses)
-                Console.WriteLine(StringTable.Separator)
+                Console.WriteLine(2)
                 Log(StringTable.LogEnd)
             End If
 

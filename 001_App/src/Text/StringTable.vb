@@ -16,7 +16,6 @@ Namespace Text
         Public Const CmdRun As String = "run"
         Public Const CmdEmail As String = "email"
         Public Const CmdSms As String = "sms"
-        Public Const Separator As String = "----------------------------------------"
         Public Const CheckingStatuses As String = "Checking SMS statuses..."
         Public Const SavingStatuses As String = "Saving SMS statuses..."
 

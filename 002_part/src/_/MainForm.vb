@@ -202,6 +202,10 @@ Namespace 넆
                 ProfileToolStripMenuItem.DropDownItems.Add(item)
                 AddHandler item.Click, AddressOf ProfileItem_Click
             Next
+            ' The filters start on the last year of issue dates and the last month of history.
+            dtFilterFrom.Value = Today.AddYears(-1)
+            dtFilterTo.Value = Today
+            datHistoryFrom.Value = Today.AddMonths(-1)
             Common.Settings.SetProfile(ProfileName)
             LoadProfile(True, True)
         End Sub
