@@ -36,7 +36,7 @@ Public Module Common
     End Sub
 
     Public Function FormatTotals(totals As Dictionary(Of String, Double)) As String
-        Return String.Join(StringTable.ResultSeparator, totals.Select(Function(pair) Math.Round(pair.Value, 2).ToString("0.00") & " " & pair.Key))
+        Return String.Join(StringTable.ResultSeparator, totals.Select(Function(pair) Math.Round(pair.Value, 2).ToString(StringTable.AmountFormat) & " " & pair.Key))
     End Function
 End Module
 

@@ -10,7 +10,9 @@ Public Module Templates
         If row IsNot Nothing Then
             For Each column As DataColumn In row.Table.Columns
                 Dim value As Object = row(column)
-                Dim shown As String = If(TypeOf value Is DateTime, CDate(value).ToString(StringTable.DateFormat), value.ToString())
+                Dim shown As String = value.ToString()
+                If TypeOf value Is DateTime Then shown = CDate(value).ToString(StringTable.DateFormat)
+                If TypeOf value Is Decimal Then shown = CDec(value).ToString(StringTable.AmountFormat)
                 text = text.Replace(StringTable.PlaceholderOpen & column.ColumnName & StringTable.PlaceholderClose, shown)
             Next
         End If

@@ -43,6 +43,7 @@ Namespace Text
         Public Const DefaultProfileFolder As String = "Profile"
         Public Const DefaultSettingsFile As String = "settings.xml"
         Public Const DateFormat As String = "yyyy-MM-dd"
+        Public Const AmountFormat As String = "0.00"
         Public Const DateTimeFormat As String = "yyyy-MM-dd HH:mm"
 
         ' Settings keys (the keys LoadSettings fills)
