@@ -107,7 +107,7 @@ Public Module Common
     ''' </summary>
     Public ReadOnly Property ExecutableUri As String
         Get
-            Return New Uri(AppDomain.CurrentDomain.BaseDirectory).AbsoluteUri
+            Return New Uri(Path.GetDirectoryName(GetType(Common).Assembly.Location) & Path.DirectorySeparatorChar).AbsoluteUri
         End Get
     End Property
 
