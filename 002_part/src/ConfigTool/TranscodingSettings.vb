@@ -91,9 +91,10 @@ Public Class TranscodingSettings
         Try
             Dim xml As New XmlDocument
             Dim ds As New DataSet
-            ' CodeBase is a file URI; Uri.LocalPath turns its directory into a plain local folder
-            ' path without a trailing separator.
-            Dim strExeFilePath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
+            ' Location is the assembly's file path (CodeBase's file URI loses a slash in
+            ' GetDirectoryName under Mono); Uri.LocalPath turns its directory into a plain local
+            ' folder path without a trailing separator.
+            Dim strExeFilePath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
             strExeFilePath = New Uri(strExeFilePath).LocalPath
             Dim configGroup() As String = ConfigControlDefaultDictionary(File)
 
@@ -149,7 +150,7 @@ Public Class TranscodingSettings
             If configGroup(0).Length > 0 Then
                 ' Copy default config file to the config folder if missing
                 If Not IO.File.Exists(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0)) Then
-                    Dim strExeFilePath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
+                    Dim strExeFilePath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
                     strExeFilePath = New Uri(strExeFilePath).LocalPath
                     ' A missing attribute file is seeded from the program folder before it is
                     ' read.

@@ -1,0 +1,104 @@
+Imports ConfigTool
+
+''' <summary>
+''' The public classes other code calls, and the rules the sender's jobs rest on.
+''' </summary>
+Public Class LibraryTests
+    Public Sub New()
+        ResetProfile()
+    End Sub
+
+    <Fact>
+    Public Sub ConfigDictionaryFollowsTheProfileGroup()
+        For Each group As String In {Strings2.ProfileGroup1A, Strings2.ControlType2, Strings2.ProfileGroup1C}
+            Common.Settings.SetValue(Strings2.ProfileKey, group)
+            TranscodingSettings.SetConfigDictionary()
+            Assert.Equal(8, TranscodingSettings.ConfigControlDefaultDictionary.Count)
+        Next
+        For Each group As String In {Strings2.ProfileGroup2A, Strings2.ProfileGroup2B, Strings2.ProfileGroup2C}
+            Common.Settings.SetValue(Strings2.ProfileKey, group)
+            TranscodingSettings.SetConfigDictionary()
+            Assert.Equal({Strings2.Config9Key, Strings2.Config10Key}, TranscodingSettings.ConfigControlDefaultDictionary.Keys.ToArray())
+        Next
+        Common.Settings.SetValue(Strings2.ProfileKey, Strings2.ProfileEmpty)
+        TranscodingSettings.SetConfigDictionary()
+        Assert.Equal({Strings2.NoValue}, TranscodingSettings.ConfigControlList)
+        Assert.True(TranscodingSettings.ConfigControlDefaultDictionary.ContainsKey(Strings2.NoValue))
+    End Sub
+
+    <Fact>
+    Public Sub ConfigsAreSeededWrittenReadAndRestored()
+        Common.Settings.SetValue(Strings2.ProfileKey, Strings2.ProfileGroup1C)
+        TranscodingSettings.SetConfigDictionary()
+        Dim seeded As Dictionary(Of String, String) = TranscodingSettings.ReadConfig(Strings2.Config1Key)
+        Assert.Equal(Strings2.ControlType1, seeded(Strings2.TypeKey))
+        Assert.Equal(File.ReadAllText(Path.Combine(ExeFolder, Strings2.Config1File)), seeded(Strings2.AttributesKey))
+        TranscodingSettings.WriteConfig(Strings2.Config5Key, "latin2", "")
+        TranscodingSettings.WriteConfig(Strings2.Config1Key, "on", "<div>")
+        Assert.Equal("latin2", TranscodingSettings.ReadConfig(Strings2.Config5Key)(Strings2.ValueKey))
+        Assert.Equal("<div>" & Environment.NewLine, TranscodingSettings.ReadConfig(Strings2.Config1Key)(Strings2.AttributesKey))
+        Assert.True(TranscodingSettings.ImportDefault(Strings2.Config5Key))
+        Assert.Equal(Strings2.Config5Default, Common.Settings.GetValue(Strings2.Config5Key))
+        Assert.Equal(Strings2.Config1Default, TranscodingSettings.GetDefaultValues()(Strings2.Config1Key))
+        Answer(DialogResult.OK)
+        Assert.False(TranscodingSettings.ImportDefault("NoSuchConfig"))
+    End Sub
+
+    <Fact>
+    Public Sub IniFileWritesAndReadsValues()
+        Dim ini As String = Path.GetTempFileName()
+        넆.IniFile.WriteValue("Mail", "Server", "smtp.example.com", ini)
+        Assert.Equal("smtp.example.com", 넆.IniFile.ReadValue("Mail", "Server", ini))
+        Assert.Equal("", 넆.IniFile.ReadValue("Mail", "Missing", ini))
+    End Sub
+
+    <Fact>
+    Public Sub SafeDictionaryIgnoresMissingKeys()
+        Dim values As New 넆.SafeDictionary(Of String, Integer)
+        values.Add("a", 1)
+        Assert.Equal(0, values("missing"))
+        values.Remove("missing")
+        Assert.Equal(1, values("a"))
+    End Sub
+
+    <Fact>
+    Public Sub CheckContainsAnyFindsASubstring()
+        Assert.True(넆.Extensions.CheckContainsAny("a@b.pl;c@d.pl", " ", ";", ","))
+        Assert.False(넆.Extensions.CheckContainsAny("a@b.pl", " ", ";", ","))
+    End Sub
+
+    <Fact>
+    Public Sub InterestFollowsTheRateTableInBothParts()
+        Dim due As Date = Today.AddDays(-30)
+        While due.DayOfWeek = DayOfWeek.Saturday Or due.DayOfWeek = DayOfWeek.Sunday
+            due = due.AddDays(-1)
+        End While
+        Dim expected As Decimal = Math.Round(36500D * 0.1D / 365 * (Today - due).Days, 2)
+        Assert.Equal(expected, New 넆.OdpisWartosci().WyliczOdpis(due, 36500D))
+        Assert.Equal(expected, New InterestCalculator().Calculate(due, 36500D))
+        Assert.Equal(0D, New InterestCalculator().Calculate(Today.AddDays(1), 36500D))
+    End Sub
+
+    <Fact>
+    Public Sub TemplatesFillColumnsAndValues()
+        Dim row As DataRow = New InvoiceData().LoadInvoices("1", False).Rows(0)
+        Dim text As String = Templates.Fill("{InvoiceNumber} {Balance} {DueDate} {Extra} {Unknown}", row, New Dictionary(Of String, String) From {{"Extra", "x"}})
+        Assert.Equal("FV/1/2026 120.50 " & Today.AddDays(-40).ToString(StringTable.DateFormat) & " x {Unknown}", text)
+    End Sub
+
+    <Fact>
+    Public Sub PhoneNumbersAreNormalizedAndChecked()
+        Assert.Equal("+48600100200", SmsGateway.NormalizeNumber("0048 600-100-200"))
+        Assert.True(SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber("+48 (600) 100 200")))
+        Assert.False(SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber("12")))
+        Assert.Equal("48600100200", SmsGatewayAlt.NormalizeNumber("+48 600 100 200"))
+    End Sub
+
+    <Fact>
+    Public Sub MailerReportsAWrongPassword()
+        Program.Settings(StringTable.KeyMailPassword) = "wrong"
+        Dim result As String() = Mailer.Send("alpha@example.com", "Alpha", "s", "b", "")
+        Assert.Equal(StringTable.ResultError, result(0))
+        Assert.Contains("535", result(1))
+    End Sub
+End Class
