@@ -10,9 +10,7 @@ Public Class FrontEndTests
 
     Public Sub New()
         ResetProfile()
-        ' The program's own instance, the one ProgressForm's Interrupt reaches through My.Forms.
-        Dim forms As Object = GetType(넆.MainForm).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        window = CType(forms.GetType().GetProperty("MainForm").GetValue(forms), 넆.MainForm)
+        window = MainWindow()
         window.ProfileName = Profile
         window.Show()
         WaitFor(Function() window.dgNaleznosci.RowCount > 0, 20)

@@ -102,3 +102,28 @@ Public Module TestEnv
         Return done()
     End Function
 End Module
+
+Public Module FormAccess
+    ''' <summary>
+    ''' A control of a form by its field name (the dialogs keep their controls private).
+    ''' </summary>
+    Public Function Part(Of T)(form As Object, name As String) As T
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim prop As Reflection.PropertyInfo = form.GetType().GetProperty(name, flags)
+        If prop IsNot Nothing Then Return CType(prop.GetValue(form), T)
+        Return CType(form.GetType().GetField(name, flags).GetValue(form), T)
+    End Function
+
+    ''' <summary>
+    ''' The program's own main window (My.Forms.MainForm), the one ProgressForm's Interrupt and the
+    ''' dialogs reach.
+    ''' </summary>
+    Public Function MainWindow() As 넆.MainForm
+        Dim forms As Object = GetType(넆.MainForm).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty("MainForm").GetValue(forms), 넆.MainForm)
+    End Function
+
+    Public Sub Click(form As Object, name As String)
+        Part(Of Button)(form, name).PerformClick()
+    End Sub
+End Module

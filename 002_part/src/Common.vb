@@ -31,7 +31,7 @@ Public Class SettingsStore
     End Function
 
     Public Sub SetValue(key As String, value As String)
-        changes(key) = value
+        changes(key) = If(value, "")
     End Sub
 
     Default Public Property Item(key As String) As String

@@ -1,0 +1,113 @@
+''' <summary>
+''' The settings dialogs: each loads, saves and reloads through the store, and the tests they send
+''' reach the stand-ins.
+''' </summary>
+Public Class DialogTests
+    Public Sub New()
+        ResetProfile()
+    End Sub
+
+    Private Function Opened(Of T As {Form, New})() As T
+        Dim dialog As New T
+        dialog.Show()
+        Application.DoEvents()
+        Return dialog
+    End Function
+
+    <Fact>
+    Public Sub MailSettingsSaveReloadAndSendATestMail()
+        Dim dialog As 넆.MailSettingsForm = Opened(Of 넆.MailSettingsForm)()
+        Assert.Equal("2525", dialog.txtMailPort.Text)
+        dialog.txtMailCC.Text = "cc@example.com;bad-address"
+        dialog.btnSave.PerformClick()
+        Assert.Equal("cc@example.com;bad-address", Common.Settings.GetValue("MailCC"))
+        dialog = Opened(Of 넆.MailSettingsForm)()
+        Assert.Equal("cc@example.com;bad-address", dialog.txtMailCC.Text)
+        Answer(DialogResult.OK)
+        dialog.btnMailTest.PerformClick()
+        Dim mail As String = Mails().Single()
+        Assert.Contains("X-Envelope-To: accounts@example.com", mail)
+        Assert.Contains("X-Envelope-To: cc@example.com", mail)
+        Assert.DoesNotContain("bad-address", mail.Split({vbLf}, StringSplitOptions.None).First(Function(line) line.StartsWith("Cc:")))
+        dialog.txtMailPassword.Text = "wrong"
+        Answer(DialogResult.OK)
+        dialog.btnMailTest.PerformClick()
+        Assert.Contains("AuthenticationException", LogText())
+        dialog.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SmsSettingsSaveReloadAndSendATestSms()
+        Dim dialog As LorneVia_Config.Form_sms = Opened(Of LorneVia_Config.Form_sms)()
+        Assert.Equal(StringTable.SmsApiA, dialog.selSMSMode.SelectedValue)
+        dialog.txtSMSPhone.Text = "+48500600700"
+        dialog.btnSave.PerformClick()
+        dialog = Opened(Of LorneVia_Config.Form_sms)()
+        Assert.Equal("+48500600700", dialog.txtSMSPhone.Text)
+        Answer(DialogResult.OK)
+        dialog.btnSendTestSMS.PerformClick()
+        Assert.Contains("+48500600700", SmsFiles().Single())
+        dialog.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProviderDialogsWriteTheSendersSettings()
+        Dim dialog As LorneVia_Config.Form_sms_email = Opened(Of LorneVia_Config.Form_sms_email)()
+        Part(Of TextBox)(dialog, "txtLogin").Text = "other"
+        Part(Of TextBox)(dialog, "txtPassword").Text = "pass2"
+        Click(dialog, "btnSave")
+        Assert.Equal("other", Program.Settings(StringTable.KeySmsLogin))
+        Assert.Equal("pass2", Program.Settings(StringTable.KeySmsPassword))
+        Dim modem As LorneVia_Config.Form_sms_facebook_message = Opened(Of LorneVia_Config.Form_sms_facebook_message)()
+        Click(modem, "btnSave")
+        Assert.Equal(Program.Settings(StringTable.KeyModemPort), Common.Settings.GetValue("SmsAccountUser"))
+    End Sub
+
+    <Fact>
+    Public Sub ReminderSettingsKeepSupplementalAddressesInOrder()
+        Common.Settings.SetValue("selCompany", "Seller Ltd")
+        Common.Settings.SetValue("selBankAcct", "PL00 1111 2222 3333")
+        Common.Settings.Save(False)
+        MainWindow().LoadProfile(False, False)
+        Dim dialog As 넆.ContactSourceSettingsForm = Opened(Of 넆.ContactSourceSettingsForm)()
+        dialog.TabControl1.SelectedTab = dialog.TabPage2
+        For Each address As String In {"reminders@example.com", "accounts@example.com"}
+            dialog.chkClientContactSupplemental.Checked = True
+            dialog.listAllSources.SelectedValue = address
+            dialog.btnAddSupEmail.PerformClick()
+        Next
+        dialog.btnSave.PerformClick()
+        Assert.Equal("reminders@example.com,accounts@example.com", Common.Settings.GetValue("supplementalEmails"))
+        dialog = Opened(Of 넆.ContactSourceSettingsForm)()
+        dialog.TabControl1.SelectedTab = dialog.TabPage2
+        Assert.Equal("reminders@example.com", dialog.listSupplementalSources.GetItemText(dialog.listSupplementalSources.Items(0)))
+        dialog.listSupplementalSources.SelectedIndex = 0
+        dialog.btnRemoveSupEmail.PerformClick()
+        dialog.btnSave.PerformClick()
+        Assert.Equal("accounts@example.com", Common.Settings.GetValue("supplementalEmails"))
+        Assert.Equal("True", Common.Settings.GetValue("testMode"))
+    End Sub
+
+    <Fact>
+    Public Sub BankAccountAndUpdateSettingsAreStored()
+        Dim selector As 넆.BankAccountSelector = Opened(Of 넆.BankAccountSelector)()
+        Part(Of ComboBox)(selector, "selCompany").SelectedItem = "Seller Ltd"
+        Part(Of ComboBox)(selector, "selAccount").SelectedIndex = 0
+        Click(selector, "btnOK")
+        Assert.Equal("PL00 1111 2222 3333", Common.Settings.GetValue("selBankAcct"))
+        Dim updates As 넆.UpdateSettingsForm = Opened(Of 넆.UpdateSettingsForm)()
+        Part(Of TextBox)(updates, "txtUpdateUrl").Text = "http://127.0.0.1/updates"
+        Click(updates, "btnSave")
+        Assert.Equal("http://127.0.0.1/updates", Opened(Of 넆.UpdateSettingsForm)().Controls.OfType(Of TextBox).Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewMailIsSent()
+        Dim dialog As 넆.NewMailForm = Opened(Of 넆.NewMailForm)()
+        Part(Of TextBox)(dialog, "txtTo").Text = "beta@example.com"
+        Part(Of TextBox)(dialog, "txtSubject").Text = "Hello"
+        Answer(DialogResult.OK)
+        Click(dialog, "btnSend")
+        Assert.Contains("Subject: Hello", Mails().Single())
+    End Sub
+End Class
