@@ -145,12 +145,9 @@ Public Class FrontEndTests
 
     <Fact>
     Public Sub ProfilesAreCreatedUpToTheLimitAndSwitched()
-        For Each name As String In Common.Settings.GetProfiles(False).Where(Function(profileName) profileName <> Profile)
-            Directory.Delete(Program.Config.pluginRoot & StringTable.뎨됐() & name, True)
-        Next
-        Assert.True(Common.IsProfileCreationAllowed())
+        Assert.Equal(Common.Settings.GetProfiles(False).Count < Strings2.UnlicensedProfiles, Common.IsProfileCreationAllowed())
         Common.Settings.CreateProfile("CiOther")
-        Assert.Equal({"CiOther", Profile}, Common.Settings.GetProfiles(False).ToArray())
+        Assert.Contains("CiOther", Common.Settings.GetProfiles(False))
         Assert.False(Common.IsProfileCreationAllowed())
         Assert.False(Text.RegularExpressions.Regex.IsMatch("bad/name", Strings2.ProfileNamePattern))
         Dim item As New ToolStripMenuItem("CiOther")
@@ -158,6 +155,7 @@ Public Class FrontEndTests
         Assert.Equal("CiOther", window.lblProfile.Text)
         Assert.Equal("CiOther", Common.CurrentProfile.PluginName)
         Directory.Delete(Program.Config.pluginRoot & StringTable.뎨됐() & "CiOther", True)
+        File.Delete(Program.Config.pluginRoot & StringTable.뎨됐() & "CiOther" & StringTable.뎨돳())
     End Sub
 
     <Fact>

@@ -192,11 +192,11 @@ Namespace 넆
             End If
         End Sub
         ''' <summary>
-        ''' Opens the current profile (creating the default one on the first start) and lists the
-        ''' profiles in the Profile menu.
+        ''' Opens the current profile (made from the default profile when it is missing) and lists
+        ''' the profiles in the Profile menu.
         ''' </summary>
         Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-            If Common.Settings.GetProfiles(False).Count = 0 Then Common.Settings.CreateProfile(ProfileName)
+            If Not Common.Settings.GetProfiles(False).Contains(ProfileName) Then Common.Settings.CreateProfile(ProfileName)
             For Each profileEntry As String In Common.Settings.GetProfiles(False)
                 Dim item As New ToolStripMenuItem(profileEntry) With {.Checked = (profileEntry = ProfileName)}
                 ProfileToolStripMenuItem.DropDownItems.Add(item)
