@@ -64,7 +64,7 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub ReminderSettingsKeepSupplementalAddressesInOrder()
+    Public Sub ReminderSettingsReachTheSenderAndKeepSupplementalAddressesInOrder()
         Common.Settings.SetValue("selCompany", "Seller Ltd")
         Common.Settings.SetValue("selBankAcct", "PL00 1111 2222 3333")
         Common.Settings.Save(False)
@@ -76,6 +76,9 @@ Public Class DialogTests
             dialog.listAllSources.SelectedValue = address
             dialog.btnAddSupEmail.PerformClick()
         Next
+        dialog.selMode.SelectedValue = StringTable.ModeGroupedAll
+        dialog.txtMinOverdue.Value = 0
+        dialog.txtMaxOverdue.Value = 30
         dialog.btnSave.PerformClick()
         Assert.Equal("reminders@example.com,accounts@example.com", Common.Settings.GetValue("supplementalEmails"))
         dialog = Opened(Of 넆.ContactSourceSettingsForm)()
@@ -86,6 +89,13 @@ Public Class DialogTests
         dialog.btnSave.PerformClick()
         Assert.Equal("accounts@example.com", Common.Settings.GetValue("supplementalEmails"))
         Assert.Equal("True", Common.Settings.GetValue("testMode"))
+        RunSender("run " & Profile)
+        Dim alpha As String = Mails().Single(Function(mail) mail.Contains("X-Envelope-To: alpha@example.com"))
+        Assert.Contains("FV/2/2026", alpha)
+        Assert.DoesNotContain("FV/1/2026", alpha)
+        Dim beta As String = Mails().Single(Function(mail) mail.Contains("X-Envelope-To: beta@example.com"))
+        Assert.Contains("70.00 EUR", beta)
+        Assert.DoesNotContain("300.00 EUR", beta)
     End Sub
 
     <Fact>

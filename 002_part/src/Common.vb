@@ -58,6 +58,11 @@ Public Class SettingsStore
         If reloadSender Then Program.Config.LoadSettings()
     End Sub
 
+    ''' <summary>
+    ''' Carries the reminder settings of this store over to the sender's settings file.
+    ''' </summary>
+    Public ReadOnly Property syncSettings As New SettingsSync(Me)
+
     Private ReadOnly Property ProfilePrefix As String
         Get
             Return Program.Config.pluginRoot & StringTable.뎨됐()
@@ -90,6 +95,38 @@ Public Class SettingsStore
     Public Sub SetProfile(name As String)
         changes.Clear()
         If Program.Config.SelectPlugin(name) Then Program.Config.LoadSettings()
+    End Sub
+End Class
+
+''' <summary>
+''' The reminder dialog's values that the sender reads, written to the profile's settings file
+''' under the keys LoadSettings fills for them.
+''' </summary>
+Public Class SettingsSync
+    Private ReadOnly store As SettingsStore
+
+    Public Sub New(store As SettingsStore)
+        Me.store = store
+    End Sub
+
+    ''' <summary>
+    ''' With toSender, writes the mode, the overdue range, the test mode and the flood days (as the
+    ''' resend days, 0 when flood prevention is off) into the sender's settings file.
+    ''' </summary>
+    Public Sub OverdueSettings(toSender As Boolean)
+        If Not toSender Then Return
+        Common.SaveSenderSetting(StringTable.돰돈(), StringTable.KeyMode, store(Strings2.ModeKey))
+        Common.SaveSenderSetting(StringTable.돰돈(), StringTable.KeyOverdueFrom, store(Strings2.MinOverdueKey))
+        Common.SaveSenderSetting(StringTable.돰돈(), StringTable.KeyOverdueTo, store(Strings2.MaxOverdueKey))
+        Common.SaveSenderSetting(StringTable.돰돈(), StringTable.KeyResendDays, If(CBool(store(Strings2.FloodEnabledKey)), store(Strings2.FloodIntervalKey), Strings2.NoResendDays))
+        Common.SaveSenderSetting(StringTable.돰돵(), StringTable.돰됃(), store(Strings2.TestModeKey))
+    End Sub
+
+    ''' <summary>
+    ''' Writes the store and reloads the sender's settings.
+    ''' </summary>
+    Public Sub saveSettings()
+        store.Save(True)
     End Sub
 End Class
 

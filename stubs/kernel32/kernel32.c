@@ -108,6 +108,18 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def,
     return (int)copy_out(defcopy, buf, size);
 }
 
+/* VB passes Declare strings in and out, and Mono copies back as many bytes as the string had
+   characters; an ANSI call hands back each character outside the code page as '?', so the
+   value is rewritten that way once written (a cut UTF-8 character would make Mono throw). */
+static void ansi_back(const char *arg)
+{
+    char *s = (char *)arg, *d = (char *)arg;
+    if (!s) return;
+    for (; *s; s++)
+        if (((unsigned char)*s & 0xC0) != 0x80) *d++ = ((unsigned char)*s & 0x80) ? '?' : *s;
+    *d = 0;
+}
+
 int WritePrivateProfileStringA(const char *app, const char *key, const char *value, const char *file)
 {
     FILE *f;
@@ -178,6 +190,7 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
     ok = fclose(f) == 0;
     for (i = 0; i < n; i++) free(lines[i]);
     free(lines);
+    ansi_back(value);
     return ok ? 1 : 0;
 }
 

@@ -152,9 +152,10 @@ Namespace 넆
             Common.Settings("supplementalEmailEnabled") = chkClientContactSupplemental.Checked
             Common.Settings("supplementalEmails") = String.Join(",", selValue.ToArray)
 
-            ' Save (reloading the sender's settings), then reload the parent's overdue settings, so it
-            ' sees the new values.
-            Common.Settings.Save(True)
+            ' Sync, then save, then reload the parent's overdue settings, so it sees the new
+            ' values.
+            Common.Settings.syncSettings.OverdueSettings(True)
+            Common.Settings.syncSettings.saveSettings()
 
             My.Forms.MainForm.LoadProfile(False, False)
             Me.Close()
