@@ -59,8 +59,10 @@ Public Class DialogTests
         Assert.Equal("other", Program.Settings(StringTable.KeySmsLogin))
         Assert.Equal("pass2", Program.Settings(StringTable.KeySmsPassword))
         Dim modem As LorneVia_Config.Form_sms_facebook_message = Opened(Of LorneVia_Config.Form_sms_facebook_message)()
+        Part(Of TextBox)(modem, "txtPort").Text = "/dev/ttyCI"
         Click(modem, "btnSave")
-        Assert.Equal(Program.Settings(StringTable.KeyModemPort), Common.Settings.GetValue("SmsAccountUser"))
+        Assert.Equal("/dev/ttyCI", Program.Settings(StringTable.KeyModemPort))
+        Assert.Equal("/dev/ttyCI", Common.Settings.GetValue("SmsAccountUser"))
     End Sub
 
     <Fact>
@@ -103,12 +105,12 @@ Public Class DialogTests
         Dim selector As 넆.BankAccountSelector = Opened(Of 넆.BankAccountSelector)()
         Part(Of ComboBox)(selector, "selCompany").SelectedItem = "Seller Ltd"
         Part(Of ComboBox)(selector, "selAccount").SelectedIndex = 0
-        Click(selector, "btnOK")
+        Click(selector, "btnSave")
         Assert.Equal("PL00 1111 2222 3333", Common.Settings.GetValue("selBankAcct"))
         Dim updates As 넆.UpdateSettingsForm = Opened(Of 넆.UpdateSettingsForm)()
         Part(Of TextBox)(updates, "txtUpdateUrl").Text = "http://127.0.0.1/updates"
         Click(updates, "btnSave")
-        Assert.Equal("http://127.0.0.1/updates", Opened(Of 넆.UpdateSettingsForm)().Controls.OfType(Of TextBox).Single().Text)
+        Assert.Equal("http://127.0.0.1/updates", Common.Settings.GetValue("UpdateUrl"))
     End Sub
 
     <Fact>
@@ -117,7 +119,7 @@ Public Class DialogTests
         Part(Of TextBox)(dialog, "txtTo").Text = "beta@example.com"
         Part(Of TextBox)(dialog, "txtSubject").Text = "Hello"
         Answer(DialogResult.OK)
-        Click(dialog, "btnSend")
+        Click(dialog, "btnSave")
         Assert.Contains("Subject: Hello", Mails().Single())
     End Sub
 End Class

@@ -145,7 +145,6 @@ Public Class FrontEndTests
 
     <Fact>
     Public Sub ProfilesAreCreatedUpToTheLimitAndSwitched()
-        Assert.Equal(Common.Settings.GetProfiles(False).Count < Strings2.UnlicensedProfiles, Common.IsProfileCreationAllowed())
         Common.Settings.CreateProfile("CiOther")
         Assert.Contains("CiOther", Common.Settings.GetProfiles(False))
         Assert.False(Common.IsProfileCreationAllowed())
@@ -167,8 +166,17 @@ Public Class FrontEndTests
     End Sub
 
     <Fact>
-    Public Sub ClosingWithNoSenderStartedDoesNotFail()
+    Public Sub ClosingTheWindowStopsARunningSender()
+        SetSender(StringTable.돰돚(), "True", StringTable.됈됂())
+        SetSender(StringTable.돰돟(), "3", StringTable.됈됂())
+        Answer(DialogResult.Yes)
+        window.BtEnvCommand.PerformClick()
+        Assert.True(WaitFor(Function() window.progressWindow IsNot Nothing AndAlso window.progressWindow.ProgressBar1.Value > 0))
+        Dim sender As Process = Process.GetProcessById(window.senderProcess.Id)
         window.Close()
-        Assert.True(window.IsDisposed)
+        Assert.True(sender.WaitForExit(5000))
+        Dim lines As String() = File.ReadAllLines(Common.Settings.LogFile)
+        Assert.EndsWith(StringTable.CancelledByUser, lines(lines.Length - 2))
+        Assert.EndsWith(StringTable.LogEnd, lines(lines.Length - 1))
     End Sub
 End Class

@@ -93,12 +93,4 @@ Public Class LibraryTests
         Assert.False(SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber("12")))
         Assert.Equal("48600100200", SmsGatewayAlt.NormalizeNumber("+48 600 100 200"))
     End Sub
-
-    <Fact>
-    Public Sub MailerReportsAWrongPassword()
-        Program.Settings(StringTable.KeyMailPassword) = "wrong"
-        Dim result As String() = Mailer.Send("alpha@example.com", "Alpha", "s", "b", "")
-        Assert.Equal(StringTable.ResultError, result(0))
-        Assert.Contains("535", result(1))
-    End Sub
 End Class

@@ -21,11 +21,11 @@ Public Class SenderTests
     End Sub
 
     <Fact>
-    Public Sub MissingProfileEndsWithoutLogLine()
+    Public Sub MissingProfileIsNamedAndNothingIsSent()
         Dim output As String = RunSender("run NoSuchProfile")
-        Assert.Contains("NoSuchProfile", output)
-        Assert.False(File.Exists(Program.Config.pluginRoot & StringTable.뎨됐() & "NoSuchProfile" & StringTable.LogFileName))
-        Assert.Equal("", LogText())
+        Assert.Contains(StringTable.돰뎦() & "NoSuchProfile" & StringTable.돰됈(), output)
+        Assert.False(Directory.Exists(Program.Config.pluginRoot & StringTable.뎨됐() & "NoSuchProfile"))
+        Assert.Empty(Mails())
     End Sub
 
     <Fact>
