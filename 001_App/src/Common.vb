@@ -1,6 +1,9 @@
 Imports System.Data.SqlClient
 Imports App.Text
 
+''' <summary>
+''' Helpers of the run: error log, server version, template values and currency totals.
+''' </summary>
 Public Module Common
 
     ''' <summary>
@@ -25,7 +28,7 @@ Public Module Common
     ''' </summary>
     Public Function LoadTemplateValues() As Dictionary(Of String, String)
         Dim values As New Dictionary(Of String, String)
-        For Each row As DataRow In Database.Query("SELECT Name, Value FROM TemplateValues").Rows
+        For Each row As DataRow In Database.Query(StringTable.SqlSelectTemplateValues).Rows
             values(row(0).ToString()) = row(1).ToString()
         Next
         Return values
@@ -36,7 +39,7 @@ Public Module Common
     End Sub
 
     Public Function FormatTotals(totals As Dictionary(Of String, Double)) As String
-        Return String.Join(StringTable.ResultSeparator, totals.Select(Function(pair) Math.Round(pair.Value, 2).ToString(StringTable.AmountFormat) & " " & pair.Key))
+        Return String.Join(StringTable.ResultSeparator, totals.Select(Function(pair) Math.Round(pair.Value, 2).ToString(StringTable.AmountFormat) & StringTable.Space & pair.Key))
     End Function
 End Module
 

@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Threading
+Imports App.Text
 
 ''' <summary>
 ''' Under Mono, a SIGINT reaches Console.CancelKeyPress only while the console is a terminal. When
@@ -8,16 +9,14 @@ Imports System.Threading
 ''' Console.DoConsoleCancelEvent. On Windows the runtime raises the event itself.
 ''' </summary>
 Public Module ConsoleInterrupt
-    Private Const MonoPosix As String = ", Mono.Posix, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756"
-
     Public Sub Forward()
-        If Type.GetType("Mono.Runtime") Is Nothing Then Return
-        Dim signal As Object = Activator.CreateInstance(Type.GetType("Mono.Unix.UnixSignal" & MonoPosix),
-                                                        [Enum].Parse(Type.GetType("Mono.Unix.Native.Signum" & MonoPosix), "SIGINT"))
+        If Type.GetType(StringTable.MonoRuntimeType) Is Nothing Then Return
+        Dim signal As Object = Activator.CreateInstance(Type.GetType(StringTable.UnixSignalType & StringTable.MonoPosixAssembly),
+                                                        [Enum].Parse(Type.GetType(StringTable.SignumType & StringTable.MonoPosixAssembly), StringTable.SigInt))
         Dim waiter As New Thread(Sub()
                                      Do
                                          signal.WaitOne()
-                                         GetType(Console).GetMethod("DoConsoleCancelEvent", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+                                         GetType(Console).GetMethod(StringTable.CancelEventMethod, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
                                      Loop
                                  End Sub) With {.IsBackground = True}
         waiter.Start()

@@ -9,7 +9,7 @@ Public Module Database
     Private Function Command(connection As SqlConnection, sql As String, values() As Object) As SqlCommand
         Dim cmd As New SqlCommand(sql, connection)
         For index As Integer = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@p" & index, If(values(index), DBNull.Value))
+            cmd.Parameters.AddWithValue(StringTable.ParamPrefix & index, If(values(index), DBNull.Value))
         Next
         Return cmd
     End Function
@@ -35,12 +35,12 @@ Public Module Database
     ''' Ids of sent SMS whose delivery is not known yet.
     ''' </summary>
     Public Function GetPendingSmsIds() As List(Of String)
-        Return Query("SELECT SmsId FROM SentLog WHERE Kind = @p0 AND Status = @p1 AND SmsId IS NOT NULL", StringTable.Sms, StringTable.StatusSent).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString()).ToList()
+        Return Query(StringTable.SqlSelectPendingSms, StringTable.Sms, StringTable.StatusSent).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString()).ToList()
     End Function
 
     Public Sub SaveSmsStatuses(statuses As Dictionary(Of String, String))
         For Each status As KeyValuePair(Of String, String) In statuses
-            Execute("UPDATE SentLog SET Status = @p0 WHERE SmsId = @p1", status.Value.ToLower(), status.Key)
+            Execute(StringTable.SqlUpdateSmsStatus, status.Value.ToLower(), status.Key)
         Next
     End Sub
 
@@ -51,8 +51,7 @@ Public Module Database
     Public Sub SaveSent(kind As String, row As DataRow, result As String())
         Dim ok As Boolean = result.Length > 0 AndAlso result(0) = StringTable.ResultOk
         Dim dueDate As DateTime = DateTime.Parse(CStr(row(StringTable.ColDueDate)))
-        Execute("INSERT INTO SentLog (Id, SentAt, Kind, Status, InvoiceId, InvoiceNumber, Customer, Recipient, DueDate, Delay, Amount, OriginalAmount, SmsId, Workstation) " &
-                "SELECT COALESCE(MAX(Id), 0) + 1, @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12 FROM SentLog",
+        Execute(StringTable.SqlInsertSent,
                 Now, kind, If(ok, StringTable.StatusSent, StringTable.StatusFailed), row(StringTable.ColInvoiceId), CStr(row(StringTable.ColInvoiceNumber)),
                 row(StringTable.ColCustomer), row(If(kind = StringTable.Sms, StringTable.ColPhone, StringTable.Email)), dueDate, (Today - dueDate.Date).Days,
                 CDec(row(StringTable.ColBalance)), CDec(row(StringTable.ColAmount)), If(ok AndAlso kind = StringTable.Sms AndAlso result(1).Length > 0, result(1), Nothing), Program.ComputerName)

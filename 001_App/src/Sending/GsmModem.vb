@@ -1,4 +1,5 @@
 Imports System.IO.Ports
+Imports App.Text
 
 ''' <summary>
 ''' Sends SMS through a GSM modem on a serial port with AT commands in text mode. option1 is the
@@ -15,21 +16,25 @@ Public Class GsmModem
         pin = option2
     End Sub
 
+    ''' <summary>
+    ''' Opens the port, enters the PIN when the SIM asks for it and sets text mode; False when the
+    ''' modem does not answer OK.
+    ''' </summary>
     Public Function Open() As Boolean
         port.Open()
-        If Not Command("AT").Contains("OK") Then Return False
-        If pin IsNot Nothing AndAlso pin.Length > 0 AndAlso Command("AT+CPIN?").Contains("SIM PIN") Then Command("AT+CPIN=""" & pin & """")
-        Return Command("AT+CMGF=1").Contains("OK")
+        If Not Command(StringTable.AtAttention).Contains(StringTable.AtOk) Then Return False
+        If pin IsNot Nothing AndAlso pin.Length > 0 AndAlso Command(StringTable.AtPinQuery).Contains(StringTable.AtPinNeeded) Then Command(StringTable.AtPinSet & pin & StringTable.AtQuote)
+        Return Command(StringTable.AtTextMode).Contains(StringTable.AtOk)
     End Function
 
     ''' <summary>
     ''' True when the modem answers OK to the message.
     ''' </summary>
     Public Function Send(number As String, text As String) As Boolean
-        port.Write("AT+CMGS=""" & number & """" & vbCr)
-        If Not ReadUntil(">", "ERROR").Contains(">") Then Return False
+        port.Write(StringTable.AtSendTo & number & StringTable.AtQuote & vbCr)
+        If Not ReadUntil(StringTable.AtPrompt, StringTable.AtError).Contains(StringTable.AtPrompt) Then Return False
         port.Write(text & Chr(26))
-        Return ReadUntil("OK", "ERROR").Contains("OK")
+        Return ReadUntil(StringTable.AtOk, StringTable.AtError).Contains(StringTable.AtOk)
     End Function
 
     Public Sub Close()
@@ -38,11 +43,11 @@ Public Class GsmModem
 
     Private Function Command(text As String) As String
         port.Write(text & vbCr)
-        Return ReadUntil("OK", "ERROR")
+        Return ReadUntil(StringTable.AtOk, StringTable.AtError)
     End Function
 
     Private Function ReadUntil(ParamArray endings() As String) As String
-        Dim answer As String = ""
+        Dim answer As String = StringTable.Blank
         Do
             answer &= Chr(port.ReadChar())
         Loop Until endings.Any(Function(ending) answer.Contains(ending))

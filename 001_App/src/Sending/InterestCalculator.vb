@@ -1,3 +1,5 @@
+Imports App.Text
+
 ''' <summary>
 ''' Interest from a due date to today over the rate table [dbo].[SlownikiSpadkuOdpisuWartosci]:
 ''' each rate is an annual percentage over a 365-day year and holds from its date on. The same
@@ -10,7 +12,7 @@ Public Class InterestCalculator
         If dueDate > Today Then Return 0
         If rates Is Nothing Then
             rates = New SortedDictionary(Of DateTime, Decimal)
-            For Each row As DataRow In Database.Query("select [DataObowiazywania], [SpadekOdpisuWartosci] from [dbo].[SlownikiSpadkuOdpisuWartosci] order by 1").Rows
+            For Each row As DataRow In Database.Query(StringTable.SqlSelectInterestRates).Rows
                 rates.Add(CDate(row(0)), CDec(row(1)))
             Next
         End If

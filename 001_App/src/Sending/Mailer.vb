@@ -17,7 +17,7 @@ Public Module Mailer
         Try
             Dim message As New MimeMessage()
             message.From.Add(New MailboxAddress(Program.Settings(StringTable.KeyMailFromName), Program.Settings(StringTable.KeyMailFrom)))
-            For Each recipient As String In address.Split(New Char() {" "c, ";"c, ","c}, StringSplitOptions.RemoveEmptyEntries)
+            For Each recipient As String In address.Split(StringTable.AddressSeparators.ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
                 message.To.Add(New MailboxAddress(name, recipient))
             Next
             message.Subject = subject
@@ -44,8 +44,8 @@ Public Module Mailer
     Public Sub SendReport(title As String)
         Dim recipient As String = Program.Settings(StringTable.KeyReportRecipient)
         If recipient.Length = 0 OrElse recipient = StringTable.돸() Then Return
-        Dim subject As String = If(title.Length > 0, title, StringTable.ReportSubject) & " " & Program.Config.PluginName & " " & Now.ToString(StringTable.DateTimeFormat)
-        Dim result As String() = Send(recipient, recipient, subject, String.Join("<br>" & Environment.NewLine, Report), StringTable.Blank)
+        Dim subject As String = If(title.Length > 0, title, StringTable.ReportSubject) & StringTable.Space & Program.Config.PluginName & StringTable.Space & Now.ToString(StringTable.DateTimeFormat)
+        Dim result As String() = Send(recipient, recipient, subject, String.Join(StringTable.ReportLineBreak & Environment.NewLine, Report), StringTable.Blank)
         If result(0) <> StringTable.ResultOk Then Program.Log(StringTable.ErrorPrefix & result(1))
     End Sub
 End Module
