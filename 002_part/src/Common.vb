@@ -7,9 +7,11 @@ Imports System.Xml
 ''' Changed values are kept until Save writes them. Profiles are PluginSettings' folders.
 ''' </summary>
 Public Class SettingsStore
-    Private Const Section As String = "Settings"
     Private ReadOnly changes As New Dictionary(Of String, String)
 
+    ''' <summary>
+    ''' The profile's INI file that holds the store.
+    ''' </summary>
     Public ReadOnly Property IniPath As String
         Get
             Return Program.Config.PluginPath & Strings2.IniFileName
@@ -27,11 +29,11 @@ Public Class SettingsStore
 
     Public Function GetValue(key As String) As String
         If changes.ContainsKey(key) Then Return changes(key)
-        Return IniFile.ReadValue(Section, key)
+        Return IniFile.ReadValue(Strings2.IniSection, key)
     End Function
 
     Public Sub SetValue(key As String, value As String)
-        changes(key) = If(value, "")
+        changes(key) = If(value, Strings2.EmptyText)
     End Sub
 
     Default Public Property Item(key As String) As String
@@ -43,6 +45,9 @@ Public Class SettingsStore
         End Set
     End Property
 
+    ''' <summary>
+    ''' An empty value counts as missing.
+    ''' </summary>
     Public Function ContainsKey(key As String) As Boolean
         Return GetValue(key).Length > 0
     End Function
@@ -52,7 +57,7 @@ Public Class SettingsStore
     ''' </summary>
     Public Sub Save(reloadSender As Boolean)
         For Each change As KeyValuePair(Of String, String) In changes
-            IniFile.WriteValue(Section, change.Key, change.Value)
+            IniFile.WriteValue(Strings2.IniSection, change.Key, change.Value)
         Next
         changes.Clear()
         If reloadSender Then Program.Config.LoadSettings()
@@ -88,10 +93,13 @@ Public Class SettingsStore
     ''' The profile names, or with fullPaths their folders.
     ''' </summary>
     Public Function GetProfiles(fullPaths As Boolean) As List(Of String)
-        Dim folders As String() = Directory.GetDirectories(Path.GetDirectoryName(ProfilePrefix), Path.GetFileName(ProfilePrefix) & "*")
+        Dim folders As String() = Directory.GetDirectories(Path.GetDirectoryName(ProfilePrefix), Path.GetFileName(ProfilePrefix) & Strings2.FolderWildcard)
         Return folders.Select(Function(folder) If(fullPaths, folder, folder.Substring(ProfilePrefix.Length))).OrderBy(Function(name) name).ToList()
     End Function
 
+    ''' <summary>
+    ''' Drops unsaved changes and selects the profile; when that succeeds, loads its sender settings.
+    ''' </summary>
     Public Sub SetProfile(name As String)
         changes.Clear()
         If Program.Config.SelectPlugin(name) Then Program.Config.LoadSettings()
@@ -130,6 +138,9 @@ Public Class SettingsSync
     End Sub
 End Class
 
+''' <summary>
+''' The front end's shared store, profile, log, grid and database helpers.
+''' </summary>
 Public Module Common
     Public Settings As New SettingsStore
 
@@ -188,7 +199,7 @@ Public Module Common
     ''' Sets the column widths stored as "w1;w2;...".
     ''' </summary>
     Public Sub RestoreColumnLayout(grid As DataGridView, layout As String)
-        Dim widths As String() = layout.Split(";"c)
+        Dim widths As String() = layout.Split(Strings2.ColumnWidthSeparator.ToCharArray())
         For index As Integer = 0 To Math.Min(widths.Length, grid.Columns.Count) - 1
             Dim width As Integer
             If Integer.TryParse(widths(index), width) AndAlso width > 0 Then grid.Columns(index).Width = width
@@ -200,10 +211,10 @@ Public Module Common
     ''' </summary>
     Public Sub ExportToExcel(grid As DataGridView, fileName As String, skipUpTo As Integer)
         Dim columns = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(column) column.Index > skipUpTo AndAlso column.Visible).OrderBy(Function(column) column.DisplayIndex).ToList()
-        Dim quote As Func(Of Object, String) = Function(value) """" & If(value, "").ToString().Replace("""", """""") & """"
-        Dim lines As New List(Of String) From {String.Join(",", columns.Select(Function(column) quote(column.HeaderText)))}
+        Dim quote As Func(Of Object, String) = Function(value) Strings2.Quote & If(value, Strings2.EmptyText).ToString().Replace(Strings2.Quote, Strings2.Quote & Strings2.Quote) & Strings2.Quote
+        Dim lines As New List(Of String) From {String.Join(Strings2.CsvSeparator, columns.Select(Function(column) quote(column.HeaderText)))}
         For Each row As DataGridViewRow In grid.Rows
-            If Not row.IsNewRow Then lines.Add(String.Join(",", columns.Select(Function(column) quote(row.Cells(column.Index).FormattedValue))))
+            If Not row.IsNewRow Then lines.Add(String.Join(Strings2.CsvSeparator, columns.Select(Function(column) quote(row.Cells(column.Index).FormattedValue))))
         Next
         File.WriteAllLines(fileName, lines, New Text.UTF8Encoding(True))
     End Sub
@@ -219,9 +230,12 @@ Public Module Common
         Program.Config.LoadSettings()
     End Sub
 
+    ''' <summary>
+    ''' The one e-mail address check of the front end.
+    ''' </summary>
     Public Class EmailValidator
         Public Shared Function IsValid(address As String) As Boolean
-            Return Regex.IsMatch(address, "^[^@\s;,<>]+@[^@\s;,<>]+\.[^@\s;,<>]+$")
+            Return Regex.IsMatch(address, Strings2.EmailPattern)
         End Function
     End Class
 
@@ -229,24 +243,19 @@ Public Module Common
     ''' The receivables of the grid, under the grid's DataPropertyNames, and their edits.
     ''' </summary>
     Public Class MailDb
-        Private Const SelectReceivables As String = "SELECT InvoiceId AS [ID], IssueDate AS [Nazwa], DueDate AS [Vat_Suma], InvoiceNumber AS [STATUS_wiadomość], Customer AS [Id_Env], " &
-            "Email AS [Opis_Licencji], Phone AS [Data_Ostatniego_Odswiezenia_Statusu], 0 AS [STATUS], ReminderDays AS [Data_Wygasnia], Balance AS [Info_Typ], Amount AS [Suma_Calkowita], " &
-            "CurrencyBalance AS [Plan_Subskrypcji], CurrencyAmount AS [Version], 0.0 AS [Numer_Subskrypcji], Currency AS [Pozostala_liczba_miesiecy], " &
-            "RemindedEmail AS [Pozostala_liczba_miesiecy_pozostala], RemindedSms AS [poz_liczba_miesiecy_svgv] FROM Receivables WHERE Balance > 0"
-
         ''' <summary>
         ''' filterIndex: 0 all, 1 not yet due, 2 overdue, 3 not reminded. filter (or Nothing) has
         ''' DateFrom and DateTo (issue dates), OverdueFrom, OverdueTo (days) and Text.
         ''' </summary>
         Public Shared Function LoadMails(filterIndex As Integer, filter As Object) As DataTable
-            Dim sql As String = SelectReceivables & {"", " AND DueDate >= @p0", " AND DueDate < @p0", " AND RemindedEmail IS NULL AND RemindedSms IS NULL"}(Math.Max(0, filterIndex))
+            Dim sql As String = Strings2.ReceivablesSql & {Strings2.EmptyText, Strings2.NotDueSql, Strings2.OverdueSql, Strings2.NotRemindedSql}(Math.Max(0, filterIndex))
             Dim values As New List(Of Object) From {Today}
             If filter IsNot Nothing Then
-                sql &= " AND IssueDate >= @p1 AND IssueDate < @p2 AND DueDate >= @p3 AND DueDate <= @p4 AND (InvoiceNumber LIKE @p5 OR Customer LIKE @p5 OR Email LIKE @p5)"
+                sql &= Strings2.ReceivablesFilterSql
                 values.AddRange({Date.ParseExact(filter.DateFrom, Strings2.DateFilterFormat, Nothing), Date.ParseExact(filter.DateTo, Strings2.DateFilterFormat, Nothing).AddDays(1),
-                                 Today.AddDays(-CInt(filter.OverdueTo)), Today.AddDays(-CInt(filter.OverdueFrom)), "%" & filter.Text & "%"})
+                                 Today.AddDays(-CInt(filter.OverdueTo)), Today.AddDays(-CInt(filter.OverdueFrom)), Strings2.LikeWildcard & filter.Text & Strings2.LikeWildcard})
             End If
-            Dim table As DataTable = Database.Query(sql & " ORDER BY DueDate", values.ToArray())
+            Dim table As DataTable = Database.Query(sql & Strings2.ReceivablesOrderSql, values.ToArray())
             Dim interest As New OdpisWartosci
             For Each row As DataRow In table.Rows
                 row(7) = (Today - CDate(row(2)).Date).Days
@@ -256,29 +265,29 @@ Public Module Common
         End Function
 
         Public Shared Sub SetOutboxRecipient(id As String, value As String)
-            Database.Execute("UPDATE Receivables SET Email = @p0 WHERE InvoiceId = @p1", value, CInt(id))
+            Database.Execute(Strings2.SetEmailSql, value, CInt(id))
         End Sub
 
         ''' <summary>
         ''' The queue setters change the contact of every receivable of the customer.
         ''' </summary>
         Public Shared Sub SetQueueRecipient(id As String, value As String)
-            Database.Execute("UPDATE Receivables SET Email = @p0 WHERE CustomerId = (SELECT CustomerId FROM Receivables WHERE InvoiceId = @p1)", value, CInt(id))
+            Database.Execute(Strings2.SetCustomerEmailSql, value, CInt(id))
         End Sub
 
         Public Shared Sub SetOutboxSendDate(id As String, value As String)
-            Database.Execute("UPDATE Receivables SET Phone = @p0 WHERE InvoiceId = @p1", value, CInt(id))
+            Database.Execute(Strings2.SetPhoneSql, value, CInt(id))
         End Sub
 
         Public Shared Sub SetQueueSendDate(id As String, value As String)
-            Database.Execute("UPDATE Receivables SET Phone = @p0 WHERE CustomerId = (SELECT CustomerId FROM Receivables WHERE InvoiceId = @p1)", value, CInt(id))
+            Database.Execute(Strings2.SetCustomerPhoneSql, value, CInt(id))
         End Sub
 
         ''' <summary>
         ''' Sets the days a receivable may be overdue before it is reminded.
         ''' </summary>
         Public Shared Sub SetPriority(id As String, value As String)
-            Database.Execute("UPDATE Receivables SET ReminderDays = @p0 WHERE InvoiceId = @p1", CInt(value), CInt(id))
+            Database.Execute(Strings2.SetReminderDaysSql, CInt(value), CInt(id))
         End Sub
 
         ''' <summary>
@@ -286,8 +295,7 @@ Public Module Common
         ''' and its cash accounts when a cash account is chosen.
         ''' </summary>
         Public Shared Function GetActiveBankAccounts(company As String, mode As String, bankAccount As String, cashAccount As String, includeDecommissioned As Boolean) As List(Of String)
-            Return Database.Query("SELECT Account FROM BankAccounts WHERE Company = @p0 AND (Active = 1 OR @p1 = 1) AND (Kind = 'bank' OR @p2 <> '') ORDER BY Account",
-                                  company, If(includeDecommissioned, 1, 0), cashAccount).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString()).ToList()
+            Return Database.Query(Strings2.BankAccountsSql, company, If(includeDecommissioned, 1, 0), cashAccount).Rows.Cast(Of DataRow).Select(Function(row) row(0).ToString()).ToList()
         End Function
     End Class
 
@@ -296,23 +304,22 @@ Public Module Common
     ''' </summary>
     Public Class SentLog
         Public Shared Function Search(dateFrom As Date, dateTo As Date, text As String, kind As String) As DataTable
-            Return Database.Query("SELECT SentAt AS [Liczba_Dni_Pozostala_Env3], Kind AS [Numer_Licencji], Status AS [Data_Pozyskania], Id AS [Data_Wygasnia], InvoiceNumber AS [AppVer], " &
-                                  "Customer AS [Id_Env], DueDate AS [Vat_Suma], Delay AS [Cena_Bez_Vat], Amount AS [Suma_Calkowita], OriginalAmount AS [Waluta] FROM SentLog " &
-                                  "WHERE SentAt >= @p0 AND SentAt < @p1 AND (InvoiceNumber LIKE @p2 OR Customer LIKE @p2 OR Recipient LIKE @p2) AND Kind LIKE @p3",
-                                  dateFrom.Date, dateTo.Date.AddDays(1), "%" & text & "%", "%" & kind & "%")
+            Return Database.Query(Strings2.HistorySql, dateFrom.Date, dateTo.Date.AddDays(1), Strings2.LikeWildcard & text & Strings2.LikeWildcard, Strings2.LikeWildcard & kind & Strings2.LikeWildcard)
         End Function
 
         Public Shared Function ForInvoice(invoiceId As Integer) As DataTable
-            Return Database.Query("SELECT SentAt AS DataWys, Kind AS Typ, Status, Delay AS Opoznienie, Amount AS Wartosc, OriginalAmount AS WartoscPierwotna, Workstation AS Stanowisko " &
-                                  "FROM SentLog WHERE InvoiceId = @p0 ORDER BY SentAt DESC", invoiceId)
+            Return Database.Query(Strings2.InvoiceHistorySql, invoiceId)
         End Function
 
         Public Shared Sub Clear()
-            Database.Execute("DELETE FROM SentLog")
+            Database.Execute(Strings2.ClearHistorySql)
         End Sub
     End Class
 End Module
 
+''' <summary>
+''' Shows OdpisWartosci's information and error messages.
+''' </summary>
 Public Module Globals
     Public Sub KomunikatInfo(text As String)
         Common.ShowStatus(text)

@@ -1,13 +1,19 @@
-' DialogForm: the common frame of the small code-built dialogs (fixed border, Escape and Cancel close, main button bottom right).
 Namespace 넆
+    ''' <summary>
+    ''' The common frame of the small code-built dialogs (fixed border, Escape and Cancel close,
+    ''' main button bottom right).
+    ''' </summary>
     Public MustInherit Class DialogForm
         Inherits Form
 
-        Protected WithEvents btnSave As New Button With {.Text = "Save"}
-        Protected WithEvents btnCancel As New Button With {.Text = "Cancel"}
+        Protected WithEvents btnSave As New Button With {.Text = Strings2.SaveButtonText}
+        Protected WithEvents btnCancel As New Button With {.Text = Strings2.CancelButtonText}
 
-        ' Call last in Sub New, after the rows, so the buttons come last in the tab order.
-        Protected Sub Setup(title As String, width As Integer, height As Integer, Optional mainButton As String = "Save")
+        ''' <summary>
+        ''' Sizes the dialog and places the buttons. Call it last in Sub New, after the rows, so the
+        ''' buttons come last in the tab order.
+        ''' </summary>
+        Protected Sub Setup(title As String, width As Integer, height As Integer)
             Me.Text = title
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
             Me.StartPosition = FormStartPosition.CenterParent
@@ -15,12 +21,14 @@ Namespace 넆
             Me.MinimizeBox = False
             Me.KeyPreview = True
             Me.ClientSize = New Size(width, height)
-            btnSave.Text = mainButton
             btnSave.Location = New Point(width - 168, height - 35)
             btnCancel.Location = New Point(width - 87, height - 35)
             Me.Controls.AddRange(New Control() {btnSave, btnCancel})
         End Sub
 
+        ''' <summary>
+        ''' Adds a caption and its box as the given row.
+        ''' </summary>
         Protected Sub AddRow(caption As String, box As Control, row As Integer, Optional left As Integer = 110, Optional width As Integer = 258)
             Me.Controls.Add(New Label With {.Text = caption, .Location = New Point(12, 15 + row * 30), .AutoSize = True})
             box.Location = New Point(left, 12 + row * 30)
@@ -28,11 +36,17 @@ Namespace 넆
             Me.Controls.Add(box)
         End Sub
 
+        ''' <summary>
+        ''' One of the sender's settings of the profile, or NoValue when it has none.
+        ''' </summary>
         Protected Shared Function Setting(key As String) As String
             If App.Program.Settings.ContainsKey(key) Then Return App.Program.Settings(key)
-            Return ""
+            Return Strings2.NoValue
         End Function
 
+        ''' <summary>
+        ''' Stores the dialog's values; the main button calls it.
+        ''' </summary>
         Protected MustOverride Sub Save()
 
         Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click

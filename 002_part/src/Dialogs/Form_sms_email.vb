@@ -1,5 +1,8 @@
-' Form_sms_email: the settings of SMS gateway API A (address, login, password, sender) in the sender's settings file of the profile.
 Namespace LorneVia_Config
+    ''' <summary>
+    ''' The settings of SMS gateway API A (address, login, password, sender) in the sender's
+    ''' settings file of the profile.
+    ''' </summary>
     Public Class Form_sms_email
         Inherits DialogForm
 
@@ -9,11 +12,11 @@ Namespace LorneVia_Config
         Private ReadOnly txtSender As New TextBox
 
         Public Sub New()
-            AddRow("API address", txtUrl, 0)
-            AddRow("Login", txtLogin, 1)
-            AddRow("Password", txtPassword, 2)
-            AddRow("Sender", txtSender, 3)
-            Setup("SMS gateway A settings", 380, 175)
+            AddRow(Strings2.ApiAddressCaption, txtUrl, 0)
+            AddRow(Strings2.LoginCaption, txtLogin, 1)
+            AddRow(Strings2.PasswordCaption, txtPassword, 2)
+            AddRow(Strings2.SenderCaption, txtSender, 3)
+            Setup(Strings2.SmsGatewayATitle, 380, 175)
         End Sub
 
         Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load

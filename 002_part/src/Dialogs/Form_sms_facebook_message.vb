@@ -1,5 +1,8 @@
-' Form_sms_facebook_message: the settings of the GSM modem (port, baud rate, PIN) in the sender's settings file and the front end's store.
 Namespace LorneVia_Config
+    ''' <summary>
+    ''' The settings of the GSM modem (port, baud rate, PIN) in the sender's settings file and the
+    ''' front end's store.
+    ''' </summary>
     Public Class Form_sms_facebook_message
         Inherits DialogForm
 
@@ -8,10 +11,10 @@ Namespace LorneVia_Config
         Private ReadOnly txtPin As New TextBox With {.UseSystemPasswordChar = True}
 
         Public Sub New()
-            AddRow("Port", txtPort, 0)
-            AddRow("Baud rate", txtBaudRate, 1)
-            AddRow("SIM PIN", txtPin, 2)
-            Setup("GSM modem settings", 380, 145)
+            AddRow(Strings2.PortCaption, txtPort, 0)
+            AddRow(Strings2.BaudRateCaption, txtBaudRate, 1)
+            AddRow(Strings2.SimPinCaption, txtPin, 2)
+            Setup(Strings2.GsmModemTitle, 380, 145)
         End Sub
 
         Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -1,5 +1,8 @@
-' Form_sms_facebook_post: the settings of SMS gateway API B (address, token, sender) in the sender's settings file of the profile.
 Namespace LorneVia_Config
+    ''' <summary>
+    ''' The settings of SMS gateway API B (address, token, sender) in the sender's settings file of
+    ''' the profile.
+    ''' </summary>
     Public Class Form_sms_facebook_post
         Inherits DialogForm
 
@@ -8,10 +11,10 @@ Namespace LorneVia_Config
         Private ReadOnly txtSender As New TextBox
 
         Public Sub New()
-            AddRow("API address", txtUrl, 0)
-            AddRow("Token", txtToken, 1)
-            AddRow("Sender", txtSender, 2)
-            Setup("SMS gateway B settings", 380, 145)
+            AddRow(Strings2.ApiAddressCaption, txtUrl, 0)
+            AddRow(Strings2.TokenCaption, txtToken, 1)
+            AddRow(Strings2.SenderCaption, txtSender, 2)
+            Setup(Strings2.SmsGatewayBTitle, 380, 145)
         End Sub
 
         Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -1,25 +1,28 @@
-' UpdateSettingsForm: whether the program checks for updates at start and the address it checks, in the front end's settings store.
 Namespace 넆
+    ''' <summary>
+    ''' Whether the program checks for updates at start and the address it checks, in the front
+    ''' end's settings store.
+    ''' </summary>
     Public Class UpdateSettingsForm
         Inherits DialogForm
 
-        Private ReadOnly chkCheckForUpdates As New CheckBox With {.Text = "Check for updates at start", .AutoSize = True, .Location = New Point(12, 12)}
+        Private ReadOnly chkCheckForUpdates As New CheckBox With {.Text = Strings2.CheckForUpdatesText, .AutoSize = True, .Location = New Point(12, 12)}
         Private ReadOnly txtUpdateUrl As New TextBox
 
         Public Sub New()
             Me.Controls.Add(chkCheckForUpdates)
-            AddRow("Update address", txtUpdateUrl, 1)
-            Setup("Update settings", 380, 115)
+            AddRow(Strings2.UpdateAddressCaption, txtUpdateUrl, 1)
+            Setup(Strings2.UpdateSettingsTitle, 380, 115)
         End Sub
 
         Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
-            chkCheckForUpdates.Checked = Common.Settings("CheckForUpdates").ToLower() = "true"
-            txtUpdateUrl.Text = Common.Settings("UpdateUrl")
+            chkCheckForUpdates.Checked = Common.Settings(Strings2.CheckForUpdatesKey).ToLower() = Strings2.TrueText
+            txtUpdateUrl.Text = Common.Settings(Strings2.UpdateUrlKey)
         End Sub
 
         Protected Overrides Sub Save()
-            Common.Settings("CheckForUpdates") = chkCheckForUpdates.Checked.ToString()
-            Common.Settings("UpdateUrl") = txtUpdateUrl.Text
+            Common.Settings(Strings2.CheckForUpdatesKey) = chkCheckForUpdates.Checked.ToString()
+            Common.Settings(Strings2.UpdateUrlKey) = txtUpdateUrl.Text
             Common.Settings.Save(False)
             Me.Close()
         End Sub
