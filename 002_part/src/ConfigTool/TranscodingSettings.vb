@@ -148,7 +148,7 @@ Public Class TranscodingSettings
 
         Try
             If configGroup(0).Length > 0 Then
-                ' Copy default config file to the profile folder if missing
+                ' Copy default config file to the config folder if missing
                 If Not IO.File.Exists(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0)) Then
                     Dim strExeFilePath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
                     strExeFilePath = New Uri(strExeFilePath).LocalPath

@@ -67,7 +67,7 @@ Namespace 넆
                 BankAccountSelector.ShowDialog()
             End If
 
-            ' Without a valid licence, test mode is forced on. The CheckedChanged handler also
+            ' Without encryption, test mode is forced on. The CheckedChanged handler also
             ' re-checks it when the saved setting is loaded below.
             If Program.License.IsValid() = False Then
                 chkTestmode.Checked = True
@@ -152,7 +152,7 @@ Namespace 넆
             Common.Settings("supplementalEmailEnabled") = chkClientContactSupplemental.Checked
             Common.Settings("supplementalEmails") = String.Join(",", selValue.ToArray)
 
-            ' Sync, then save, then reload the main window's profile, so it sees the new
+            ' Sync, then save, then reload the parent's overdue settings, so it sees the new
             ' values.
             Common.Settings.syncSettings.OverdueSettings(True)
             Common.Settings.syncSettings.saveSettings()

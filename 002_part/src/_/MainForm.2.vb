@@ -397,8 +397,8 @@ Partial Public Class MainForm
 
     Private Sub sendWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW_Refresh_Data_Licence_All_App.DoWork
         Dim arr As New List(Of String)
-        ' The ids of the rows checked in column 0 are joined and written to a temporary file.
-        ' Only that file's path goes on the command line, not the list itself.
+        ' Column 0 of the selected rows is joined and written to a temporary file. Only that
+        ' file's path goes on the command line, not the list itself.
         For Each item As Object In Common.GetSelected(Dgv_Wszystkie_Licencje, 0)
             Dim a As String
 

@@ -159,7 +159,7 @@ Namespace 넆
                 If Regex.IsMatch(newProfileName, Strings2.ProfileNamePattern()) Then
                     Common.Settings.CreateProfile(newProfileName)
                     ' Each pass removes whatever sits at index 2, so the first two entries stay
-                    ' and everything after them goes, separator too. The bound is read once, giving
+                    ' and every profile entry after them goes. The bound is read once, giving
                     ' Count minus 2 passes; with two or fewer entries the loop does not run.
                     For i As Integer = 2 To PlikToolStripMenuItem.DropDownItems.Count - 1
                         PlikToolStripMenuItem.DropDownItems.RemoveAt(2)
