@@ -1,4 +1,4 @@
-' Stand-in for Microsoft.VisualBasic.PowerPacks: ShapeContainer that paints LineShapes, kept behind the other controls.
+' Stand-in for Microsoft.VisualBasic.PowerPacks: ShapeContainer that paints LineShapes.
 Imports System.Collections.Generic
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -22,27 +22,11 @@ Namespace Microsoft.VisualBasic.PowerPacks
     Public Class ShapeContainer
         Inherits UserControl
 
-        Private Const WM_NCHITTEST As Integer = &H84
-        Private Const HTTRANSPARENT As Integer = -1
-
         Public ReadOnly Property Shapes As New List(Of Shape)
 
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             BackColor = Color.Transparent
-        End Sub
-
-        Protected Overrides Sub OnParentChanged(e As EventArgs)
-            MyBase.OnParentChanged(e)
-            If Parent IsNot Nothing Then SendToBack()
-        End Sub
-
-        Protected Overrides Sub WndProc(ByRef m As Message)
-            If m.Msg = WM_NCHITTEST Then
-                m.Result = New IntPtr(HTTRANSPARENT)
-                Return
-            End If
-            MyBase.WndProc(m)
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)

@@ -62,10 +62,6 @@ Module SmtpHost
                     send("250-8BITMIME")
                     send("250-DSN")
                     send("250 SIZE 52428800")
-                Case "HELO"
-                    mailFrom = Nothing
-                    rcpts.Clear()
-                    send("250 127.0.0.1 Hello " & arg)
                 Case "AUTH"
                     If authed Then
                         send("503 5.5.1 Already authenticated")
@@ -159,12 +155,6 @@ Module SmtpHost
                     mailFrom = Nothing
                     rcpts.Clear()
                     send("250 2.0.0 OK queued as " & name)
-                Case "RSET"
-                    mailFrom = Nothing
-                    rcpts.Clear()
-                    send("250 2.0.0 OK")
-                Case "NOOP"
-                    send("250 2.0.0 OK")
                 Case "QUIT"
                     send("221 2.0.0 Bye")
                     Return

@@ -13,7 +13,6 @@ Module Program
             Console.Error.WriteLine("usage: SqlServer <port> <sqlite-database-file> <schema.sql>")
             Return 2
         End If
-        Encoding.RegisterProvider(CodePagesEncodingProvider.Instance)
         DbFile = Path.GetFullPath(args(1))
         Using c = SqlRunner.Open()
             Dim cmd = c.CreateCommand()
@@ -61,10 +60,6 @@ Class TdsConnection
                         Dim start = BitConverter.ToInt32(data, 0) ' skip ALL_HEADERS
                         Send(runner.Execute(Encoding.Unicode.GetString(data, start, data.Length - start), Nothing, False))
                     Case 3 : Send(Rpc(data))
-                    Case 6
-                        Dim ms As New MemoryStream, w As New BinaryWriter(ms)
-                        Tok.Done(w, &HFD, &H20, 0, 0)
-                        Send(ms.ToArray())
                 End Select
             Loop
         Catch ex As IOException
@@ -150,19 +145,10 @@ Class TdsConnection
         w.Write(oldValue)
     End Sub
 
-    ' RPC request: sp_executesql with the statement, the parameter list and the parameter values.
+    ' RPC request: sp_executesql (SqlClient sends it as procedure id 10) with the statement, the
+    ' parameter list and the parameter values.
     Private Function Rpc(d As Byte()) As Byte()
-        Dim p = BitConverter.ToInt32(d, 0)
-        Dim nameLen = BitConverter.ToUInt16(d, p) : p += 2
-        Dim proc As String
-        If nameLen = &HFFFF Then
-            proc = If(BitConverter.ToUInt16(d, p) = 10, "sp_executesql", "#" & BitConverter.ToUInt16(d, p))
-            p += 2
-        Else
-            proc = Encoding.Unicode.GetString(d, p, nameLen * 2)
-            p += nameLen * 2
-        End If
-        p += 2 ' option flags
+        Dim p = BitConverter.ToInt32(d, 0) + 6 ' skip ALL_HEADERS, &HFFFF, procedure id, option flags
         Dim values As New List(Of Object)
         Dim params As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         While p < d.Length
@@ -172,108 +158,34 @@ Class TdsConnection
             values.Add(v)
             If values.Count > 2 Then params(name) = v
         End While
-        If Not proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) OrElse values.Count = 0 Then
-            Return runner.ErrorReply("Could not find stored procedure '" & proc & "'.")
-        End If
         Return runner.Execute(CStr(values(0)), params, True)
     End Function
 
-    ' One TYPE_INFO and value of an RPC parameter, as a .NET value (DBNull for NULL).
+    ' One TYPE_INFO and value of an RPC parameter, as a .NET value (DBNull for NULL). SqlClient sends
+    ' the program's values as int (INTN), decimal (NUMERICN), datetime (DATETIMN) and nvarchar.
     Private Shared Function ReadValue(d As Byte(), ByRef p As Integer) As Object
         Dim t = d(p) : p += 1
-        Dim kind = 1, size = 0, scale = 0 ' kind: 0 fixed, 1 byte length, 2 ushort length, 3 PLP, 4 long length
+        Dim scale = 0, n As Integer
         Select Case t
-            Case &H1F : kind = 0 : size = 0
-            Case &H30, &H32 : kind = 0 : size = 1
-            Case &H34 : kind = 0 : size = 2
-            Case &H38, &H3A, &H3B, &H7A : kind = 0 : size = 4
-            Case &H3C, &H3D, &H3E, &H7F : kind = 0 : size = 8
-            Case &H28
-            Case &H29, &H2A, &H2B : scale = d(p) : p += 1
-            Case &H37, &H3F, &H6A, &H6C : scale = d(p + 2) : p += 3
-            Case &HA5, &HAD, &HA7, &HAF, &HE7, &HEF
-                kind = If(BitConverter.ToUInt16(d, p) = &HFFFF, 3, 2)
-                p += 2
-                If t <> &HA5 AndAlso t <> &HAD Then p += 5
-            Case &H22, &H23, &H63
-                kind = 4
-                p += If(t = &H22, 4, 9)
-            Case Else : p += 1
+            Case &H6C : scale = d(p + 2) : p += 3 ' length, precision, scale
+            Case &HE7 : p += 7 ' max length, collation
+            Case Else : p += 1 ' length
         End Select
-        Dim b As Byte()
-        Select Case kind
-            Case 0
-                If t = &H1F Then Return DBNull.Value
-                b = New Byte(size - 1) {}
-            Case 1
-                b = New Byte(d(p) - 1) {} : p += 1
-                If b.Length = 0 Then Return DBNull.Value
-            Case 2
-                Dim n = BitConverter.ToUInt16(d, p) : p += 2
-                If n = &HFFFF Then Return DBNull.Value
-                b = New Byte(n - 1) {}
-            Case 4
-                Dim n = BitConverter.ToInt32(d, p) : p += 4
-                If n = -1 Then Return DBNull.Value
-                b = New Byte(n - 1) {}
-            Case Else
-                p += 8
-                If BitConverter.ToUInt64(d, p - 8) = UInt64.MaxValue Then Return DBNull.Value
-                Dim ms As New MemoryStream
-                Do
-                    Dim n = BitConverter.ToInt32(d, p) : p += 4
-                    If n = 0 Then Exit Do
-                    ms.Write(d, p, n) : p += n
-                Loop
-                Return Decode(t, ms.ToArray(), scale)
-        End Select
-        Buffer.BlockCopy(d, p, b, 0, b.Length)
-        p += b.Length
-        Return Decode(t, b, scale)
-    End Function
-
-    Private Shared Function Decode(t As Byte, b As Byte(), scale As Integer) As Object
+        If t = &HE7 Then
+            n = BitConverter.ToUInt16(d, p) : p += 2
+            If n = &HFFFF Then Return DBNull.Value
+        Else
+            n = d(p) : p += 1
+            If n = 0 Then Return DBNull.Value
+        End If
+        Dim b(n - 1) As Byte
+        Buffer.BlockCopy(d, p, b, 0, n)
+        p += n
         Select Case t
-            Case &H30, &H34, &H38, &H7F, &H26
-                Select Case b.Length
-                    Case 1 : Return CLng(b(0))
-                    Case 2 : Return CLng(BitConverter.ToInt16(b, 0))
-                    Case 4 : Return CLng(BitConverter.ToInt32(b, 0))
-                    Case Else : Return BitConverter.ToInt64(b, 0)
-                End Select
-            Case &H32, &H68 : Return b(0) <> 0
-            Case &H3B, &H3E, &H6D : Return If(b.Length = 4, CDbl(BitConverter.ToSingle(b, 0)), BitConverter.ToDouble(b, 0))
-            Case &H3C, &H7A, &H6E
-                If b.Length = 4 Then Return BitConverter.ToInt32(b, 0) / 10000D
-                Return ((CLng(BitConverter.ToInt32(b, 0)) << 32) Or BitConverter.ToUInt32(b, 4)) / 10000D
-            Case &H3A, &H3D, &H6F
-                If b.Length = 4 Then Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToUInt16(b, 0)).AddMinutes(BitConverter.ToUInt16(b, 2))
-                Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(b, 0)).AddTicks(CLng(BitConverter.ToUInt32(b, 4) * 100000.0 / 3))
-            Case &H28 : Return DateFrom(b, 0)
-            Case &H29 : Return New DateTime(TimeTicks(b, b.Length, scale)).ToString("HH:mm:ss")
-            Case &H2A : Return DateFrom(b, b.Length - 3).AddTicks(TimeTicks(b, b.Length - 3, scale))
-            Case &H2B
-                Return DateFrom(b, b.Length - 5).AddTicks(TimeTicks(b, b.Length - 5, scale)).AddMinutes(BitConverter.ToInt16(b, b.Length - 2))
-            Case &H37, &H3F, &H6A, &H6C
-                Dim m(11) As Byte
-                Array.Copy(b, 1, m, 0, Math.Min(12, b.Length - 1))
-                Return New Decimal(BitConverter.ToInt32(m, 0), BitConverter.ToInt32(m, 4), BitConverter.ToInt32(m, 8), b(0) = 0, CByte(scale))
-            Case &HE7, &HEF, &H63 : Return Encoding.Unicode.GetString(b)
-            Case &HA7, &HAF, &H23 : Return Encoding.GetEncoding(1252).GetString(b)
-            Case &H24 : Return New Guid(b).ToString()
-            Case Else : Return b
+            Case &H26 : Return CLng(BitConverter.ToInt32(b, 0))
+            Case &H6F : Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(b, 0)).AddTicks(CLng(BitConverter.ToUInt32(b, 4) * 100000.0 / 3))
+            Case &H6C : Return New Decimal(BitConverter.ToInt32(b, 1), BitConverter.ToInt32(b, 5), BitConverter.ToInt32(b, 9), b(0) = 0, CByte(scale)) ' sign, 16-byte magnitude
+            Case Else : Return Encoding.Unicode.GetString(b)
         End Select
-    End Function
-
-    Private Shared Function DateFrom(b As Byte(), i As Integer) As DateTime
-        Return New DateTime(1, 1, 1).AddDays(b(i) Or (CInt(b(i + 1)) << 8) Or (CInt(b(i + 2)) << 16))
-    End Function
-
-    Private Shared Function TimeTicks(b As Byte(), n As Integer, scale As Integer) As Long
-        Dim v As Long = 0
-        For i = n - 1 To 0 Step -1
-            v = (v << 8) Or b(i)
-        Next
-        Return v * CLng(Math.Pow(10, 7 - scale))
     End Function
 End Class

@@ -2,7 +2,6 @@
 Imports System.Data
 Imports System.Globalization
 Imports System.IO
-Imports System.Numerics
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports Microsoft.Data.Sqlite
@@ -21,16 +20,9 @@ Class SqlRunner
         Return c
     End Function
 
-    ' The few T-SQL forms that SQLite does not take as they are.
+    ' The one T-SQL form the program sends that SQLite does not take: the dbo schema prefix.
     Shared Function Translate(sql As String) As String
-        Const I = RegexOptions.IgnoreCase
-        sql = Regex.Replace(sql, "\[dbo\]\.|\bdbo\.", "", I)
-        sql = Regex.Replace(sql, "\bGETDATE\s*\(\s*\)", "datetime('now','localtime')", I)
-        sql = Regex.Replace(sql, "\bISNULL\s*\(", "IFNULL(", I)
-        sql = Regex.Replace(sql, "\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I)
-        Dim m = Regex.Match(sql, "(" & Lead & "SELECT\s+(?:DISTINCT\s+)?)TOP\s*\(?\s*(\d+|@\w+)\s*\)?\s", I)
-        If m.Success Then sql = m.Groups(1).Value & sql.Substring(m.Length).TrimEnd() & " LIMIT " & m.Groups(2).Value
-        Return sql
+        Return Regex.Replace(sql, "\[dbo\]\.|\bdbo\.", "", RegexOptions.IgnoreCase)
     End Function
 
     ' Splits a batch at the semicolons outside quotes, brackets and comments.
@@ -89,13 +81,6 @@ Class SqlRunner
         Return result
     End Function
 
-    Function ErrorReply(message As String) As Byte()
-        Dim ms As New MemoryStream, w As New BinaryWriter(ms)
-        ErrorToken(w, message)
-        Tok.Done(w, &HFD, 2, 0, 0)
-        Return ms.ToArray()
-    End Function
-
     Private Shared Sub ErrorToken(w As BinaryWriter, message As String)
         Dim m = Regex.Match(message, "^SQLite Error \d+: '(.*)'\.$", RegexOptions.Singleline)
         If m.Success Then message = m.Groups(1).Value
@@ -107,7 +92,7 @@ Class SqlRunner
     End Sub
 
     Private Class Column
-        Public Name As String, Kind As String, Size As Integer, Precision As Integer = 18, Scale As Integer, Plp As Boolean
+        Public Name As String, Kind As String, Size As Integer
     End Class
 
     Private Sub RunStatement(sql As String, params As Dictionary(Of String, Object), w As BinaryWriter, ByRef status As Integer, ByRef curCmd As Integer, ByRef count As Long)
@@ -153,11 +138,11 @@ Class SqlRunner
     Private Shared Function ToSqlite(v As Object) As Object
         If TypeOf v Is DateTime Then Return CDate(v).ToString("yyyy-MM-dd HH:mm:ss", Inv)
         If TypeOf v Is Decimal Then Return CDbl(v)
-        If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
         Return v
     End Function
 
-    ' Column type: the declared type of the table column, else the type of the first non-null value.
+    ' Column type: the declared type of the table column (the schema's datetime, money, int, bit,
+    ' nvarchar), else the type of the first non-null value (integer, real or text).
     Private Function MakeColumn(name As String, info As DataRow, rows As List(Of Object()), i As Integer) As Column
         Dim c As New Column With {.Name = name, .Kind = "nvarchar"}
         Dim declared As String = Nothing
@@ -166,32 +151,16 @@ Class SqlRunner
             SQLitePCL.raw.sqlite3_table_column_metadata(db.Handle, CStr(info("BaseCatalogName")), CStr(info("BaseTableName")), CStr(info("BaseColumnName")), declared, coll, nn, pk, ai)
         End If
         If Not String.IsNullOrEmpty(declared) Then
-            Dim t = declared.ToLowerInvariant()
-            Dim word = Regex.Match(t, "^\s*(\w+)").Groups(1).Value
+            Dim word = Regex.Match(declared.ToLowerInvariant(), "^\s*(\w+)").Groups(1).Value
             Select Case word
-                Case "datetime", "datetime2", "smalldatetime", "date", "datetimeoffset" : c.Kind = "datetime"
-                Case "money", "smallmoney" : c.Kind = "money"
-                Case "tinyint" : c.Kind = "int" : c.Size = 1
-                Case "smallint" : c.Kind = "int" : c.Size = 2
-                Case "int", "integer" : c.Kind = "int" : c.Size = 4
-                Case "bigint" : c.Kind = "int" : c.Size = 8
-                Case "bit", "boolean" : c.Kind = "bit"
-                Case "float", "real", "double" : c.Kind = "float"
-                Case "binary", "varbinary", "image", "blob" : c.Kind = "binary"
-                Case "decimal", "numeric"
-                    c.Kind = "decimal"
-                    Dim m = Regex.Match(t, "\(\s*(\d+)\s*(?:,\s*(\d+))?")
-                    If m.Success Then c.Precision = CInt(m.Groups(1).Value)
-                    If m.Groups(2).Success Then c.Scale = CInt(m.Groups(2).Value)
+                Case "datetime", "money", "bit" : c.Kind = word
+                Case "int" : c.Kind = "int" : c.Size = 4
             End Select
         Else
             Dim first = rows.Select(Function(row) row(i)).FirstOrDefault(Function(v) Not IsDBNull(v))
             If TypeOf first Is Long Then c.Kind = "int" : c.Size = 8
             If TypeOf first Is Double Then c.Kind = "float"
-            If TypeOf first Is Byte() Then c.Kind = "binary"
         End If
-        If c.Kind = "nvarchar" Then c.Plp = rows.Any(Function(row) Not IsDBNull(row(i)) AndAlso Convert.ToString(row(i), Inv).Length > 4000)
-        If c.Kind = "binary" Then c.Plp = rows.Any(Function(row) TypeOf row(i) Is Byte() AndAlso CType(row(i), Byte()).Length > 8000)
         Return c
     End Function
 
@@ -205,9 +174,7 @@ Class SqlRunner
                 Case "float" : w.Write(New Byte() {&H6D, 8})
                 Case "money" : w.Write(New Byte() {&H6E, 8})
                 Case "datetime" : w.Write(New Byte() {&H6F, 8})
-                Case "decimal" : w.Write(New Byte() {&H6A, 17, c.Precision, c.Scale})
-                Case "binary" : w.Write(CByte(&HA5)) : w.Write(CUShort(If(c.Plp, &HFFFF, 8000)))
-                Case Else : w.Write(CByte(&HE7)) : w.Write(CUShort(If(c.Plp, &HFFFF, 8000))) : w.Write(Collation)
+                Case Else : w.Write(CByte(&HE7)) : w.Write(CUShort(8000)) : w.Write(Collation)
             End Select
             w.Write(Tok.BVarchar(c.Name))
         Next
@@ -221,13 +188,7 @@ Class SqlRunner
 
     Private Shared Sub WriteValue(w As BinaryWriter, c As Column, v As Object)
         If IsDBNull(v) Then
-            If c.Plp Then
-                w.Write(ULong.MaxValue)
-            ElseIf c.Kind = "nvarchar" OrElse c.Kind = "binary" Then
-                w.Write(CUShort(&HFFFF))
-            Else
-                w.Write(CByte(0))
-            End If
+            If c.Kind = "nvarchar" Then w.Write(CUShort(&HFFFF)) Else w.Write(CByte(0))
             Return
         End If
         Select Case c.Kind
@@ -248,28 +209,9 @@ Class SqlRunner
                 Dim ticks = CLng(Math.Round(d.TimeOfDay.Ticks * 300.0 / TimeSpan.TicksPerSecond))
                 If ticks >= 300L * 86400 Then days += 1 : ticks = 0
                 w.Write(CByte(8)) : w.Write(days) : w.Write(CUInt(ticks))
-            Case "decimal"
-                Dim s = Math.Round(ToDecimal(v), c.Scale, MidpointRounding.AwayFromZero).ToString("F" & c.Scale, Inv)
-                Dim mag = BigInteger.Parse(s.TrimStart("-"c).Replace(".", ""), Inv).ToByteArray()
-                Dim bytes(15) As Byte
-                Array.Copy(mag, bytes, Math.Min(16, mag.Length))
-                w.Write(CByte(17)) : w.Write(CByte(If(s.StartsWith("-"), 0, 1))) : w.Write(bytes)
             Case Else
-                Dim b As Byte()
-                If c.Kind = "binary" Then
-                    b = If(TypeOf v Is Byte(), v, Encoding.UTF8.GetBytes(Convert.ToString(v, Inv)))
-                ElseIf TypeOf v Is Byte() Then
-                    b = Encoding.Unicode.GetBytes(Encoding.UTF8.GetString(CType(v, Byte())))
-                Else
-                    b = Encoding.Unicode.GetBytes(Convert.ToString(v, Inv))
-                End If
-                If c.Plp Then
-                    w.Write(CULng(b.Length))
-                    If b.Length > 0 Then w.Write(b.Length) : w.Write(b)
-                    w.Write(0)
-                Else
-                    w.Write(CUShort(b.Length)) : w.Write(b)
-                End If
+                Dim b = Encoding.Unicode.GetBytes(Convert.ToString(v, Inv))
+                w.Write(CUShort(b.Length)) : w.Write(b)
         End Select
     End Sub
 

@@ -81,11 +81,7 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def,
     int insec = 0;
     size_t vp, n;
 
-    if (!app || !key) {
-        if (buf && size > 0) buf[0] = 0;
-        return 0;
-    }
-    f = file ? fopen(file, "r") : NULL;
+    f = fopen(file, "r");
     if (f) {
         while (fgets(line, sizeof line, f)) {
             if (header_name(line, name, sizeof name)) {
@@ -114,7 +110,6 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def,
 static void ansi_back(const char *arg)
 {
     char *s = (char *)arg, *d = (char *)arg;
-    if (!s) return;
     for (; *s; s++)
         if (((unsigned char)*s & 0xC0) != 0x80) *d++ = ((unsigned char)*s & 0x80) ? '?' : *s;
     *d = 0;
@@ -126,21 +121,15 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
     char **lines = NULL;
     int n = 0, cap = 0, i, s = -1, e, found = -1, last;
     char line[1024], name[1024], a[1024];
-    const char *eol = "\r\n";
     int ok;
 
-    if (!app || !file) return 0;
     strncpy(a, app, sizeof a - 1);
     a[sizeof a - 1] = 0;
 
     f = fopen(file, "r");
     if (f) {
-        int seen_lf = 0, seen_crlf = 0;
         while (fgets(line, sizeof line, f)) {
             size_t len = strlen(line);
-            if (len && line[len - 1] == '\n') {
-                if (len > 1 && line[len - 2] == '\r') seen_crlf = 1; else seen_lf = 1;
-            }
             while (len && (line[len - 1] == '\n' || line[len - 1] == '\r')) line[--len] = 0;
             if (n == cap) {
                 cap = cap ? cap * 2 : 64;
@@ -149,7 +138,6 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
             lines[n++] = strdup(line);
         }
         fclose(f);
-        if (seen_lf && !seen_crlf) eol = "\n";
     }
 
     for (i = 0; i < n; i++)
@@ -166,7 +154,7 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
         return 0;
     }
 
-    if (s >= 0 && key) {
+    if (s >= 0) {
         last = s;
         for (i = s + 1; i < e; i++) {
             if (found < 0 && key_matches(lines[i], key, NULL)) found = i;
@@ -176,16 +164,13 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
         last = -1;
     }
 
+    /* Lines end in LF, as in the settings.ini each profile starts from. */
     for (i = 0; i < n; i++) {
-        if (s >= 0 && !key && i >= s && i < e) continue;      /* delete the section */
-        if (i == found) {
-            if (value) fprintf(f, "%s=%s%s", key, value, eol);
-            continue;                                           /* replaced or deleted */
-        }
-        fprintf(f, "%s%s", lines[i], eol);
-        if (i == last && found < 0 && value) fprintf(f, "%s=%s%s", key, value, eol);
+        if (i == found) fprintf(f, "%s=%s\n", key, value);     /* replaced */
+        else fprintf(f, "%s\n", lines[i]);
+        if (i == last && found < 0) fprintf(f, "%s=%s\n", key, value);
     }
-    if (s < 0 && key && value) fprintf(f, "[%s]%s%s=%s%s", app, eol, key, value, eol);
+    if (s < 0) fprintf(f, "[%s]\n%s=%s\n", app, key, value);
 
     ok = fclose(f) == 0;
     for (i = 0; i < n; i++) free(lines[i]);
