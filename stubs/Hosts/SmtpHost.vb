@@ -63,10 +63,6 @@ Module SmtpHost
                     send("250-DSN")
                     send("250 SIZE 52428800")
                 Case "AUTH"
-                    If authed Then
-                        send("503 5.5.1 Already authenticated")
-                        Continue Do
-                    End If
                     Dim parts = arg.Split(New Char() {" "c}, 2, StringSplitOptions.RemoveEmptyEntries)
                     Dim mech = If(parts.Length > 0, parts(0).ToUpperInvariant(), "")
                     Dim initial = If(parts.Length > 1, parts(1), Nothing)
@@ -77,11 +73,7 @@ Module SmtpHost
                             send("334 ")
                             initial = ReadText(input)
                         End If
-                        Dim fields = Decode(initial)?.Split(ChrW(0))
-                        If fields Is Nothing OrElse fields.Length <> 3 Then
-                            send("501 5.5.2 Cannot decode response")
-                            Continue Do
-                        End If
+                        Dim fields = Decode(initial).Split(ChrW(0))
                         u = fields(1)
                         p = fields(2)
                     ElseIf mech = "LOGIN" Then
@@ -90,17 +82,8 @@ Module SmtpHost
                             initial = ReadText(input)
                         End If
                         u = Decode(initial)
-                        If u IsNot Nothing Then
-                            send("334 UGFzc3dvcmQ6")
-                            p = Decode(ReadText(input))
-                        End If
-                        If p Is Nothing Then
-                            send("501 5.5.2 Cannot decode response")
-                            Continue Do
-                        End If
-                    Else
-                        send("504 5.5.4 Unrecognized authentication type")
-                        Continue Do
+                        send("334 UGFzc3dvcmQ6")
+                        p = Decode(ReadText(input))
                     End If
                     If u = mUser AndAlso p = mPassword Then
                         authed = True
@@ -109,40 +92,19 @@ Module SmtpHost
                         send("535 5.7.8 Authentication credentials invalid")
                     End If
                 Case "MAIL"
-                    Dim addr As String = Nothing
-                    Dim params As String() = Nothing
                     If Not authed Then
                         send("530 5.7.0 Authentication required")
-                    ElseIf Not ParsePath(arg, "FROM:", addr, params) Then
-                        send("501 5.5.4 Syntax: MAIL FROM:<address>")
                     Else
-                        mailFrom = addr
+                        mailFrom = ParsePath(arg)(0)
                         rcpts.Clear()
                         send("250 2.1.0 Sender OK")
                     End If
                 Case "RCPT"
-                    Dim addr As String = Nothing
-                    Dim params As String() = Nothing
-                    If Not authed Then
-                        send("530 5.7.0 Authentication required")
-                    ElseIf mailFrom Is Nothing Then
-                        send("503 5.5.1 Need MAIL command")
-                    ElseIf Not ParsePath(arg, "TO:", addr, params) Then
-                        send("501 5.5.4 Syntax: RCPT TO:<address>")
-                    Else
-                        Dim notify = params.FirstOrDefault(Function(x) x.StartsWith("NOTIFY=", StringComparison.OrdinalIgnoreCase))
-                        rcpts.Add({addr, notify?.Substring(7)})
-                        send("250 2.1.5 Recipient OK")
-                    End If
+                    Dim parts = ParsePath(arg)
+                    Dim notify = parts.Skip(1).FirstOrDefault(Function(x) x.StartsWith("NOTIFY=", StringComparison.OrdinalIgnoreCase))
+                    rcpts.Add({parts(0), notify?.Substring(7)})
+                    send("250 2.1.5 Recipient OK")
                 Case "DATA"
-                    If Not authed Then
-                        send("530 5.7.0 Authentication required")
-                        Continue Do
-                    End If
-                    If mailFrom Is Nothing OrElse rcpts.Count = 0 Then
-                        send("503 5.5.1 Need MAIL and RCPT commands")
-                        Continue Do
-                    End If
                     send("354 Start mail input; end with <CRLF>.<CRLF>")
                     Dim body As New MemoryStream()
                     Do
@@ -164,23 +126,11 @@ Module SmtpHost
         Loop
     End Sub
 
-    ' "FROM:<a@b> SIZE=10 BODY=8BITMIME" -> address and parameters
-    Private Function ParsePath(arg As String, prefix As String, ByRef addr As String, ByRef params As String()) As Boolean
-        If Not arg.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) Then Return False
-        Dim rest = arg.Substring(prefix.Length).Trim()
-        If rest.StartsWith("<") Then
-            Dim e = rest.IndexOf(">"c)
-            If e < 0 Then Return False
-            addr = rest.Substring(1, e - 1)
-            rest = rest.Substring(e + 1)
-        Else
-            Dim e = rest.IndexOf(" "c)
-            If e < 0 Then e = rest.Length
-            addr = rest.Substring(0, e)
-            rest = rest.Substring(e)
-        End If
-        params = rest.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
-        Return True
+    ' "FROM:<a@b> SIZE=10 BODY=8BITMIME" -> {address, parameters...}
+    Private Function ParsePath(arg As String) As String()
+        Dim rest = arg.Substring(arg.IndexOf("<"c) + 1)
+        Dim e = rest.IndexOf(">"c)
+        Return {rest.Substring(0, e)}.Concat(rest.Substring(e + 1).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)).ToArray()
     End Function
 
     Private Function Save(from As String, rcpts As List(Of String()), body As Byte()) As String
@@ -200,14 +150,9 @@ Module SmtpHost
         Return name
     End Function
 
-    ' base64 -> text; Nothing when missing, "*" (cancel) or not base64
+    ' base64 -> text
     Private Function Decode(s As String) As String
-        If s Is Nothing OrElse s = "*" Then Return Nothing
-        Try
-            Return Encoding.UTF8.GetString(Convert.FromBase64String(s.Trim()))
-        Catch ex As FormatException
-            Return Nothing
-        End Try
+        Return Encoding.UTF8.GetString(Convert.FromBase64String(s.Trim()))
     End Function
 
     Private Function ReadText(s As Stream) As String
