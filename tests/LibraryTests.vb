@@ -69,14 +69,26 @@ Public Class LibraryTests
 
     <Fact>
     Public Sub InterestFollowsTheRateTableInBothParts()
-        Dim due As Date = Today.AddDays(-30)
-        While due.DayOfWeek = DayOfWeek.Saturday Or due.DayOfWeek = DayOfWeek.Sunday
-            due = due.AddDays(-1)
-        End While
-        Dim expected As Decimal = Math.Round(36500D * 0.1D / 365 * (Today - due).Days, 2)
-        Assert.Equal(expected, New 넆.OdpisWartosci().WyliczOdpis(due, 36500D))
-        Assert.Equal(expected, New InterestCalculator().Calculate(due, 36500D))
-        Assert.Equal(0D, New InterestCalculator().Calculate(Today.AddDays(1), 36500D))
+        ' Rates: 10 from 2020-01-01 (seed) and 20 from 100 days ago, so 36500 earns 10 or 20 a day.
+        Dim newer As Date = Today.AddDays(-100)
+        Database.Execute("insert into [dbo].[SlownikiSpadkuOdpisuWartosci] values (@p0, @p1)", newer, 20D)
+        Try
+            Dim cases As New Dictionary(Of Date, Decimal)
+            For Each due As Date In {Today.AddDays(-30), Today.AddDays(-200)}
+                While due.DayOfWeek = DayOfWeek.Saturday Or due.DayOfWeek = DayOfWeek.Sunday
+                    due = due.AddDays(-1)
+                End While
+                cases(due) = If(due > newer, 20 * (Today - due).Days, 20 * ((Today - newer).Days + 1) + 10 * (newer.AddDays(-1) - due).Days)
+            Next
+            cases(#6/3/2019#) = 20 * ((Today - newer).Days + 1) + 10 * ((newer.AddDays(-1) - #1/1/2020#).Days + 1)
+            For Each item In cases
+                Assert.Equal(item.Value, New 넆.OdpisWartosci().WyliczOdpis(item.Key, 36500D))
+                Assert.Equal(item.Value, New InterestCalculator().Calculate(item.Key, 36500D))
+            Next
+            Assert.Equal(0D, New InterestCalculator().Calculate(Today.AddDays(1), 36500D))
+        Finally
+            Database.Execute("delete from [dbo].[SlownikiSpadkuOdpisuWartosci] where [DataObowiazywania] = @p0", newer)
+        End Try
     End Sub
 
     <Fact>

@@ -19,7 +19,7 @@ Public Class InterestCalculator
         If dueDate.DayOfWeek = DayOfWeek.Saturday Then dueDate = dueDate.AddDays(2)
         If dueDate.DayOfWeek = DayOfWeek.Sunday Then dueDate = dueDate.AddDays(1)
         Dim periodEnd As Date = Today, total As Decimal = 0
-        For Each rate As KeyValuePair(Of DateTime, Decimal) In rates
+        For Each rate As KeyValuePair(Of DateTime, Decimal) In rates.Reverse()
             If rate.Key < dueDate Then
                 total += amount * (rate.Value / 100) / 365 * DateDiff(DateInterval.Day, dueDate, periodEnd)
                 Exit For

@@ -6,7 +6,7 @@ Public Class OdpisWartosci
     Private _DOWC As New Dictionary(Of DateTime, Decimal)
 
     ''' <summary>
-    ''' Rebuilds _DOWC from the rate table, oldest date first. A NULL in either column or a repeated
+    ''' Rebuilds _DOWC from the rate table, newest date first. A NULL in either column or a repeated
     ''' date throws an exception that is not a SqlException, so it escapes the handler.
     ''' </summary>
     Function WczytajSlownik()
@@ -19,7 +19,7 @@ Public Class OdpisWartosci
 
         sSQL = "select [DataObowiazywania], [SpadekOdpisuWartosci]" & vbCrLf _
              & "  from [dbo].[SlownikiSpadkuOdpisuWartosci]" & vbCrLf _
-             & " order by 1"
+             & " order by 1 desc"
 
         Dim sCon As String = Polaczenie.PobierzConnectionString()
 
