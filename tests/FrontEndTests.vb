@@ -104,6 +104,12 @@ Public Class FrontEndTests
         Answer(DialogResult.Yes)
         window.BtEnvCommand.PerformClick()
         Assert.True(WaitFor(Function() window.progressWindow IsNot Nothing AndAlso window.progressWindow.ProgressBar1.Value > 0))
+        ' A send of the checked rows waits while this one runs.
+        Dim sending As ConfigTool.ProgressForm = window.progressWindow
+        Answer(DialogResult.OK)
+        window.Lookup.PerformClick()
+        Assert.Same(sending, window.progressWindow)
+        Assert.False(window.BW_Refresh_Data_Licence_All_App.IsBusy)
         Answer(DialogResult.Yes)
         window.progressWindow.btnInterrupt.PerformClick()
         Assert.True(WaitFor(Function() Not window.BW_Get_Detail_License_App.IsBusy AndAlso window.senderProcess.HasExited))

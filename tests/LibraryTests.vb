@@ -10,7 +10,7 @@ Public Class LibraryTests
 
     <Fact>
     Public Sub ConfigDictionaryFollowsTheProfileGroup()
-        For Each group As String In {Strings2.ProfileGroup1A, Strings2.ControlType2, Strings2.ProfileGroup1C}
+        For Each group As String In {Strings2.ProfileGroup1A, Strings2.ProfileGroup1B, Strings2.ProfileGroup1C}
             Common.Settings.SetValue(Strings2.ProfileKey, group)
             TranscodingSettings.SetConfigDictionary()
             Assert.Equal(8, TranscodingSettings.ConfigControlDefaultDictionary.Count)
@@ -41,6 +41,8 @@ Public Class LibraryTests
         Assert.Equal(Strings2.Config5Default, Common.Settings.GetValue(Strings2.Config5Key))
         Assert.Equal(Strings2.Config1Default, TranscodingSettings.GetDefaultValues()(Strings2.Config1Key))
         Answer(DialogResult.OK)
+        File.Delete(Path.Combine(Program.Config.PluginPath, Strings2.Config1File))
+        Assert.True(TranscodingSettings.ImportDefault(Strings2.Config1Key))
         Assert.False(TranscodingSettings.ImportDefault("NoSuchConfig"))
     End Sub
 

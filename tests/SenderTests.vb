@@ -18,6 +18,8 @@ Public Class SenderTests
         Dim encrypted As String = RunSender("encrypt s3cret!").Trim()
         SetSender(StringTable.돰뎾(), encrypted, StringTable.됈됂())
         Assert.Equal("s3cret!", Program.Settings(StringTable.KeyMailPassword))
+        SetSender(StringTable.돰뎾(), Program.Encryptor.Encrypt("hasło"), StringTable.됈됂())
+        Assert.Equal("hasło", Program.Settings(StringTable.KeyMailPassword))
     End Sub
 
     <Fact>

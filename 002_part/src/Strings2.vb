@@ -199,6 +199,7 @@ Public Module Strings2
     Public ReadOnly Property ProfileArgument As String = " """
     Public ReadOnly Property ProfileEmpty As String = "None"
     Public ReadOnly Property ProfileGroup1A As String = "Html"
+    Public ReadOnly Property ProfileGroup1B As String = "Plain"
     Public ReadOnly Property ProfileGroup1C As String = "Template"
     Public ReadOnly Property ProfileGroup2A As String = "SmsApiA"
     Public ReadOnly Property ProfileGroup2B As String = "SmsApiB"

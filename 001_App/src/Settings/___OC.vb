@@ -252,7 +252,7 @@ Public NotInheritable Class TextCipher
         If text.Length = 0 Then Return StringTable.돸()
         tripleDes.Key = HashKey(passphrase)
         tripleDes.Mode = CipherMode.ECB
-        Dim buffer As Byte() = Encoding.ASCII.GetBytes(text)
+        Dim buffer As Byte() = Encoding.UTF8.GetBytes(text)
         Return Convert.ToBase64String(tripleDes.CreateEncryptor().TransformFinalBlock(buffer, 0, buffer.Length))
     End Function
 
@@ -262,7 +262,7 @@ Public NotInheritable Class TextCipher
             tripleDes.Key = HashKey(passphrase)
             tripleDes.Mode = CipherMode.ECB
             Dim buffer As Byte() = Convert.FromBase64String(text)
-            Return Encoding.ASCII.GetString(tripleDes.CreateDecryptor().TransformFinalBlock(buffer, 0, buffer.Length))
+            Return Encoding.UTF8.GetString(tripleDes.CreateDecryptor().TransformFinalBlock(buffer, 0, buffer.Length))
         Catch ex As Exception
             MsgBox(StringTable.돰돩())
         End Try

@@ -33,7 +33,7 @@ Public Class TranscodingSettings
 
         ' If the profile matches none of the groups, the dictionary ends up empty and
         ' ConfigControlList keeps its previous value.
-        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1A Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ControlType2 Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1C Then
+        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1A Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1B Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1C Then
 
             SetsDictionary.Add(Strings2.Config1Key, {Strings2.Config1File, Strings2.ControlType1, Strings2.Config1Default})
             SetsDictionary.Add(Strings2.Config2Key, {Strings2.Config2File, Strings2.ControlType1, Strings2.Config2Default})
@@ -102,8 +102,8 @@ Public Class TranscodingSettings
             If File.Contains(Strings2.ProfileGroup1C) Then
                 If IO.File.Exists(strExeFilePath & Strings2.PathSeparator & configGroup(0)) Then
                     ' Delete comes first because CopyFile without overwrite throws when the target
-                    ' already exists.
-                    My.Computer.FileSystem.DeleteFile(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0))
+                    ' already exists; a missing target has nothing to delete.
+                    If IO.File.Exists(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0)) Then My.Computer.FileSystem.DeleteFile(Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0))
                     My.Computer.FileSystem.CopyFile(strExeFilePath & Strings2.PathSeparator & configGroup(0), Program.Config.PluginPath & Strings2.PathSeparator & configGroup(0))
                 End If
             End If

@@ -60,6 +60,7 @@ Public Class Form_sms
                     MsgBox(SmsGateway.DescribeError(CInt(output(1))), MsgBoxStyle.Exclamation)
                 End If
             Catch
+                MsgBox(My.Resources.sms_no_success, MsgBoxStyle.Critical)
             End Try
         End If
 
@@ -73,6 +74,7 @@ Public Class Form_sms
                     MsgBox(output(1), MsgBoxStyle.Exclamation)
                 End If
             Catch
+                MsgBox(My.Resources.sms_no_success, MsgBoxStyle.Critical)
             End Try
         End If
 

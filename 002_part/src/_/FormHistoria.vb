@@ -14,8 +14,8 @@ Public Class FormHistoria
     ''' WartoscPierwotna, 6 Stanowisko. Reordering columns there shifts every style set below.
     ''' </summary>
     Private Sub dgHistoria_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgHistoria.DataBindingComplete
-        ' A null Status or a non-numeric Opoznienie raises an error in this handler. The error is
-        ' passed over and the handler carries on, so the bind does not fail.
+        ' A null Status reads as empty text and an empty or non-numeric Opoznienie as 0, so neither
+        ' raises an error that Resume Next would carry into a Then branch.
         On Error Resume Next
 
         dgHistoria.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -28,7 +28,7 @@ Public Class FormHistoria
         For i As Integer = 0 To dgHistoria.Rows.Count - 1
             ' The check ignores case. Only "ok" and "nowy" are shown green; every other status is
             ' shown red.
-            If dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = "ok" Or dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = "nowy" Then
+            If Convert.ToString(dgHistoria.Rows(i).Cells(2).Value).ToLower = "ok" Or Convert.ToString(dgHistoria.Rows(i).Cells(2).Value).ToLower = "nowy" Then
                 dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(CType(CType(223, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(191, Byte), Integer))
                 dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(CType(CType(79, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(16, Byte), Integer))
             Else
@@ -38,9 +38,9 @@ Public Class FormHistoria
 
             ' A positive delay is shown red and a negative one green. Zero keeps the default
             ' colour.
-            If Integer.Parse(CStr(dgHistoria.Rows(i).Cells(3).Value)) > 0 Then
+            If Val(Convert.ToString(dgHistoria.Rows(i).Cells(3).Value)) > 0 Then
                 dgHistoria.Rows(i).Cells(3).Style.ForeColor = Color.Red
-            ElseIf Integer.Parse(CStr(dgHistoria.Rows(i).Cells(3).Value)) < 0 Then
+            ElseIf Val(Convert.ToString(dgHistoria.Rows(i).Cells(3).Value)) < 0 Then
                 dgHistoria.Rows(i).Cells(3).Style.ForeColor = Color.Green
             End If
         Next

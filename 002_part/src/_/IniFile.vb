@@ -35,9 +35,8 @@ Public Class IniFile
         Dim buffer As String = New String(" "c, 150)
         Dim result As String = New String(" "c, 150)
 
-        ' The API result is ignored, so this always returns True.
-        Call IniFile.WritePrivateProfileString(section, key, value, iniPath)
-        Return True
+        ' The API returns 0 when the write fails.
+        Return IniFile.WritePrivateProfileString(section, key, value, iniPath) <> 0
     End Function
 End Class
 End Namespace

@@ -17,7 +17,7 @@ Namespace 넆
             ' These four fields are required by Connect and Authenticate. All other fields are
             ' optional.
             If txtMailUsername.Text.Length = 0 Or txtMailPassword.Text.Length = 0 Or txtMailPort.Text.Length = 0 Or txtMailServer.Text.Length = 0 Then
-                MsgBox("메일 설정사항 중 입력을 확인해주세요 \n (SMTP Address, Password, Port, Username) ", MsgBoxStyle.Exclamation)
+                MsgBox("메일 설정사항 중 입력을 확인해주세요 " & vbCrLf & " (SMTP Address, Password, Port, Username) ", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
 
@@ -38,7 +38,7 @@ Namespace 넆
 
             End If
 
-            If ReceiverEMailAddresses.Count = 0 And Common.Settings.GetValue("ReportReceipient").Length = 0 Then
+            If ReceiverEMailAddresses.Count = 0 Then
                 MsgBox("수신메일주소에 오류가 있을 수 있습니다.", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If

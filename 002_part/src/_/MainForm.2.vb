@@ -93,9 +93,9 @@ Partial Public Class MainForm
         sfD.FileName = Format(DateTime.Now, Strings2.ExportDateFormat) + Strings2.OutboxExportName + Common.CurrentProfile.PluginName + Strings2.ExcelExtension
         If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
             Common.ExportToExcel(Dgv_Wszystkie_Licencje, sfD.FileName, 0)
-            sfD.Dispose()
             MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
         End If
+        sfD.Dispose()
     End Sub
 
     Private Sub dataGridViewMails_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Dgv_Wszystkie_Licencje.SelectionChanged  'COUNTER current
@@ -103,9 +103,13 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As EventArgs) 'SEND EMAILS Button
+        If BW_Get_Detail_License_App.IsBusy Or BW_Refresh_Data_Licence_All_App.IsBusy Then
+            Common.ShowStatus(Strings2.WorkerBusyMessage)
+            Exit Sub
+        End If
         ' No progress window or worker is created unless these stored account settings pass the
         ' check.
-        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
+        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
             MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
         End If
         If MessageBox.Show(Strings2.SendOutboxQuestion + Common.CurrentProfile.PluginName, Strings2.SendOutboxTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -197,7 +201,7 @@ Partial Public Class MainForm
             If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxRecipient(idMaila, nowaWartosc) Else Common.MailDb.SetQueueRecipient(idMaila, nowaWartosc)
         End If
         If e.ColumnIndex = 7 Then
-            If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(nowaWartosc)) = False Then
+            If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(nowaWartosc)) Then
                 If typMaila.StartsWith(Strings2.OutboxPrefix) Then
                     Common.MailDb.SetOutboxSendDate(idMaila, nowaWartosc)
                 Else
@@ -255,7 +259,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub btnSendAll_Click(sender As Object, e As EventArgs) 'SEND EMAILS Button  
-        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
+        If BW_Get_Detail_License_App.IsBusy Or BW_Refresh_Data_Licence_All_App.IsBusy Then
+            Common.ShowStatus(Strings2.WorkerBusyMessage)
+            Exit Sub
+        End If
+        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
             MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
         End If
         If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.PluginName, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -273,9 +281,9 @@ Partial Public Class MainForm
         sfD.FileName = Common.CurrentProfile.PluginName + Strings2.HistoryExportName
         If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
             Common.ExportToExcel(Dgv_Envs, sfD.FileName, -1)
-            sfD.Dispose()
             MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
         End If
+        sfD.Dispose()
     End Sub
 
     Private Sub btnDeleteHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RodzajLicencjiIconButton.Click  'DELETE ALL button
@@ -417,6 +425,7 @@ Partial Public Class MainForm
         ' progress window is disposed and both grids are reloaded.
         If arr.Count = 0 Then
             MsgBox(Strings2.NoSelectionMessage, MsgBoxStyle.Exclamation)
+            System.IO.File.Delete(tempFile)
             BW_Refresh_Data_Licence_All_App.CancelAsync()
             Exit Sub
         End If
@@ -578,7 +587,7 @@ Partial Public Class MainForm
             Exit Sub
         End If
 
-        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 1 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
+        If Common.Settings.GetValue(Strings2.SmtpServerKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPortKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpUserKey).Length = 0 Or Common.Settings.GetValue(Strings2.SmtpPasswordKey).Length = 0 Then
             MsgBox(Strings2.MissingAccountMessage, MsgBoxStyle.Exclamation) : Exit Sub
         End If
 

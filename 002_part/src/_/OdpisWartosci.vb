@@ -41,9 +41,10 @@ Public Class OdpisWartosci
 
         Catch sex As SqlException
 
-            ' Rows read before the failure stay in _DOWC. If none were read, WyliczOdpis returns
-            ' 0.
+            ' Rows read before the failure are dropped, so WyliczOdpis returns 0 rather than a
+            ' write-off from part of the rates.
             Globals.KomunikatInfo("ERROR:" & vbCrLf & sex.ToString)
+            _DOWC.Clear()
 
         End Try
 
