@@ -13,7 +13,7 @@ Public Class FrontEndTests
         window = MainWindow()
         window.ProfileName = Profile
         window.Show()
-        WaitFor(Function() window.Dgv_Wszystkie_Licencje.RowCount > 0, 20)
+        WaitFor(Function() window.dgNaleznosci.RowCount > 0, 20)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -23,41 +23,41 @@ Public Class FrontEndTests
 
     <Fact>
     Public Sub OpensOnTheProfileWithReceivablesTotalsAndCounters()
-        Assert.Equal(Profile, window.LblJezyk.Text)
-        Assert.Equal(3, window.Dgv_Wszystkie_Licencje.RowCount)
-        Assert.Equal("500.50", CDec(window.Label5.Text).ToString("0.00"))
-        Assert.Equal("520.50", CDec(window.Label4.Text).ToString("0.00"))
-        Assert.Equal("0 / 3", window.LblStatus.Text)
-        window.Dgv_Wszystkie_Licencje.Rows(0).Cells(0).Value = True
-        Assert.Equal("1 / 3", window.LblStatus.Text)
-        Assert.Equal(40, CInt(window.Dgv_Wszystkie_Licencje.Rows(0).Cells(8).Value))
-        Assert.True(CDec(window.Dgv_Wszystkie_Licencje.Rows(0).Cells(14).Value) > 0)
+        Assert.Equal(Profile, window.lblProfile.Text)
+        Assert.Equal(3, window.dgNaleznosci.RowCount)
+        Assert.Equal("500.50", CDec(window.txtSumToPay.Text).ToString("0.00"))
+        Assert.Equal("520.50", CDec(window.txtSumTotal.Text).ToString("0.00"))
+        Assert.Equal("0 / 3", window.lblNaleznosciCount.Text)
+        window.dgNaleznosci.Rows(0).Cells(0).Value = True
+        Assert.Equal("1 / 3", window.lblNaleznosciCount.Text)
+        Assert.Equal(40, CInt(window.dgNaleznosci.Rows(0).Cells(8).Value))
+        Assert.True(CDec(window.dgNaleznosci.Rows(0).Cells(14).Value) > 0)
     End Sub
 
     <Fact>
     Public Sub FilterNarrowsTheReceivables()
-        window.TB_Waluta.Text = "Beta"
-        window.IconButton1.PerformClick()
-        Assert.Equal(1, window.Dgv_Wszystkie_Licencje.RowCount)
-        window.TB_Waluta.Text = ""
-        window.CB_Rodzaj_Env.SelectedIndex = 2
-        window.IBtAnulujModyfikacje.PerformClick()
-        Assert.Equal(2, window.Dgv_Wszystkie_Licencje.RowCount)
+        window.txtFilter.Text = "Beta"
+        window.btnFilter.PerformClick()
+        Assert.Equal(1, window.dgNaleznosci.RowCount)
+        window.txtFilter.Text = ""
+        window.cbNaleznosciFilter.SelectedIndex = 2
+        window.btnRefreshSettlements.PerformClick()
+        Assert.Equal(2, window.dgNaleznosci.RowCount)
     End Sub
 
     <Fact>
     Public Sub EditedContactsAreCheckedBeforeTheyAreStored()
         Dim edit As MethodInfo = GetType(넆.MainForm).GetMethod("dataGridViewMails_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim row As Integer = 0
-        window.Dgv_Wszystkie_Licencje.Rows(row).Cells(6).Value = "new@example.com; bad"
-        edit.Invoke(window, {window.Dgv_Wszystkie_Licencje, New DataGridViewCellEventArgs(6, row)})
-        Assert.Equal("", window.Dgv_Wszystkie_Licencje.Rows(row).Cells(6).Value.ToString())
-        window.Dgv_Wszystkie_Licencje.Rows(row).Cells(7).Value = "12"
-        edit.Invoke(window, {window.Dgv_Wszystkie_Licencje, New DataGridViewCellEventArgs(7, row)})
-        window.Dgv_Wszystkie_Licencje.Rows(row).Cells(6).Value = "new@example.com;other@example.com"
-        edit.Invoke(window, {window.Dgv_Wszystkie_Licencje, New DataGridViewCellEventArgs(6, row)})
-        window.Dgv_Wszystkie_Licencje.Rows(row).Cells(9).Value = "14"
-        edit.Invoke(window, {window.Dgv_Wszystkie_Licencje, New DataGridViewCellEventArgs(9, row)})
+        window.dgNaleznosci.Rows(row).Cells(6).Value = "new@example.com; bad"
+        edit.Invoke(window, {window.dgNaleznosci, New DataGridViewCellEventArgs(6, row)})
+        Assert.Equal("", window.dgNaleznosci.Rows(row).Cells(6).Value.ToString())
+        window.dgNaleznosci.Rows(row).Cells(7).Value = "12"
+        edit.Invoke(window, {window.dgNaleznosci, New DataGridViewCellEventArgs(7, row)})
+        window.dgNaleznosci.Rows(row).Cells(6).Value = "new@example.com;other@example.com"
+        edit.Invoke(window, {window.dgNaleznosci, New DataGridViewCellEventArgs(6, row)})
+        window.dgNaleznosci.Rows(row).Cells(9).Value = "14"
+        edit.Invoke(window, {window.dgNaleznosci, New DataGridViewCellEventArgs(9, row)})
         Dim stored As DataRow = Database.Query("SELECT Email, Phone, ReminderDays FROM Receivables WHERE InvoiceId = 1").Rows(0)
         Assert.Equal("new@example.com;other@example.com", stored(0).ToString())
         Assert.Equal("+48 600 100 200", stored(1).ToString())
@@ -67,7 +67,7 @@ Public Class FrontEndTests
     <Fact>
     Public Sub ExportsTheGridsToAFileExcelOpens()
         Dim file As String = Path.GetTempFileName()
-        Common.ExportToExcel(window.Dgv_Wszystkie_Licencje, file, 0)
+        Common.ExportToExcel(window.dgNaleznosci, file, 0)
         Dim lines As String() = IO.File.ReadAllLines(file)
         Assert.Equal(4, lines.Length)
         Assert.StartsWith("""Nazwa""", lines(0))
@@ -77,21 +77,21 @@ Public Class FrontEndTests
     <Fact>
     Public Sub SendAllRunsTheSenderWithProgressAndReloads()
         Dim progress As Integer = 0
-        AddHandler window.BW_Get_Detail_License_App.ProgressChanged, Sub(sender, e) progress = e.ProgressPercentage
+        AddHandler window.bgSendNow.ProgressChanged, Sub(sender, e) progress = e.ProgressPercentage
         Answer(DialogResult.Yes)
-        window.BtEnvCommand.PerformClick()
-        Assert.True(WaitFor(Function() Not window.BW_Get_Detail_License_App.IsBusy AndAlso window.Dgv_Envs.RowCount = 5))
+        window.btnSend.PerformClick()
+        Assert.True(WaitFor(Function() Not window.bgSendNow.IsBusy AndAlso window.dgHistoria.RowCount = 5))
         Assert.Equal(100, progress)
         Assert.Equal(4, Mails().Length)
-        Assert.Contains(StringTable.LogEnd, window.TextBox1.Text)
+        Assert.Contains(StringTable.LogEnd, window.txtLogFile.Text)
     End Sub
 
     <Fact>
     Public Sub SendCheckedByEmailPassesTheIdsInAFile()
-        window.Dgv_Wszystkie_Licencje.Rows.Cast(Of DataGridViewRow).Single(Function(row) row.Cells(4).Value.ToString() = "FV/2/2026").Cells(0).Value = True
+        window.dgNaleznosci.Rows.Cast(Of DataGridViewRow).Single(Function(row) row.Cells(4).Value.ToString() = "FV/2/2026").Cells(0).Value = True
         Answer(DialogResult.Yes)
-        window.Lookup.PerformClick()
-        Assert.True(WaitFor(Function() Not window.BW_Refresh_Data_Licence_All_App.IsBusy AndAlso window.Dgv_Envs.RowCount = 1))
+        window.menuSendSelectedEmail.PerformClick()
+        Assert.True(WaitFor(Function() Not window.bgSendSelected.IsBusy AndAlso window.dgHistoria.RowCount = 1))
         Assert.Equal(2, Mails().Length)
         Assert.Contains("FV/2/2026", Mails()(0))
         Assert.Empty(SmsFiles())
@@ -102,17 +102,17 @@ Public Class FrontEndTests
         SetSender(StringTable.돰돚(), "True", StringTable.됈됂())
         SetSender(StringTable.돰돟(), "3", StringTable.됈됂())
         Answer(DialogResult.Yes)
-        window.BtEnvCommand.PerformClick()
+        window.btnSend.PerformClick()
         Assert.True(WaitFor(Function() window.progressWindow IsNot Nothing AndAlso window.progressWindow.ProgressBar1.Value > 0))
         ' A send of the checked rows waits while this one runs.
         Dim sending As ConfigTool.ProgressForm = window.progressWindow
         Answer(DialogResult.OK)
-        window.Lookup.PerformClick()
+        window.menuSendSelectedEmail.PerformClick()
         Assert.Same(sending, window.progressWindow)
-        Assert.False(window.BW_Refresh_Data_Licence_All_App.IsBusy)
+        Assert.False(window.bgSendSelected.IsBusy)
         Answer(DialogResult.Yes)
         window.progressWindow.btnInterrupt.PerformClick()
-        Assert.True(WaitFor(Function() Not window.BW_Get_Detail_License_App.IsBusy AndAlso window.senderProcess.HasExited))
+        Assert.True(WaitFor(Function() Not window.bgSendNow.IsBusy AndAlso window.senderProcess.HasExited))
         Assert.Contains(StringTable.CancelledByUser, LogText())
     End Sub
 
@@ -120,20 +120,20 @@ Public Class FrontEndTests
     Public Sub StatusCheckUpdatesTheHistory()
         SetSender(StringTable.뎨뎳(), StringTable.Sms)
         RunSender("run " & Profile)
-        window.StatusToolStripMenuItem.PerformClick()
-        Assert.True(WaitFor(Function() Not window.BW_Refresh_Env.IsBusy AndAlso window.Dgv_Envs.Rows.Cast(Of DataGridViewRow).Count(Function(row) row.Cells(2).Value.ToString() = "delivered") = 2))
+        window.menuRefresh.PerformClick()
+        Assert.True(WaitFor(Function() Not window.bgGetSMSStatus.IsBusy AndAlso window.dgHistoria.Rows.Cast(Of DataGridViewRow).Count(Function(row) row.Cells(2).Value.ToString() = "delivered") = 2))
     End Sub
 
     <Fact>
     Public Sub HistorySearchAndDeleteAll()
         RunSender("email " & Profile)
         window.TabControl.SelectedTab = window.TabPage3
-        window.Tb_Wyszukaj_Tylko_Env.Text = "Beta"
-        window.Button1.PerformClick()
-        Assert.Equal(1, window.Dgv_Envs.RowCount)
-        Assert.Equal("FV/3/2026", window.Dgv_Envs.Rows(0).Cells(4).Value.ToString())
+        window.selHistoryFilter.Text = "Beta"
+        window.btnHistoryFilter.PerformClick()
+        Assert.Equal(1, window.dgHistoria.RowCount)
+        Assert.Equal("FV/3/2026", window.dgHistoria.Rows(0).Cells(4).Value.ToString())
         Answer(DialogResult.Yes)
-        window.RodzajLicencjiIconButton.PerformClick()
+        window.btnFlushHistory.PerformClick()
         Assert.Equal(0, CInt(Database.Query("SELECT COUNT(*) FROM SentLog").Rows(0)(0)))
     End Sub
 
@@ -141,11 +141,11 @@ Public Class FrontEndTests
     Public Sub LogTabShowsTheLastLinesAndClears()
         File.WriteAllLines(Common.Settings.LogFile, Enumerable.Range(1, 1200).Select(Function(index) "line " & index))
         window.TabControl.SelectedTab = window.TabPage2
-        window.IconButton4.PerformClick()
-        Assert.StartsWith("line 201" & Environment.NewLine, window.TextBox1.Text)
+        window.btnGetLog.PerformClick()
+        Assert.StartsWith("line 201" & Environment.NewLine, window.txtLogFile.Text)
         Answer(DialogResult.Yes)
-        window.IconButton3.PerformClick()
-        Assert.Equal("", window.TextBox1.Text)
+        window.btn_FlushLog.PerformClick()
+        Assert.Equal("", window.txtLogFile.Text)
         Assert.Equal("", LogText())
     End Sub
 
@@ -157,7 +157,7 @@ Public Class FrontEndTests
         Assert.False(Text.RegularExpressions.Regex.IsMatch("bad/name", Strings2.ProfileNamePattern))
         Dim item As New ToolStripMenuItem("CiOther")
         GetType(넆.MainForm).GetMethod("ProfileItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {item, EventArgs.Empty})
-        Assert.Equal("CiOther", window.LblJezyk.Text)
+        Assert.Equal("CiOther", window.lblProfile.Text)
         Assert.Equal("CiOther", Common.CurrentProfile.PluginName)
         Directory.Delete(Program.Config.pluginRoot & StringTable.뎨됐() & "CiOther", True)
         File.Delete(Program.Config.pluginRoot & StringTable.뎨됐() & "CiOther" & StringTable.뎨돳())
@@ -167,7 +167,7 @@ Public Class FrontEndTests
         reopened.ProfileName = "CiMissing"
         reopened.Show()
         Assert.DoesNotContain("CiMissing", Common.Settings.GetProfiles(False))
-        Assert.Equal(Common.Settings.GetProfiles(False)(0), reopened.LblJezyk.Text)
+        Assert.Equal(Common.Settings.GetProfiles(False)(0), reopened.lblProfile.Text)
         reopened.Close()
     End Sub
 
@@ -176,7 +176,7 @@ Public Class FrontEndTests
         SetSender(StringTable.돰돚(), "True", StringTable.됈됂())
         SetSender(StringTable.돰돟(), "3", StringTable.됈됂())
         Answer(DialogResult.Yes)
-        window.BtEnvCommand.PerformClick()
+        window.btnSend.PerformClick()
         Assert.True(WaitFor(Function() window.progressWindow IsNot Nothing AndAlso window.progressWindow.ProgressBar1.Value > 0))
         Dim sender As Process = Process.GetProcessById(window.senderProcess.Id)
         window.Close()

@@ -51,9 +51,9 @@ Public Class ProgressForm
             If ActiveWorker = Strings2.WorkerName1 Then
                 ' CancelAsync only requests cancellation; the worker must check
                 ' CancellationPending and end itself.
-                My.Forms.MainForm.BW_Get_Detail_License_App.CancelAsync()
+                My.Forms.MainForm.bgSendNow.CancelAsync()
             ElseIf ActiveWorker = Strings2.WorkerName2 Then
-                My.Forms.MainForm.BW_Refresh_Data_Licence_All_App.CancelAsync()
+                My.Forms.MainForm.bgSendSelected.CancelAsync()
             End If
             ' Disabled so the cancel request is sent only once.
             btnInterrupt.Enabled = False

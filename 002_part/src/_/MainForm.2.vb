@@ -21,38 +21,38 @@ Partial Public Class MainForm
     ''' </summary>
     Public progressWindow As ConfigTool.ProgressForm
 
-    Private Sub btnLoadOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles IconButton1.Click, IBtAnulujModyfikacje.Click  'LOAD OUTBOX Button
+    Private Sub btnLoadOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFilter.Click, btnRefreshSettlements.Click  'LOAD OUTBOX Button
         Dim filterText As Object = New Object
-        If TabPage1.Enabled Then filterText = New With {.DateFrom = DTPData_Wygasniecia.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .DateTo = DTPData_Pozyskania.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .OverdueFrom = NVat.Value, .OverdueTo = NCena.Value, .Text = TB_Waluta.Text}
+        If TabPage1.Enabled Then filterText = New With {.DateFrom = dtFilterFrom.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .DateTo = dtFilterTo.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .OverdueFrom = numFilterOverdueFrom.Value, .OverdueTo = numFilterOverdueTo.Value, .Text = txtFilter.Text}
         Try
             ' The grid is cleared first, so an empty result or a failed load leaves it empty
             ' rather than showing the old rows.
-            Dgv_Wszystkie_Licencje.DataSource = Nothing
+            dgNaleznosci.DataSource = Nothing
             ' The filter is passed only while the filter group is enabled. Otherwise Nothing means
             ' no filtering.
-            Dim OdebraneMaile As DataTable = Common.MailDb.LoadMails(CB_Rodzaj_Env.SelectedIndex, If(TabPage1.Enabled, filterText, Nothing))
+            Dim OdebraneMaile As DataTable = Common.MailDb.LoadMails(cbNaleznosciFilter.SelectedIndex, If(TabPage1.Enabled, filterText, Nothing))
             If OdebraneMaile.Rows.Count > 0 Then
-                Dgv_Wszystkie_Licencje.DataSource = OdebraneMaile
+                dgNaleznosci.DataSource = OdebraneMaile
                 ' These indexes assume the column layout returned by LoadMails. Hidden column 1
                 ' holds the id that the edit handlers read.
-                Dgv_Wszystkie_Licencje.Columns(1).Visible = False
-                Dgv_Wszystkie_Licencje.Columns(4).FillWeight = 150
-                Dgv_Wszystkie_Licencje.Columns(5).FillWeight = 250
-                Dgv_Wszystkie_Licencje.Columns(6).FillWeight = 130
-                Dgv_Wszystkie_Licencje.Columns(7).FillWeight = 100
-                Dgv_Wszystkie_Licencje.Columns(9).Visible = CBool(Common.Settings.GetValue(Strings2.ShowStatusColumnKey))
-                Dgv_Wszystkie_Licencje.Columns(10).FillWeight = 95
-                Dgv_Wszystkie_Licencje.Columns(11).FillWeight = 95
-                LblStatus.Text = Common.GetSelected(Dgv_Wszystkie_Licencje, 0, True) & Strings2.CounterSeparator & Dgv_Wszystkie_Licencje.RowCount
+                dgNaleznosci.Columns(1).Visible = False
+                dgNaleznosci.Columns(4).FillWeight = 150
+                dgNaleznosci.Columns(5).FillWeight = 250
+                dgNaleznosci.Columns(6).FillWeight = 130
+                dgNaleznosci.Columns(7).FillWeight = 100
+                dgNaleznosci.Columns(9).Visible = CBool(Common.Settings.GetValue(Strings2.ShowStatusColumnKey))
+                dgNaleznosci.Columns(10).FillWeight = 95
+                dgNaleznosci.Columns(11).FillWeight = 95
+                lblNaleznosciCount.Text = Common.GetSelected(dgNaleznosci, 0, True) & Strings2.CounterSeparator & dgNaleznosci.RowCount
                 ' Saved widths are restored after the default fill weights so that they take
                 ' precedence.
-                Common.RestoreColumnLayout(Dgv_Wszystkie_Licencje, Common.Settings.GetValue(Strings2.MailsColumnWidthsKey))
-                Dim column As DataGridViewColumn = Dgv_Wszystkie_Licencje.Columns(CInt(Common.Settings.GetValue(Strings2.MailsSortColumnKey)))
+                Common.RestoreColumnLayout(dgNaleznosci, Common.Settings.GetValue(Strings2.MailsColumnWidthsKey))
+                Dim column As DataGridViewColumn = dgNaleznosci.Columns(CInt(Common.Settings.GetValue(Strings2.MailsSortColumnKey)))
                 Dim order As SortOrder = CType(Common.Settings.GetValue(Strings2.MailsSortOrderKey), SortOrder)
                 ' The stored value is a SortOrder (Ascending 1, Descending 2), and subtracting 1
                 ' turns it into ListSortDirection (Ascending 0, Descending 1). For example, a
                 ' stored 2 becomes Descending.
-                Dgv_Wszystkie_Licencje.Sort(column, order - 1)
+                dgNaleznosci.Sort(column, order - 1)
 
                 Dim sumOdeslane As Decimal = 0
                 Dim sumOdeslaneSaved As Decimal = 0
@@ -68,10 +68,10 @@ Partial Public Class MainForm
                     sumZasobnikSaved += dr(12)
                 Next
 
-                Label5.Text = sumOdeslane
-                Label4.Text = sumOdeslaneSaved
-                Label6.Text = sumZasobnik
-                Label1.Text = sumZasobnikSaved
+                txtSumToPay.Text = sumOdeslane
+                txtSumTotal.Text = sumOdeslaneSaved
+                txtSumToPayCurrency.Text = sumZasobnik
+                txtSumTotalCurrency.Text = sumZasobnikSaved
 
                 UpdateTotals(Nothing, Nothing)
             Else
@@ -85,25 +85,25 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub btnExportOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles IBtAktualizujDane.Click  'EXPORT EXCEL button
+    Private Sub btnExportOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettlementsExport.Click  'EXPORT EXCEL button
         Dim sfD As New SaveFileDialog
         sfD.Filter = Strings2.ExcelFilter
         sfD.Title = Strings2.ExportDialogTitle
         ' The default name is the date, the export name, the profile name and the extension.
         sfD.FileName = Format(DateTime.Now, Strings2.ExportDateFormat) + Strings2.OutboxExportName + Common.CurrentProfile.PluginName + Strings2.ExcelExtension
         If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
-            Common.ExportToExcel(Dgv_Wszystkie_Licencje, sfD.FileName, 0)
+            Common.ExportToExcel(dgNaleznosci, sfD.FileName, 0)
             MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
         End If
         sfD.Dispose()
     End Sub
 
-    Private Sub dataGridViewMails_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Dgv_Wszystkie_Licencje.SelectionChanged  'COUNTER current
-        LblStatus.Text = Common.GetSelected(Dgv_Wszystkie_Licencje, 0, True) & Strings2.CounterSeparator & Dgv_Wszystkie_Licencje.RowCount
+    Private Sub dataGridViewMails_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgNaleznosci.SelectionChanged  'COUNTER current
+        lblNaleznosciCount.Text = Common.GetSelected(dgNaleznosci, 0, True) & Strings2.CounterSeparator & dgNaleznosci.RowCount
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As EventArgs) 'SEND EMAILS Button
-        If BW_Get_Detail_License_App.IsBusy Or BW_Refresh_Data_Licence_All_App.IsBusy Then
+        If bgSendNow.IsBusy Or bgSendSelected.IsBusy Then
             Common.ShowStatus(Strings2.WorkerBusyMessage)
             Exit Sub
         End If
@@ -119,29 +119,29 @@ Partial Public Class MainForm
         progressWindow.ActiveWorker = Strings2.WorkerName2
         progressWindow.Show()
         progressWindow.TopMost = True
-        BW_Refresh_Data_Licence_All_App.RunWorkerAsync()
+        bgSendSelected.RunWorkerAsync()
     End Sub
 
-    Private Sub menuSendSelectedOnly_Click(sender As Object, e As EventArgs) Handles Kopiuj.Click, NazwaToolStripMenuItem.Click
+    Private Sub menuSendSelectedOnly_Click(sender As Object, e As EventArgs) Handles menuSendSelectedOnly.Click, menuSendSelected.Click
         mailType = Nothing
         btnSend_Click(sender, e)
     End Sub
 
-    Private Sub menuSendSelectedEmail_Click(sender As Object, e As EventArgs) Handles Lookup.Click, NumerLicencjiToolStripMenuItem.Click
+    Private Sub menuSendSelectedEmail_Click(sender As Object, e As EventArgs) Handles menuSendSelectedEmail.Click, menuSendEmail.Click
         mailType = Strings2.ModeOutbox
         btnSend_Click(sender, e)
     End Sub
 
-    Private Sub menuSendSelectedSMS_Click(sender As Object, e As EventArgs) Handles Notification.Click, URLToolStripMenuItem.Click
+    Private Sub menuSendSelectedSMS_Click(sender As Object, e As EventArgs) Handles menuSendSelectedSMS.Click, menuSendSms.Click
         mailType = Strings2.ModeQueue
         btnSend_Click(sender, e)
     End Sub
 
-    Private Sub dataGridViewMails_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Dgv_Wszystkie_Licencje.CellEndEdit 'editing results
+    Private Sub dataGridViewMails_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgNaleznosci.CellEndEdit 'editing results
         If e.RowIndex = -1 Then Exit Sub 'click on column header
-        Dim typMaila As String = Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(4).Value.ToString
-        Dim nowaWartosc As String = Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
-        Dim idMaila As String = Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
+        Dim typMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(4).Value.ToString
+        Dim nowaWartosc As String = dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
+        Dim idMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
         ' Empty text after trimming is never written to the database.
         If nowaWartosc = Strings2.EmptyText Then Exit Sub
         If e.ColumnIndex = 6 Then
@@ -150,12 +150,12 @@ Partial Public Class MainForm
             If CheckContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
                 For Each a As String In nowaWartosc.Split(" "c, ";"c, ","c)
                     If Not Common.EmailValidator.IsValid(a.Trim) Then
-                        Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                        dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                         Exit Sub
                     End If
                 Next
             ElseIf Not Common.EmailValidator.IsValid(nowaWartosc) Then
-                Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                 Exit Sub
             End If
             ' Column 4's prefix decides whether the outbox or the queue record is updated.
@@ -182,20 +182,20 @@ Partial Public Class MainForm
     ''' Uses the same recipient handling as CellEndEdit. This handler does not store priority.
     ''' </summary>
     Private Sub dataGridViewMails_CellEditSm(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) 'editing SM results
-        Dim typMaila As String = Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(4).Value.ToString
-        Dim nowaWartosc As String = Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
-        Dim idMaila As String = Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
+        Dim typMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(4).Value.ToString
+        Dim nowaWartosc As String = dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
+        Dim idMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
         If nowaWartosc = Strings2.EmptyText Then Exit Sub
         If e.ColumnIndex = 6 Then
             If CheckContainsAny(nowaWartosc, {Strings2.AddressSeparator1, Strings2.AddressSeparator2, Strings2.AddressSeparator3}) Then
                 For Each a As String In nowaWartosc.Split(" "c, ";"c, ","c)
                     If Not Common.EmailValidator.IsValid(a.Trim) Then
-                        Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                        dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                         Exit Sub
                     End If
                 Next
             ElseIf Not Common.EmailValidator.IsValid(nowaWartosc) Then
-                Dgv_Wszystkie_Licencje.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
+                dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                 Exit Sub
             End If
             If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxRecipient(idMaila, nowaWartosc) Else Common.MailDb.SetQueueRecipient(idMaila, nowaWartosc)
@@ -211,55 +211,55 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub dgvHistory_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Dgv_Envs.SelectionChanged 'counter search
-        Label14.Text = Dgv_Envs.SelectedRows.Count & Strings2.CounterSeparator & Dgv_Envs.Rows.Count
+    Private Sub dgvHistory_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgHistoria.SelectionChanged 'counter search
+        lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.Rows.Count
     End Sub
 
-    Private Sub dgvHistory_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles Dgv_Envs.DataBindingComplete  'SEARCH Button
-        Label14.Text = Dgv_Envs.SelectedRows.Count & Strings2.CounterSeparator & Dgv_Envs.Rows.Count
-        Dgv_Envs.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Dgv_Envs.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Dgv_Envs.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Dgv_Envs.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Dgv_Envs.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Dgv_Envs.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        For i As Integer = 0 To Dgv_Envs.Rows.Count - 1
+    Private Sub dgvHistory_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgHistoria.DataBindingComplete  'SEARCH Button
+        lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.Rows.Count
+        dgHistoria.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgHistoria.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgHistoria.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        For i As Integer = 0 To dgHistoria.Rows.Count - 1
             ' The status comparison ignores case. Any status other than the two success values
             ' gets the red style.
-            If Dgv_Envs.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusOk Or Dgv_Envs.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusSent Then
-                Dgv_Envs.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(223, 242, 191)
-                Dgv_Envs.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
+            If dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusOk Or dgHistoria.Rows(i).Cells(2).Value.ToString.ToLower = Strings2.StatusSent Then
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(223, 242, 191)
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
             Else
-                Dgv_Envs.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(255, 186, 186)
-                Dgv_Envs.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(216, 0, 12)
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(255, 186, 186)
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(216, 0, 12)
             End If
             ' Positive values show red, negative values show green, and zero keeps the default
             ' colour. A non-integer value makes Integer.Parse throw.
-            If Integer.Parse(Dgv_Envs.Rows(i).Cells(7).Value) > 0 Then
-                Dgv_Envs.Rows(i).Cells(7).Style.ForeColor = Color.Red
-            ElseIf Integer.Parse(Dgv_Envs.Rows(i).Cells(7).Value) < 0 Then
-                Dgv_Envs.Rows(i).Cells(7).Style.ForeColor = Color.Green
+            If Integer.Parse(dgHistoria.Rows(i).Cells(7).Value) > 0 Then
+                dgHistoria.Rows(i).Cells(7).Style.ForeColor = Color.Red
+            ElseIf Integer.Parse(dgHistoria.Rows(i).Cells(7).Value) < 0 Then
+                dgHistoria.Rows(i).Cells(7).Style.ForeColor = Color.Green
             End If
         Next
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click 'SEARCH Button 
-        Dim OdebraneMaile As DataTable = Common.SentLog.Search(Dtp_Data_Pozyskania.Value, Dtp_Data_Wygasniecia.Value, Tb_Wyszukaj_Tylko_Env.Text, CB_Wybierz_Typ_Env.Text)
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryFilter.Click 'SEARCH Button 
+        Dim OdebraneMaile As DataTable = Common.SentLog.Search(datHistoryFrom.Value, datHistoryTo.Value, selHistoryFilter.Text, selHistoryType.Text)
         ' When there are no matches, the grid keeps the previous results and only the counter is
         ' refreshed.
         If OdebraneMaile.Rows.Count > 0 Then
-            Dgv_Envs.DataSource = OdebraneMaile
-            Dgv_Envs.Columns(1).FillWeight = 50
-            Dgv_Envs.Columns(3).Visible = False
-            Dgv_Envs.Columns(5).FillWeight = 250
+            dgHistoria.DataSource = OdebraneMaile
+            dgHistoria.Columns(1).FillWeight = 50
+            dgHistoria.Columns(3).Visible = False
+            dgHistoria.Columns(5).FillWeight = 250
             ' Every search result is sorted descending on column 0.
-            Dgv_Envs.Sort(Dgv_Envs.Columns(0), ListSortDirection.Descending)
+            dgHistoria.Sort(dgHistoria.Columns(0), ListSortDirection.Descending)
         End If
-        Label14.Text = Dgv_Envs.SelectedRows.Count & Strings2.CounterSeparator & Dgv_Envs.RowCount
+        lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.RowCount
     End Sub
 
     Private Sub btnSendAll_Click(sender As Object, e As EventArgs) 'SEND EMAILS Button  
-        If BW_Get_Detail_License_App.IsBusy Or BW_Refresh_Data_Licence_All_App.IsBusy Then
+        If bgSendNow.IsBusy Or bgSendSelected.IsBusy Then
             Common.ShowStatus(Strings2.WorkerBusyMessage)
             Exit Sub
         End If
@@ -271,40 +271,40 @@ Partial Public Class MainForm
         progressWindow.ActiveWorker = Strings2.WorkerName1
         progressWindow.Show()
         progressWindow.TopMost = True
-        BW_Get_Detail_License_App.RunWorkerAsync()
+        bgSendNow.RunWorkerAsync()
     End Sub
 
-    Private Sub btnExportHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RodzajSubskrypcjiIconButt.Click  'EXPORT EXCEL button 
+    Private Sub btnExportHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryExport.Click  'EXPORT EXCEL button 
         Dim sfD As New SaveFileDialog
         sfD.Filter = Strings2.ExcelFilter
         sfD.Title = Strings2.ExportDialogTitle
         sfD.FileName = Common.CurrentProfile.PluginName + Strings2.HistoryExportName
         If sfD.ShowDialog() = DialogResult.OK And sfD.FileName <> Strings2.EmptyText Then
-            Common.ExportToExcel(Dgv_Envs, sfD.FileName, -1)
+            Common.ExportToExcel(dgHistoria, sfD.FileName, -1)
             MsgBox(Strings2.ExportDoneMessage, MsgBoxStyle.Information)
         End If
         sfD.Dispose()
     End Sub
 
-    Private Sub btnDeleteHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RodzajLicencjiIconButton.Click  'DELETE ALL button
+    Private Sub btnDeleteHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFlushHistory.Click  'DELETE ALL button
         ' Only No aborts. Yes clears the whole sent log for good.
         If MessageBox.Show(Strings2.DeleteHistoryQuestion, Strings2.DeleteHistoryTitle, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
         Common.SentLog.Clear()
-        Dgv_Envs.DataSource = Nothing
-        Label14.Text = Strings2.EmptyCounterText
+        dgHistoria.DataSource = Nothing
+        lblHistoryCount.Text = Strings2.EmptyCounterText
     End Sub
 
 
-    Private Sub mnuAccountSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles WindowsTaskToolStripMenuItem.Click 'EMAIL Account Settings
+    Private Sub mnuAccountSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EmailSettingsMenuItem.Click 'EMAIL Account Settings
         My.Forms.MailSettingsForm.ShowDialog()
     End Sub
 
-    Private Sub mnuUpdateSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SprawdzUaktualnijToolStripMenuItem.Click ' Update settings
+    Private Sub mnuUpdateSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AktualizacjaMenuItem.Click ' Update settings
         My.Forms.UpdateSettingsForm.ShowDialog()
     End Sub
 
 
-    Private Sub sendAllWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW_Get_Detail_License_App.DoWork
+    Private Sub sendAllWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgSendNow.DoWork
         senderProcess = New Process()
         Dim exeGViewsInfo As ProcessStartInfo = New ProcessStartInfo()
         ' LocalPath turns the file URI into a plain path. The sender name is appended with no
@@ -329,7 +329,7 @@ Partial Public Class MainForm
             Dim val1 = Integer.Parse(reader.ReadLine())
             Dim line = reader.ReadLine
             While line IsNot Nothing
-                If BW_Get_Detail_License_App.CancellationPending Then
+                If bgSendNow.CancellationPending Then
                     ' Ignore Ctrl+C in this process first. Group 0 means every process on the
                     ' attached console, so without this the event would also end this application.
                     SetConsoleCtrlHandler(Nothing, True)
@@ -353,7 +353,7 @@ Partial Public Class MainForm
                 End If
                 ' Cancellation is only checked when a new line arrives. If the sender prints
                 ' nothing, the request waits until it does.
-                BW_Get_Detail_License_App.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                bgSendNow.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
                 line = reader.ReadLine
             End While
         End Using
@@ -383,17 +383,17 @@ Partial Public Class MainForm
         senderProcess.Close()
     End Sub
 
-    Private Sub sendAllWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles BW_Get_Detail_License_App.ProgressChanged
+    Private Sub sendAllWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles bgSendNow.ProgressChanged
         progressWindow.ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
 
-    Private Sub sendAllWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles BW_Get_Detail_License_App.RunWorkerCompleted
+    Private Sub sendAllWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bgSendNow.RunWorkerCompleted
         ' The bar stays at its last value for half a second before the window is disposed.
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
 
-        TextBox1.Text = Common.ReadLog(Common.Settings.LogFile, 1000)
+        txtLogFile.Text = Common.ReadLog(Common.Settings.LogFile, 1000)
 
         ' The history is refreshed first and then the outbox, so both grids show what the sender
         ' changed.
@@ -403,11 +403,11 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub sendWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW_Refresh_Data_Licence_All_App.DoWork
+    Private Sub sendWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgSendSelected.DoWork
         Dim arr As New List(Of String)
         ' Column 0 of the selected rows is joined and written to a temporary file. Only that
         ' file's path goes on the command line, not the list itself.
-        For Each item As Object In Common.GetSelected(Dgv_Wszystkie_Licencje, 0)
+        For Each item As Object In Common.GetSelected(dgNaleznosci, 0)
             Dim a As String
 
             a = item
@@ -426,7 +426,7 @@ Partial Public Class MainForm
         If arr.Count = 0 Then
             MsgBox(Strings2.NoSelectionMessage, MsgBoxStyle.Exclamation)
             System.IO.File.Delete(tempFile)
-            BW_Refresh_Data_Licence_All_App.CancelAsync()
+            bgSendSelected.CancelAsync()
             Exit Sub
         End If
 
@@ -455,7 +455,7 @@ Partial Public Class MainForm
             Dim val1 = Integer.Parse(reader.ReadLine())
             Dim line = reader.ReadLine
             While line IsNot Nothing
-                If BW_Refresh_Data_Licence_All_App.CancellationPending Then
+                If bgSendSelected.CancellationPending Then
                     SetConsoleCtrlHandler(Nothing, True)
 
                     AttachConsole(senderProcess.Id)
@@ -470,7 +470,7 @@ Partial Public Class MainForm
                     SetConsoleCtrlHandler(Nothing, False)
                     Exit Sub
                 End If
-                BW_Refresh_Data_Licence_All_App.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                bgSendSelected.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
                 line = reader.ReadLine
             End While
         End Using
@@ -478,14 +478,14 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub sendWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles BW_Refresh_Data_Licence_All_App.ProgressChanged
+    Private Sub sendWorker_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles bgSendSelected.ProgressChanged
         progressWindow.ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
-    Private Sub sendWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles BW_Refresh_Data_Licence_All_App.RunWorkerCompleted
+    Private Sub sendWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bgSendSelected.RunWorkerCompleted
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
-        TextBox1.Text = Common.ReadLog(Common.Settings.LogFile, 1000)
+        txtLogFile.Text = Common.ReadLog(Common.Settings.LogFile, 1000)
         btnSearch_Click(sender, e)
         btnLoadOutbox_Click(sender, e)
     End Sub
@@ -498,37 +498,37 @@ Partial Public Class MainForm
         My.Forms.NewMailForm.ShowDialog()
     End Sub
 
-    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrzywróćToolStripMenuItem.Click ' ABOUT
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AboutToolStripMenuItem.Click ' ABOUT
         Process.Start(Strings2.AboutUrl)
     End Sub
 
 
-    Private Sub dataGridViewMails_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles Dgv_Wszystkie_Licencje.DataBindingComplete
-        Dgv_Wszystkie_Licencje.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Dgv_Wszystkie_Licencje.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Dgv_Wszystkie_Licencje.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Dgv_Wszystkie_Licencje.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+    Private Sub dataGridViewMails_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgNaleznosci.DataBindingComplete
+        dgNaleznosci.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgNaleznosci.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        dgNaleznosci.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgNaleznosci.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
-        For i As Integer = 0 To Dgv_Wszystkie_Licencje.Rows.Count - 1
+        For i As Integer = 0 To dgNaleznosci.Rows.Count - 1
             ' Same sign colouring as the history grid, applied to column 8 of the mails grid.
-            If Integer.Parse(Dgv_Wszystkie_Licencje.Rows(i).Cells(8).Value) > 0 Then
-                Dgv_Wszystkie_Licencje.Rows(i).Cells(8).Style.ForeColor = Color.Red
-            ElseIf Integer.Parse(Dgv_Wszystkie_Licencje.Rows(i).Cells(8).Value) < 0 Then
-                Dgv_Wszystkie_Licencje.Rows(i).Cells(8).Style.ForeColor = Color.Green
+            If Integer.Parse(dgNaleznosci.Rows(i).Cells(8).Value) > 0 Then
+                dgNaleznosci.Rows(i).Cells(8).Style.ForeColor = Color.Red
+            ElseIf Integer.Parse(dgNaleznosci.Rows(i).Cells(8).Value) < 0 Then
+                dgNaleznosci.Rows(i).Cells(8).Style.ForeColor = Color.Green
             End If
         Next
     End Sub
 
 
-    Private Sub btnCheck_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StatusToolStripMenuItem.Click
+    Private Sub btnCheck_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuRefresh.Click
         progressWindow = New ConfigTool.ProgressForm
         progressWindow.Show()
         progressWindow.TopMost = True
 
-        BW_Refresh_Env.RunWorkerAsync()
+        bgGetSMSStatus.RunWorkerAsync()
     End Sub
 
-    Private Sub checkWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles BW_Refresh_Env.DoWork
+    Private Sub checkWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles bgGetSMSStatus.DoWork
         Try
 
             Dim itemOkna = New Process()
@@ -545,44 +545,44 @@ Partial Public Class MainForm
                 Dim val1 = Integer.Parse(reader.ReadLine())
                 Dim line = reader.ReadLine
                 While line IsNot Nothing
-                    BW_Refresh_Env.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                    bgGetSMSStatus.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
                     line = reader.ReadLine
                 End While
             End Using
 
         Catch
             MsgBox(Strings2.ErrorTryAgainMessage, MsgBoxStyle.Critical)
-            BW_Refresh_Env.CancelAsync()
+            bgGetSMSStatus.CancelAsync()
         End Try
     End Sub
 
-    Private Sub checkWorker_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles BW_Refresh_Env.ProgressChanged
+    Private Sub checkWorker_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles bgGetSMSStatus.ProgressChanged
         progressWindow.ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
-    Private Sub checkWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BW_Refresh_Env.RunWorkerCompleted
+    Private Sub checkWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgGetSMSStatus.RunWorkerCompleted
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
         btnSearch_Click(sender, e)
     End Sub
 
-    Private Sub btnRefreshHistory_Click(sender As Object, e As EventArgs) Handles IconButton2.Click
+    Private Sub btnRefreshHistory_Click(sender As Object, e As EventArgs) Handles btnHistoryRefresh.Click
         btnSearch_Click(sender, e)
     End Sub
 
-    Private Sub txtLog_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
+    Private Sub txtLog_TextChanged(sender As Object, e As EventArgs) Handles txtLogFile.TextChanged
         ' Moving the caret to the end and scrolling keeps the newest log text in view.
-        TextBox1.SelectionStart = TextBox1.Text.Length
-        TextBox1.ScrollToCaret()
-        TextBox1.Refresh()
+        txtLogFile.SelectionStart = txtLogFile.Text.Length
+        txtLogFile.ScrollToCaret()
+        txtLogFile.Refresh()
 
     End Sub
 
-    Private Sub tsbSendAll_Click(sender As Object, e As EventArgs) Handles BtEnvCommand.Click, Zapisz.Click
+    Private Sub tsbSendAll_Click(sender As Object, e As EventArgs) Handles btnSend.Click, menuSendAll.Click
 
         ' Checked before anything else. RunWorkerAsync throws on a busy worker, and a second run
         ' would replace senderProcess and progressWindow.
-        If BW_Get_Detail_License_App.IsBusy Or BW_Refresh_Data_Licence_All_App.IsBusy Then
+        If bgSendNow.IsBusy Or bgSendSelected.IsBusy Then
             Common.ShowStatus(Strings2.WorkerBusyMessage)
             Exit Sub
         End If
@@ -598,7 +598,7 @@ Partial Public Class MainForm
         progressWindow.Message = Strings2.ProgressTitle
         progressWindow.Show()
         progressWindow.TopMost = True
-        BW_Get_Detail_License_App.RunWorkerAsync()
+        bgSendNow.RunWorkerAsync()
 
 
     End Sub

@@ -21,134 +21,134 @@ Namespace 넆
             Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(MainForm))
             TabControl = New TabControl()
             TabPage1 = New TabPage()
-            Panel1 = New Panel()
-            Label1 = New Label()
-            Label6 = New Label()
-            Label5 = New Label()
-            Label4 = New Label()
-            IconButton1 = New FontAwesome.Sharp.IconButton()
-            TB_Waluta = New TextBox()
+            panelSummary = New Panel()
+            txtSumTotalCurrency = New Label()
+            txtSumToPayCurrency = New Label()
+            txtSumToPay = New Label()
+            txtSumTotal = New Label()
+            btnFilter = New FontAwesome.Sharp.IconButton()
+            txtFilter = New TextBox()
             Label19 = New Label()
-            NCena = New NumericUpDown()
-            NVat = New NumericUpDown()
+            numFilterOverdueTo = New NumericUpDown()
+            numFilterOverdueFrom = New NumericUpDown()
             Label7 = New Label()
-            DTPData_Pozyskania = New DateTimePicker()
-            DTPData_Wygasniecia = New DateTimePicker()
+            dtFilterTo = New DateTimePicker()
+            dtFilterFrom = New DateTimePicker()
             Label22 = New Label()
-            CB_Rodzaj_Env = New ComboBox()
+            cbNaleznosciFilter = New ComboBox()
             Label18 = New Label()
             Panel2 = New Panel()
-            IBtAktualizujDane = New FontAwesome.Sharp.IconButton()
-            IBtAnulujModyfikacje = New FontAwesome.Sharp.IconButton()
-            BtEnvCommand = New SplitButton.SplitButton()
-            CMS_EnvCommand = New ContextMenuStrip(components)
-            Zapisz = New ToolStripMenuItem()
-            Kopiuj = New ToolStripMenuItem()
-            Lookup = New ToolStripMenuItem()
-            Notification = New ToolStripMenuItem()
-            LblStatus = New Label()
-            Dgv_Wszystkie_Licencje = New DataGridView()
-            CMS_Dgv_Wszystkie_Licencje = New ContextMenuStrip(components)
-            DziałańToolStripMenuItem = New ToolStripMenuItem()
+            btnSettlementsExport = New FontAwesome.Sharp.IconButton()
+            btnRefreshSettlements = New FontAwesome.Sharp.IconButton()
+            btnSend = New SplitButton.SplitButton()
+            cmsSend = New ContextMenuStrip(components)
+            menuSendAll = New ToolStripMenuItem()
+            menuSendSelectedOnly = New ToolStripMenuItem()
+            menuSendSelectedEmail = New ToolStripMenuItem()
+            menuSendSelectedSMS = New ToolStripMenuItem()
+            lblNaleznosciCount = New Label()
+            dgNaleznosci = New DataGridView()
+            menuNaleznosci = New ContextMenuStrip(components)
+            menuHistory = New ToolStripMenuItem()
             ToolStripSeparator4 = New ToolStripSeparator()
-            NazwaToolStripMenuItem = New ToolStripMenuItem()
-            NumerLicencjiToolStripMenuItem = New ToolStripMenuItem()
-            URLToolStripMenuItem = New ToolStripMenuItem()
+            menuSendSelected = New ToolStripMenuItem()
+            menuSendEmail = New ToolStripMenuItem()
+            menuSendSms = New ToolStripMenuItem()
             ToolStripSeparator2 = New ToolStripSeparator()
-            TYPToolStripMenuItem = New ToolStripMenuItem()
-            StatusToolStripMenuItem = New ToolStripMenuItem()
+            menuListSettings = New ToolStripMenuItem()
+            menuRefresh = New ToolStripMenuItem()
             TabPage3 = New TabPage()
             Panel3 = New Panel()
-            RodzajSubskrypcjiIconButt = New FontAwesome.Sharp.IconButton()
-            RodzajLicencjiIconButton = New FontAwesome.Sharp.IconButton()
-            IconButton2 = New FontAwesome.Sharp.IconButton()
-            Tb_Wyszukaj_Tylko_Env = New TextBox()
+            btnHistoryExport = New FontAwesome.Sharp.IconButton()
+            btnFlushHistory = New FontAwesome.Sharp.IconButton()
+            btnHistoryRefresh = New FontAwesome.Sharp.IconButton()
+            selHistoryFilter = New TextBox()
             Label9 = New Label()
-            Button1 = New Button()
-            CB_Wybierz_Typ_Env = New ComboBox()
+            btnHistoryFilter = New Button()
+            selHistoryType = New ComboBox()
             Label3 = New Label()
-            Dtp_Data_Wygasniecia = New DateTimePicker()
+            datHistoryTo = New DateTimePicker()
             Label2 = New Label()
-            Dtp_Data_Pozyskania = New DateTimePicker()
+            datHistoryFrom = New DateTimePicker()
             Label21 = New Label()
-            Label14 = New Label()
-            Dgv_Envs = New DataGridView()
-            Env_Pozostala_Liczba_Dni = New DataGridViewTextBoxColumn()
-            Env_Numer_Licencji = New DataGridViewTextBoxColumn()
-            Env_Data_PozyskanialIcz = New DataGridViewTextBoxColumn()
-            Env_Data_Wygasnia = New DataGridViewTextBoxColumn()
-            Env_AppVer = New DataGridViewTextBoxColumn()
-            Env_Id_Env = New DataGridViewTextBoxColumn()
-            Env_VAT_Suma = New DataGridViewTextBoxColumn()
-            Env_Cena_Bez_Vat = New DataGridViewTextBoxColumn()
-            Env_Suma_Calkowita = New DataGridViewTextBoxColumn()
-            Env_Waluta = New DataGridViewTextBoxColumn()
+            lblHistoryCount = New Label()
+            dgHistoria = New DataGridView()
+            colDataWys = New DataGridViewTextBoxColumn()
+            colTyp = New DataGridViewTextBoxColumn()
+            colStatus = New DataGridViewTextBoxColumn()
+            colIDX = New DataGridViewTextBoxColumn()
+            colDokumentNr = New DataGridViewTextBoxColumn()
+            colKlientNazwa = New DataGridViewTextBoxColumn()
+            colTermin = New DataGridViewTextBoxColumn()
+            colOpoznienie = New DataGridViewTextBoxColumn()
+            colWartosc2 = New DataGridViewTextBoxColumn()
+            colWartoscPierwotna = New DataGridViewTextBoxColumn()
             TabPage2 = New TabPage()
             Panel4 = New Panel()
-            IconButton3 = New FontAwesome.Sharp.IconButton()
-            IconButton4 = New FontAwesome.Sharp.IconButton()
-            TextBox1 = New TextBox()
+            btn_FlushLog = New FontAwesome.Sharp.IconButton()
+            btnGetLog = New FontAwesome.Sharp.IconButton()
+            txtLogFile = New TextBox()
             MenuStrip1 = New MenuStrip()
-            PlikToolStripMenuItem = New ToolStripMenuItem()
-            DodajNowąLicencjeToolStripMenuItem = New ToolStripMenuItem()
+            ProfileToolStripMenuItem = New ToolStripMenuItem()
+            NowyToolStripMenuItem = New ToolStripMenuItem()
             ImportToolStripMenuItem = New ToolStripMenuItem()
             ToolStripSeparator1 = New ToolStripSeparator()
-            ToolStripTextBox1 = New ToolStripMenuItem()
+            ToolStripMenuItem1 = New ToolStripMenuItem()
             MigrujToolStripMenuItem = New ToolStripMenuItem()
-            KopiaZapasowaToolStripMenuItem = New ToolStripMenuItem()
+            GeneralSettingsMenuItem = New ToolStripMenuItem()
             InstrukcjaProgramuToolStripMenuItem = New ToolStripMenuItem()
-            WindowsTaskToolStripMenuItem = New ToolStripMenuItem()
-            PolskiToolStripMenuItem = New ToolStripMenuItem()
+            EmailSettingsMenuItem = New ToolStripMenuItem()
+            SMSSettingsMenuItem = New ToolStripMenuItem()
             EnglishToolStripMenuItem = New ToolStripMenuItem()
             WebbrowserToolStripMenuItem5 = New ToolStripMenuItem()
             InformacjeProgramuToolStripMenuItem = New ToolStripMenuItem()
             OProgramieToolStripMenuItem = New ToolStripMenuItem()
             SprawdzackualizacjeToolStripMenuItem = New ToolStripMenuItem()
             ToolStripSeparator3 = New ToolStripSeparator()
-            SprawdzUaktualnijToolStripMenuItem = New ToolStripMenuItem()
+            AktualizacjaMenuItem = New ToolStripMenuItem()
             ZapiszObecnyProgramToolStripMenuItem = New ToolStripMenuItem()
-            PrzywróćToolStripMenuItem = New ToolStripMenuItem()
-            LblJezyk = New Label()
-            BW_Get_Detail_License_App = New System.ComponentModel.BackgroundWorker()
-            BW_Refresh_Data_Licence_All_App = New System.ComponentModel.BackgroundWorker()
+            AboutToolStripMenuItem = New ToolStripMenuItem()
+            lblProfile = New Label()
+            bgSendNow = New System.ComponentModel.BackgroundWorker()
+            bgSendSelected = New System.ComponentModel.BackgroundWorker()
             Panel5 = New Panel()
             Lbl_SHOW_Error_Message = New Label()
             Label23 = New Label()
             PictureBox2 = New PictureBox()
-            BW_Refresh_Env = New System.ComponentModel.BackgroundWorker()
+            bgGetSMSStatus = New System.ComponentModel.BackgroundWorker()
             BW_Get_Cities_Countries = New System.ComponentModel.BackgroundWorker()
             LicenseInfo_Timer = New Timer(components)
             ToolTipInfo = New ToolTip(components)
-            CheckBoxColumn = New DataGridViewCheckBoxColumn()
-            DataGridViewTextBoxColumn32 = New DataGridViewTextBoxColumn()
-            DataGridViewTextBoxColumn36 = New DataGridViewTextBoxColumn()
-            DataGridViewTextBoxColumn11 = New DataGridViewTextBoxColumn()
-            DataGridViewTextBoxColumn5 = New DataGridViewTextBoxColumn()
-            NazwaCol = New DataGridViewTextBoxColumn()
-            URL = New DataGridViewTextBoxColumn()
-            DataOstatniegoOdświeżeniaStatusu = New DataGridViewTextBoxColumn()
-            STATUS = New DataGridViewTextBoxColumn()
-            DataWygasniecia = New DataGridViewTextBoxColumn()
-            TYP = New DataGridViewTextBoxColumn()
-            STATUS_wiadomość = New DataGridViewTextBoxColumn()
-            Plan_Subskrypcji = New DataGridViewTextBoxColumn()
-            Wszplan = New DataGridViewTextBoxColumn()
-            STATUS_Nr_Subskrypcji = New DataGridViewTextBoxColumn()
-            Env_Pozostala_liczba_miesiecy = New DataGridViewTextBoxColumn()
-            Env_Pozostala_liczba_miesięcy_do_końca_env = New DataGridViewTextBoxColumn()
-            DataGridViewTextBoxColumn22 = New DataGridViewTextBoxColumn()
+            Checked = New DataGridViewCheckBoxColumn()
+            colId = New DataGridViewTextBoxColumn()
+            colDataWystawienia = New DataGridViewTextBoxColumn()
+            colTerminPlatnosci = New DataGridViewTextBoxColumn()
+            colNumer = New DataGridViewTextBoxColumn()
+            colKlient = New DataGridViewTextBoxColumn()
+            colEmail = New DataGridViewTextBoxColumn()
+            colTelefon = New DataGridViewTextBoxColumn()
+            colSpoznienie = New DataGridViewTextBoxColumn()
+            colDopuszczalne = New DataGridViewTextBoxColumn()
+            colDoSplaty = New DataGridViewTextBoxColumn()
+            colWartosc = New DataGridViewTextBoxColumn()
+            colDoSplatyWaluta = New DataGridViewTextBoxColumn()
+            colWartoscWaluta = New DataGridViewTextBoxColumn()
+            colOdsetki = New DataGridViewTextBoxColumn()
+            colWaluta = New DataGridViewTextBoxColumn()
+            colOstatnieEmail = New DataGridViewTextBoxColumn()
+            colOstatniSMS = New DataGridViewTextBoxColumn()
             TabControl.SuspendLayout()
             TabPage1.SuspendLayout()
-            Panel1.SuspendLayout()
-            CType(NCena, ComponentModel.ISupportInitialize).BeginInit()
-            CType(NVat, ComponentModel.ISupportInitialize).BeginInit()
+            panelSummary.SuspendLayout()
+            CType(numFilterOverdueTo, ComponentModel.ISupportInitialize).BeginInit()
+            CType(numFilterOverdueFrom, ComponentModel.ISupportInitialize).BeginInit()
             Panel2.SuspendLayout()
-            CMS_EnvCommand.SuspendLayout()
-            CType(Dgv_Wszystkie_Licencje, ComponentModel.ISupportInitialize).BeginInit()
-            CMS_Dgv_Wszystkie_Licencje.SuspendLayout()
+            cmsSend.SuspendLayout()
+            CType(dgNaleznosci, ComponentModel.ISupportInitialize).BeginInit()
+            menuNaleznosci.SuspendLayout()
             TabPage3.SuspendLayout()
             Panel3.SuspendLayout()
-            CType(Dgv_Envs, ComponentModel.ISupportInitialize).BeginInit()
+            CType(dgHistoria, ComponentModel.ISupportInitialize).BeginInit()
             TabPage2.SuspendLayout()
             Panel4.SuspendLayout()
             MenuStrip1.SuspendLayout()
@@ -172,21 +172,21 @@ Namespace 넆
             ' 
             ' TabPage1
             ' 
-            TabPage1.Controls.Add(Panel1)
-            TabPage1.Controls.Add(IconButton1)
-            TabPage1.Controls.Add(TB_Waluta)
+            TabPage1.Controls.Add(panelSummary)
+            TabPage1.Controls.Add(btnFilter)
+            TabPage1.Controls.Add(txtFilter)
             TabPage1.Controls.Add(Label19)
-            TabPage1.Controls.Add(NCena)
-            TabPage1.Controls.Add(NVat)
+            TabPage1.Controls.Add(numFilterOverdueTo)
+            TabPage1.Controls.Add(numFilterOverdueFrom)
             TabPage1.Controls.Add(Label7)
-            TabPage1.Controls.Add(DTPData_Pozyskania)
-            TabPage1.Controls.Add(DTPData_Wygasniecia)
+            TabPage1.Controls.Add(dtFilterTo)
+            TabPage1.Controls.Add(dtFilterFrom)
             TabPage1.Controls.Add(Label22)
-            TabPage1.Controls.Add(CB_Rodzaj_Env)
+            TabPage1.Controls.Add(cbNaleznosciFilter)
             TabPage1.Controls.Add(Label18)
             TabPage1.Controls.Add(Panel2)
-            TabPage1.Controls.Add(LblStatus)
-            TabPage1.Controls.Add(Dgv_Wszystkie_Licencje)
+            TabPage1.Controls.Add(lblNaleznosciCount)
+            TabPage1.Controls.Add(dgNaleznosci)
             TabPage1.Location = New Point(4, 34)
             TabPage1.Name = "TabPage1"
             TabPage1.Padding = New Padding(3)
@@ -195,97 +195,97 @@ Namespace 넆
             TabPage1.Text = "TabPage4"
             TabPage1.UseVisualStyleBackColor = True
             ' 
-            ' Panel1
+            ' panelSummary
             ' 
-            Panel1.Anchor = AnchorStyles.Left Or AnchorStyles.Right
-            Panel1.AutoScroll = True
-            Panel1.BackColor = SystemColors.AppWorkspace
-            Panel1.Controls.Add(Label1)
-            Panel1.Controls.Add(Label6)
-            Panel1.Controls.Add(Label5)
-            Panel1.Controls.Add(Label4)
-            Panel1.Location = New Point(6, 438)
-            Panel1.Name = "Panel1"
-            Panel1.Size = New Size(909, 22)
-            Panel1.TabIndex = 26
+            panelSummary.Anchor = AnchorStyles.Left Or AnchorStyles.Right
+            panelSummary.AutoScroll = True
+            panelSummary.BackColor = SystemColors.AppWorkspace
+            panelSummary.Controls.Add(txtSumTotalCurrency)
+            panelSummary.Controls.Add(txtSumToPayCurrency)
+            panelSummary.Controls.Add(txtSumToPay)
+            panelSummary.Controls.Add(txtSumTotal)
+            panelSummary.Location = New Point(6, 438)
+            panelSummary.Name = "panelSummary"
+            panelSummary.Size = New Size(909, 22)
+            panelSummary.TabIndex = 26
             ' 
-            ' Label1
+            ' txtSumTotalCurrency
             ' 
-            Label1.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
-            Label1.AutoEllipsis = True
-            Label1.BackColor = SystemColors.Control
-            Label1.FlatStyle = FlatStyle.Flat
-            Label1.Location = New Point(823, 2)
-            Label1.Name = "Label1"
-            Label1.Size = New Size(78, 18)
-            Label1.TabIndex = 32
-            Label1.Text = "___"
-            Label1.TextAlign = ContentAlignment.MiddleRight
-            ToolTipInfo.SetToolTip(Label1, "Miesiące")
+            txtSumTotalCurrency.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+            txtSumTotalCurrency.AutoEllipsis = True
+            txtSumTotalCurrency.BackColor = SystemColors.Control
+            txtSumTotalCurrency.FlatStyle = FlatStyle.Flat
+            txtSumTotalCurrency.Location = New Point(823, 2)
+            txtSumTotalCurrency.Name = "txtSumTotalCurrency"
+            txtSumTotalCurrency.Size = New Size(78, 18)
+            txtSumTotalCurrency.TabIndex = 32
+            txtSumTotalCurrency.Text = "___"
+            txtSumTotalCurrency.TextAlign = ContentAlignment.MiddleRight
+            ToolTipInfo.SetToolTip(txtSumTotalCurrency, "Miesiące")
             ' 
-            ' Label6
+            ' txtSumToPayCurrency
             ' 
-            Label6.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
-            Label6.AutoEllipsis = True
-            Label6.BackColor = SystemColors.Control
-            Label6.FlatStyle = FlatStyle.Flat
-            Label6.Location = New Point(744, 2)
-            Label6.Name = "Label6"
-            Label6.Size = New Size(78, 18)
-            Label6.TabIndex = 31
-            Label6.Text = "___"
-            Label6.TextAlign = ContentAlignment.MiddleRight
-            ToolTipInfo.SetToolTip(Label6, "Miesiące")
+            txtSumToPayCurrency.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+            txtSumToPayCurrency.AutoEllipsis = True
+            txtSumToPayCurrency.BackColor = SystemColors.Control
+            txtSumToPayCurrency.FlatStyle = FlatStyle.Flat
+            txtSumToPayCurrency.Location = New Point(744, 2)
+            txtSumToPayCurrency.Name = "txtSumToPayCurrency"
+            txtSumToPayCurrency.Size = New Size(78, 18)
+            txtSumToPayCurrency.TabIndex = 31
+            txtSumToPayCurrency.Text = "___"
+            txtSumToPayCurrency.TextAlign = ContentAlignment.MiddleRight
+            ToolTipInfo.SetToolTip(txtSumToPayCurrency, "Miesiące")
             ' 
-            ' Label5
+            ' txtSumToPay
             ' 
-            Label5.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
-            Label5.AutoEllipsis = True
-            Label5.BackColor = SystemColors.Control
-            Label5.FlatStyle = FlatStyle.Flat
-            Label5.Location = New Point(586, 2)
-            Label5.Name = "Label5"
-            Label5.Size = New Size(78, 18)
-            Label5.TabIndex = 30
-            Label5.Text = "___"
-            Label5.TextAlign = ContentAlignment.MiddleRight
-            ToolTipInfo.SetToolTip(Label5, "Miesiące")
+            txtSumToPay.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+            txtSumToPay.AutoEllipsis = True
+            txtSumToPay.BackColor = SystemColors.Control
+            txtSumToPay.FlatStyle = FlatStyle.Flat
+            txtSumToPay.Location = New Point(586, 2)
+            txtSumToPay.Name = "txtSumToPay"
+            txtSumToPay.Size = New Size(78, 18)
+            txtSumToPay.TabIndex = 30
+            txtSumToPay.Text = "___"
+            txtSumToPay.TextAlign = ContentAlignment.MiddleRight
+            ToolTipInfo.SetToolTip(txtSumToPay, "Miesiące")
             ' 
-            ' Label4
+            ' txtSumTotal
             ' 
-            Label4.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
-            Label4.AutoEllipsis = True
-            Label4.BackColor = SystemColors.Control
-            Label4.FlatStyle = FlatStyle.Flat
-            Label4.Location = New Point(665, 2)
-            Label4.Name = "Label4"
-            Label4.Size = New Size(78, 18)
-            Label4.TabIndex = 29
-            Label4.Text = "___"
-            Label4.TextAlign = ContentAlignment.MiddleRight
-            ToolTipInfo.SetToolTip(Label4, "Miesiące")
+            txtSumTotal.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+            txtSumTotal.AutoEllipsis = True
+            txtSumTotal.BackColor = SystemColors.Control
+            txtSumTotal.FlatStyle = FlatStyle.Flat
+            txtSumTotal.Location = New Point(665, 2)
+            txtSumTotal.Name = "txtSumTotal"
+            txtSumTotal.Size = New Size(78, 18)
+            txtSumTotal.TabIndex = 29
+            txtSumTotal.Text = "___"
+            txtSumTotal.TextAlign = ContentAlignment.MiddleRight
+            ToolTipInfo.SetToolTip(txtSumTotal, "Miesiące")
             ' 
-            ' IconButton1
+            ' btnFilter
             ' 
-            IconButton1.IconChar = FontAwesome.Sharp.IconChar.Filter
-            IconButton1.IconColor = Color.Black
-            IconButton1.IconFont = FontAwesome.Sharp.IconFont.Auto
-            IconButton1.IconSize = 32
-            IconButton1.ImageAlign = ContentAlignment.BottomCenter
-            IconButton1.Location = New Point(488, 7)
-            IconButton1.Name = "IconButton1"
-            IconButton1.Size = New Size(48, 48)
-            IconButton1.TabIndex = 24
-            IconButton1.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(IconButton1, "Wyszukuj licencje z dowolnego miejsca")
-            IconButton1.UseVisualStyleBackColor = True
+            btnFilter.IconChar = FontAwesome.Sharp.IconChar.Filter
+            btnFilter.IconColor = Color.Black
+            btnFilter.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btnFilter.IconSize = 32
+            btnFilter.ImageAlign = ContentAlignment.BottomCenter
+            btnFilter.Location = New Point(488, 7)
+            btnFilter.Name = "btnFilter"
+            btnFilter.Size = New Size(48, 48)
+            btnFilter.TabIndex = 24
+            btnFilter.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btnFilter, "Wyszukuj licencje z dowolnego miejsca")
+            btnFilter.UseVisualStyleBackColor = True
             ' 
-            ' TB_Waluta
+            ' txtFilter
             ' 
-            TB_Waluta.Location = New Point(130, 34)
-            TB_Waluta.Name = "TB_Waluta"
-            TB_Waluta.Size = New Size(352, 20)
-            TB_Waluta.TabIndex = 5
+            txtFilter.Location = New Point(130, 34)
+            txtFilter.Name = "txtFilter"
+            txtFilter.Size = New Size(352, 20)
+            txtFilter.TabIndex = 5
             ' 
             ' Label19
             ' 
@@ -296,25 +296,25 @@ Namespace 넆
             Label19.TabIndex = 23
             Label19.Text = "Waluta zakupu licencji"
             ' 
-            ' NCena
+            ' numFilterOverdueTo
             ' 
-            NCena.Location = New Point(441, 8)
-            NCena.Maximum = New Decimal(New Integer() {10000000, 0, 0, 0})
-            NCena.Name = "NCena"
-            NCena.Size = New Size(41, 20)
-            NCena.TabIndex = 4
-            NCena.TextAlign = HorizontalAlignment.Center
-            NCena.Value = New Decimal(New Integer() {999, 0, 0, 0})
+            numFilterOverdueTo.Location = New Point(441, 8)
+            numFilterOverdueTo.Maximum = New Decimal(New Integer() {10000000, 0, 0, 0})
+            numFilterOverdueTo.Name = "numFilterOverdueTo"
+            numFilterOverdueTo.Size = New Size(41, 20)
+            numFilterOverdueTo.TabIndex = 4
+            numFilterOverdueTo.TextAlign = HorizontalAlignment.Center
+            numFilterOverdueTo.Value = New Decimal(New Integer() {999, 0, 0, 0})
             ' 
-            ' NVat
+            ' numFilterOverdueFrom
             ' 
-            NVat.Location = New Point(376, 8)
-            NVat.Minimum = New Decimal(New Integer() {999, 0, 0, Integer.MinValue})
-            NVat.Name = "NVat"
-            NVat.Size = New Size(41, 20)
-            NVat.TabIndex = 3
-            NVat.TextAlign = HorizontalAlignment.Center
-            NVat.Value = New Decimal(New Integer() {999, 0, 0, Integer.MinValue})
+            numFilterOverdueFrom.Location = New Point(376, 8)
+            numFilterOverdueFrom.Minimum = New Decimal(New Integer() {999, 0, 0, Integer.MinValue})
+            numFilterOverdueFrom.Name = "numFilterOverdueFrom"
+            numFilterOverdueFrom.Size = New Size(41, 20)
+            numFilterOverdueFrom.TabIndex = 3
+            numFilterOverdueFrom.TextAlign = HorizontalAlignment.Center
+            numFilterOverdueFrom.Value = New Decimal(New Integer() {999, 0, 0, Integer.MinValue})
             ' 
             ' Label7
             ' 
@@ -325,25 +325,25 @@ Namespace 넆
             Label7.TabIndex = 20
             Label7.Text = "Cena bez vat + miech Vat"
             ' 
-            ' DTPData_Pozyskania
+            ' dtFilterTo
             ' 
-            DTPData_Pozyskania.CustomFormat = "dd/MM/yyyy"
-            DTPData_Pozyskania.Format = DateTimePickerFormat.Custom
-            DTPData_Pozyskania.Location = New Point(199, 8)
-            DTPData_Pozyskania.Name = "DTPData_Pozyskania"
-            DTPData_Pozyskania.Size = New Size(93, 20)
-            DTPData_Pozyskania.TabIndex = 2
-            DTPData_Pozyskania.Value = New Date(2021, 11, 12, 0, 0, 0, 0)
+            dtFilterTo.CustomFormat = "dd/MM/yyyy"
+            dtFilterTo.Format = DateTimePickerFormat.Custom
+            dtFilterTo.Location = New Point(199, 8)
+            dtFilterTo.Name = "dtFilterTo"
+            dtFilterTo.Size = New Size(93, 20)
+            dtFilterTo.TabIndex = 2
+            dtFilterTo.Value = New Date(2021, 11, 12, 0, 0, 0, 0)
             ' 
-            ' DTPData_Wygasniecia
+            ' dtFilterFrom
             ' 
-            DTPData_Wygasniecia.CustomFormat = "dd/MM/yyyy"
-            DTPData_Wygasniecia.Format = DateTimePickerFormat.Custom
-            DTPData_Wygasniecia.Location = New Point(88, 8)
-            DTPData_Wygasniecia.Name = "DTPData_Wygasniecia"
-            DTPData_Wygasniecia.Size = New Size(93, 20)
-            DTPData_Wygasniecia.TabIndex = 1
-            DTPData_Wygasniecia.Value = New Date(2021, 11, 12, 0, 0, 0, 0)
+            dtFilterFrom.CustomFormat = "dd/MM/yyyy"
+            dtFilterFrom.Format = DateTimePickerFormat.Custom
+            dtFilterFrom.Location = New Point(88, 8)
+            dtFilterFrom.Name = "dtFilterFrom"
+            dtFilterFrom.Size = New Size(93, 20)
+            dtFilterFrom.TabIndex = 1
+            dtFilterFrom.Value = New Date(2021, 11, 12, 0, 0, 0, 0)
             ' 
             ' Label22
             ' 
@@ -354,16 +354,16 @@ Namespace 넆
             Label22.TabIndex = 17
             Label22.Text = "Zakres dat w grid: pozyskania/wygaśnięcia"
             ' 
-            ' CB_Rodzaj_Env
+            ' cbNaleznosciFilter
             ' 
-            CB_Rodzaj_Env.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-            CB_Rodzaj_Env.DropDownStyle = ComboBoxStyle.DropDownList
-            CB_Rodzaj_Env.FormattingEnabled = True
-            CB_Rodzaj_Env.Items.AddRange(New Object() {"No Filter", "Officially Free Environments", "Physically Complete Environments", "Paid Environment"})
-            CB_Rodzaj_Env.Location = New Point(721, 33)
-            CB_Rodzaj_Env.Name = "CB_Rodzaj_Env"
-            CB_Rodzaj_Env.Size = New Size(194, 21)
-            CB_Rodzaj_Env.TabIndex = 7
+            cbNaleznosciFilter.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+            cbNaleznosciFilter.DropDownStyle = ComboBoxStyle.DropDownList
+            cbNaleznosciFilter.FormattingEnabled = True
+            cbNaleznosciFilter.Items.AddRange(New Object() {"No Filter", "Officially Free Environments", "Physically Complete Environments", "Paid Environment"})
+            cbNaleznosciFilter.Location = New Point(721, 33)
+            cbNaleznosciFilter.Name = "cbNaleznosciFilter"
+            cbNaleznosciFilter.Size = New Size(194, 21)
+            cbNaleznosciFilter.TabIndex = 7
             ' 
             ' Label18
             ' 
@@ -378,114 +378,114 @@ Namespace 넆
             ' Panel2
             ' 
             Panel2.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
-            Panel2.Controls.Add(IBtAktualizujDane)
-            Panel2.Controls.Add(IBtAnulujModyfikacje)
-            Panel2.Controls.Add(BtEnvCommand)
+            Panel2.Controls.Add(btnSettlementsExport)
+            Panel2.Controls.Add(btnRefreshSettlements)
+            Panel2.Controls.Add(btnSend)
             Panel2.Location = New Point(6, 467)
             Panel2.Name = "Panel2"
             Panel2.Size = New Size(649, 46)
             Panel2.TabIndex = 14
             ' 
-            ' IBtAktualizujDane
+            ' btnSettlementsExport
             ' 
-            IBtAktualizujDane.IconChar = FontAwesome.Sharp.IconChar.FileExcel
-            IBtAktualizujDane.IconColor = Color.Black
-            IBtAktualizujDane.IconFont = FontAwesome.Sharp.IconFont.Auto
-            IBtAktualizujDane.IconSize = 24
-            IBtAktualizujDane.ImageAlign = ContentAlignment.BottomCenter
-            IBtAktualizujDane.Location = New Point(139, 5)
-            IBtAktualizujDane.Name = "IBtAktualizujDane"
-            IBtAktualizujDane.Size = New Size(36, 36)
-            IBtAktualizujDane.TabIndex = 15
-            IBtAktualizujDane.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(IBtAktualizujDane, "Aktualizuj wybrane dane Env")
-            IBtAktualizujDane.UseVisualStyleBackColor = True
+            btnSettlementsExport.IconChar = FontAwesome.Sharp.IconChar.FileExcel
+            btnSettlementsExport.IconColor = Color.Black
+            btnSettlementsExport.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btnSettlementsExport.IconSize = 24
+            btnSettlementsExport.ImageAlign = ContentAlignment.BottomCenter
+            btnSettlementsExport.Location = New Point(139, 5)
+            btnSettlementsExport.Name = "btnSettlementsExport"
+            btnSettlementsExport.Size = New Size(36, 36)
+            btnSettlementsExport.TabIndex = 15
+            btnSettlementsExport.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btnSettlementsExport, "Aktualizuj wybrane dane Env")
+            btnSettlementsExport.UseVisualStyleBackColor = True
             ' 
-            ' IBtAnulujModyfikacje
+            ' btnRefreshSettlements
             ' 
-            IBtAnulujModyfikacje.IconChar = FontAwesome.Sharp.IconChar.RotateRight
-            IBtAnulujModyfikacje.IconColor = Color.Black
-            IBtAnulujModyfikacje.IconFont = FontAwesome.Sharp.IconFont.Auto
-            IBtAnulujModyfikacje.IconSize = 32
-            IBtAnulujModyfikacje.ImageAlign = ContentAlignment.TopCenter
-            IBtAnulujModyfikacje.Location = New Point(180, 5)
-            IBtAnulujModyfikacje.Name = "IBtAnulujModyfikacje"
-            IBtAnulujModyfikacje.Size = New Size(36, 36)
-            IBtAnulujModyfikacje.TabIndex = 16
-            IBtAnulujModyfikacje.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(IBtAnulujModyfikacje, "Anuluj aktualizację")
-            IBtAnulujModyfikacje.UseVisualStyleBackColor = True
+            btnRefreshSettlements.IconChar = FontAwesome.Sharp.IconChar.RotateRight
+            btnRefreshSettlements.IconColor = Color.Black
+            btnRefreshSettlements.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btnRefreshSettlements.IconSize = 32
+            btnRefreshSettlements.ImageAlign = ContentAlignment.TopCenter
+            btnRefreshSettlements.Location = New Point(180, 5)
+            btnRefreshSettlements.Name = "btnRefreshSettlements"
+            btnRefreshSettlements.Size = New Size(36, 36)
+            btnRefreshSettlements.TabIndex = 16
+            btnRefreshSettlements.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btnRefreshSettlements, "Anuluj aktualizację")
+            btnRefreshSettlements.UseVisualStyleBackColor = True
             ' 
-            ' BtEnvCommand
+            ' btnSend
             ' 
-            BtEnvCommand.Anchor = AnchorStyles.None
-            BtEnvCommand.ClickedImage = "clicked_BT_KOPIUJ"
-            BtEnvCommand.ContextMenuStrip = CMS_EnvCommand
-            BtEnvCommand.DisabledImage = "disable_BT_Edit_Download"
-            BtEnvCommand.FocusedImage = "focused_BT_Edit_Download"
-            BtEnvCommand.HoverImage = "hover_BT_Edit_Download"
-            BtEnvCommand.ImageAlign = ContentAlignment.MiddleRight
-            BtEnvCommand.ImageKey = "normal_BT_Edit_Download"
-            BtEnvCommand.Location = New Point(0, 5)
-            BtEnvCommand.Name = "BtEnvCommand"
-            BtEnvCommand.NormalImage = "normal_BT_Edit_Download"
-            BtEnvCommand.Size = New Size(134, 36)
-            BtEnvCommand.TabIndex = 9
-            BtEnvCommand.Text = "Akcje"
-            BtEnvCommand.TextAlign = ContentAlignment.MiddleLeft
-            BtEnvCommand.UseVisualStyleBackColor = True
+            btnSend.Anchor = AnchorStyles.None
+            btnSend.ClickedImage = "clicked_BT_KOPIUJ"
+            btnSend.ContextMenuStrip = cmsSend
+            btnSend.DisabledImage = "disable_BT_Edit_Download"
+            btnSend.FocusedImage = "focused_BT_Edit_Download"
+            btnSend.HoverImage = "hover_BT_Edit_Download"
+            btnSend.ImageAlign = ContentAlignment.MiddleRight
+            btnSend.ImageKey = "normal_BT_Edit_Download"
+            btnSend.Location = New Point(0, 5)
+            btnSend.Name = "btnSend"
+            btnSend.NormalImage = "normal_BT_Edit_Download"
+            btnSend.Size = New Size(134, 36)
+            btnSend.TabIndex = 9
+            btnSend.Text = "Akcje"
+            btnSend.TextAlign = ContentAlignment.MiddleLeft
+            btnSend.UseVisualStyleBackColor = True
             ' 
-            ' CMS_EnvCommand
+            ' cmsSend
             ' 
-            CMS_EnvCommand.ImageScalingSize = New Size(20, 20)
-            CMS_EnvCommand.Items.AddRange(New ToolStripItem() {Zapisz, Kopiuj, Lookup, Notification})
-            CMS_EnvCommand.Name = "CMS_EnvCommand"
-            CMS_EnvCommand.Size = New Size(243, 92)
+            cmsSend.ImageScalingSize = New Size(20, 20)
+            cmsSend.Items.AddRange(New ToolStripItem() {menuSendAll, menuSendSelectedOnly, menuSendSelectedEmail, menuSendSelectedSMS})
+            cmsSend.Name = "cmsSend"
+            cmsSend.Size = New Size(243, 92)
             ' 
-            ' Zapisz
+            ' menuSendAll
             ' 
-            Zapisz.Name = "Zapisz"
-            Zapisz.Size = New Size(242, 22)
-            Zapisz.Text = "Zapisz Zmiany"
+            menuSendAll.Name = "menuSendAll"
+            menuSendAll.Size = New Size(242, 22)
+            menuSendAll.Text = "Zapisz Zmiany"
             ' 
-            ' Kopiuj
+            ' menuSendSelectedOnly
             ' 
-            Kopiuj.Name = "Kopiuj"
-            Kopiuj.Size = New Size(242, 22)
-            Kopiuj.Text = "Kopiuj"
+            menuSendSelectedOnly.Name = "menuSendSelectedOnly"
+            menuSendSelectedOnly.Size = New Size(242, 22)
+            menuSendSelectedOnly.Text = "Kopiuj"
             ' 
-            ' Lookup
+            ' menuSendSelectedEmail
             ' 
-            Lookup.Name = "Lookup"
-            Lookup.Size = New Size(242, 22)
-            Lookup.Text = "Zapytaj o dodatkowe informacje"
+            menuSendSelectedEmail.Name = "menuSendSelectedEmail"
+            menuSendSelectedEmail.Size = New Size(242, 22)
+            menuSendSelectedEmail.Text = "Zapytaj o dodatkowe informacje"
             ' 
-            ' Notification
+            ' menuSendSelectedSMS
             ' 
-            Notification.Name = "Notification"
-            Notification.Size = New Size(242, 22)
-            Notification.Text = "Powiadomienia"
+            menuSendSelectedSMS.Name = "menuSendSelectedSMS"
+            menuSendSelectedSMS.Size = New Size(242, 22)
+            menuSendSelectedSMS.Text = "Powiadomienia"
             ' 
-            ' LblStatus
+            ' lblNaleznosciCount
             ' 
-            LblStatus.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
-            LblStatus.Font = New Font("Segoe UI", 12F, FontStyle.Bold, GraphicsUnit.Point, CByte(238))
-            LblStatus.Location = New Point(815, 479)
-            LblStatus.Name = "LblStatus"
-            LblStatus.Size = New Size(100, 20)
-            LblStatus.TabIndex = 9
-            LblStatus.Text = "Status"
-            LblStatus.TextAlign = ContentAlignment.MiddleRight
+            lblNaleznosciCount.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+            lblNaleznosciCount.Font = New Font("Segoe UI", 12F, FontStyle.Bold, GraphicsUnit.Point, CByte(238))
+            lblNaleznosciCount.Location = New Point(815, 479)
+            lblNaleznosciCount.Name = "lblNaleznosciCount"
+            lblNaleznosciCount.Size = New Size(100, 20)
+            lblNaleznosciCount.TabIndex = 9
+            lblNaleznosciCount.Text = "Status"
+            lblNaleznosciCount.TextAlign = ContentAlignment.MiddleRight
             ' 
-            ' Dgv_Wszystkie_Licencje
+            ' dgNaleznosci
             ' 
-            Dgv_Wszystkie_Licencje.AllowUserToAddRows = False
-            Dgv_Wszystkie_Licencje.AllowUserToDeleteRows = False
-            Dgv_Wszystkie_Licencje.AllowUserToOrderColumns = True
-            Dgv_Wszystkie_Licencje.AllowUserToResizeRows = False
-            Dgv_Wszystkie_Licencje.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-            Dgv_Wszystkie_Licencje.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-            Dgv_Wszystkie_Licencje.BorderStyle = BorderStyle.None
+            dgNaleznosci.AllowUserToAddRows = False
+            dgNaleznosci.AllowUserToDeleteRows = False
+            dgNaleznosci.AllowUserToOrderColumns = True
+            dgNaleznosci.AllowUserToResizeRows = False
+            dgNaleznosci.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+            dgNaleznosci.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+            dgNaleznosci.BorderStyle = BorderStyle.None
             DataGridViewCellStyle45.Alignment = DataGridViewContentAlignment.MiddleLeft
             DataGridViewCellStyle45.BackColor = SystemColors.Control
             DataGridViewCellStyle45.Font = New Font("Segoe UI", 8.25F, FontStyle.Regular, GraphicsUnit.Point, CByte(238))
@@ -493,9 +493,9 @@ Namespace 넆
             DataGridViewCellStyle45.SelectionBackColor = SystemColors.Highlight
             DataGridViewCellStyle45.SelectionForeColor = SystemColors.HighlightText
             DataGridViewCellStyle45.WrapMode = DataGridViewTriState.True
-            Dgv_Wszystkie_Licencje.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle45
-            Dgv_Wszystkie_Licencje.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
-            Dgv_Wszystkie_Licencje.Columns.AddRange(New DataGridViewColumn() {CheckBoxColumn, DataGridViewTextBoxColumn32, DataGridViewTextBoxColumn36, DataGridViewTextBoxColumn11, DataGridViewTextBoxColumn5, NazwaCol, URL, DataOstatniegoOdświeżeniaStatusu, STATUS, DataWygasniecia, TYP, STATUS_wiadomość, Plan_Subskrypcji, Wszplan, STATUS_Nr_Subskrypcji, Env_Pozostala_liczba_miesiecy, Env_Pozostala_liczba_miesięcy_do_końca_env, DataGridViewTextBoxColumn22})
+            dgNaleznosci.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle45
+            dgNaleznosci.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
+            dgNaleznosci.Columns.AddRange(New DataGridViewColumn() {Checked, colId, colDataWystawienia, colTerminPlatnosci, colNumer, colKlient, colEmail, colTelefon, colSpoznienie, colDopuszczalne, colDoSplaty, colWartosc, colDoSplatyWaluta, colWartoscWaluta, colOdsetki, colWaluta, colOstatnieEmail, colOstatniSMS})
             DataGridViewCellStyle46.Alignment = DataGridViewContentAlignment.MiddleLeft
             DataGridViewCellStyle46.BackColor = SystemColors.Window
             DataGridViewCellStyle46.Font = New Font("Segoe UI", 8.25F, FontStyle.Regular, GraphicsUnit.Point, CByte(238))
@@ -503,9 +503,9 @@ Namespace 넆
             DataGridViewCellStyle46.SelectionBackColor = SystemColors.Highlight
             DataGridViewCellStyle46.SelectionForeColor = SystemColors.HighlightText
             DataGridViewCellStyle46.WrapMode = DataGridViewTriState.False
-            Dgv_Wszystkie_Licencje.DefaultCellStyle = DataGridViewCellStyle46
-            Dgv_Wszystkie_Licencje.Location = New Point(6, 61)
-            Dgv_Wszystkie_Licencje.Name = "Dgv_Wszystkie_Licencje"
+            dgNaleznosci.DefaultCellStyle = DataGridViewCellStyle46
+            dgNaleznosci.Location = New Point(6, 61)
+            dgNaleznosci.Name = "dgNaleznosci"
             DataGridViewCellStyle47.Alignment = DataGridViewContentAlignment.MiddleLeft
             DataGridViewCellStyle47.BackColor = SystemColors.Control
             DataGridViewCellStyle47.Font = New Font("Segoe UI", 8.25F, FontStyle.Regular, GraphicsUnit.Point, CByte(238))
@@ -513,82 +513,82 @@ Namespace 넆
             DataGridViewCellStyle47.SelectionBackColor = SystemColors.Highlight
             DataGridViewCellStyle47.SelectionForeColor = SystemColors.HighlightText
             DataGridViewCellStyle47.WrapMode = DataGridViewTriState.True
-            Dgv_Wszystkie_Licencje.RowHeadersDefaultCellStyle = DataGridViewCellStyle47
-            Dgv_Wszystkie_Licencje.RowHeadersVisible = False
-            Dgv_Wszystkie_Licencje.RowTemplate.ContextMenuStrip = CMS_Dgv_Wszystkie_Licencje
-            Dgv_Wszystkie_Licencje.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-            Dgv_Wszystkie_Licencje.Size = New Size(909, 377)
-            Dgv_Wszystkie_Licencje.StandardTab = True
-            Dgv_Wszystkie_Licencje.TabIndex = 8
+            dgNaleznosci.RowHeadersDefaultCellStyle = DataGridViewCellStyle47
+            dgNaleznosci.RowHeadersVisible = False
+            dgNaleznosci.RowTemplate.ContextMenuStrip = menuNaleznosci
+            dgNaleznosci.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            dgNaleznosci.Size = New Size(909, 377)
+            dgNaleznosci.StandardTab = True
+            dgNaleznosci.TabIndex = 8
             ' 
-            ' CMS_Dgv_Wszystkie_Licencje
+            ' menuNaleznosci
             ' 
-            CMS_Dgv_Wszystkie_Licencje.ImageScalingSize = New Size(20, 20)
-            CMS_Dgv_Wszystkie_Licencje.Items.AddRange(New ToolStripItem() {DziałańToolStripMenuItem, ToolStripSeparator4, NazwaToolStripMenuItem, NumerLicencjiToolStripMenuItem, URLToolStripMenuItem, ToolStripSeparator2, TYPToolStripMenuItem, StatusToolStripMenuItem})
-            CMS_Dgv_Wszystkie_Licencje.Name = "CMS_Dgv_Wszystkie_Licencje"
-            CMS_Dgv_Wszystkie_Licencje.Size = New Size(243, 148)
+            menuNaleznosci.ImageScalingSize = New Size(20, 20)
+            menuNaleznosci.Items.AddRange(New ToolStripItem() {menuHistory, ToolStripSeparator4, menuSendSelected, menuSendEmail, menuSendSms, ToolStripSeparator2, menuListSettings, menuRefresh})
+            menuNaleznosci.Name = "menuNaleznosci"
+            menuNaleznosci.Size = New Size(243, 148)
             ' 
-            ' DziałańToolStripMenuItem
+            ' menuHistory
             ' 
-            DziałańToolStripMenuItem.Font = New Font("Segoe UI", 9F, FontStyle.Bold, GraphicsUnit.Point, CByte(238))
-            DziałańToolStripMenuItem.Name = "DziałańToolStripMenuItem"
-            DziałańToolStripMenuItem.Size = New Size(242, 22)
-            DziałańToolStripMenuItem.Text = "___"
+            menuHistory.Font = New Font("Segoe UI", 9F, FontStyle.Bold, GraphicsUnit.Point, CByte(238))
+            menuHistory.Name = "menuHistory"
+            menuHistory.Size = New Size(242, 22)
+            menuHistory.Text = "___"
             ' 
             ' ToolStripSeparator4
             ' 
             ToolStripSeparator4.Name = "ToolStripSeparator4"
             ToolStripSeparator4.Size = New Size(239, 6)
             ' 
-            ' NazwaToolStripMenuItem
+            ' menuSendSelected
             ' 
-            NazwaToolStripMenuItem.Name = "NazwaToolStripMenuItem"
-            NazwaToolStripMenuItem.Size = New Size(242, 22)
-            NazwaToolStripMenuItem.Text = "Kopiuj"
+            menuSendSelected.Name = "menuSendSelected"
+            menuSendSelected.Size = New Size(242, 22)
+            menuSendSelected.Text = "Kopiuj"
             ' 
-            ' NumerLicencjiToolStripMenuItem
+            ' menuSendEmail
             ' 
-            NumerLicencjiToolStripMenuItem.Name = "NumerLicencjiToolStripMenuItem"
-            NumerLicencjiToolStripMenuItem.Size = New Size(242, 22)
-            NumerLicencjiToolStripMenuItem.Text = "Zapytaj o dodatkowe informacje"
+            menuSendEmail.Name = "menuSendEmail"
+            menuSendEmail.Size = New Size(242, 22)
+            menuSendEmail.Text = "Zapytaj o dodatkowe informacje"
             ' 
-            ' URLToolStripMenuItem
+            ' menuSendSms
             ' 
-            URLToolStripMenuItem.Name = "URLToolStripMenuItem"
-            URLToolStripMenuItem.Size = New Size(242, 22)
-            URLToolStripMenuItem.Text = "Powiadomienia"
+            menuSendSms.Name = "menuSendSms"
+            menuSendSms.Size = New Size(242, 22)
+            menuSendSms.Text = "Powiadomienia"
             ' 
             ' ToolStripSeparator2
             ' 
             ToolStripSeparator2.Name = "ToolStripSeparator2"
             ToolStripSeparator2.Size = New Size(239, 6)
             ' 
-            ' TYPToolStripMenuItem
+            ' menuListSettings
             ' 
-            TYPToolStripMenuItem.Name = "TYPToolStripMenuItem"
-            TYPToolStripMenuItem.Size = New Size(242, 22)
-            TYPToolStripMenuItem.Text = "Edycja środowiska"
+            menuListSettings.Name = "menuListSettings"
+            menuListSettings.Size = New Size(242, 22)
+            menuListSettings.Text = "Edycja środowiska"
             ' 
-            ' StatusToolStripMenuItem
+            ' menuRefresh
             ' 
-            StatusToolStripMenuItem.Name = "StatusToolStripMenuItem"
-            StatusToolStripMenuItem.Size = New Size(242, 22)
-            StatusToolStripMenuItem.Text = "Status"
+            menuRefresh.Name = "menuRefresh"
+            menuRefresh.Size = New Size(242, 22)
+            menuRefresh.Text = "Status"
             ' 
             ' TabPage3
             ' 
             TabPage3.Controls.Add(Panel3)
-            TabPage3.Controls.Add(Tb_Wyszukaj_Tylko_Env)
+            TabPage3.Controls.Add(selHistoryFilter)
             TabPage3.Controls.Add(Label9)
-            TabPage3.Controls.Add(Button1)
-            TabPage3.Controls.Add(CB_Wybierz_Typ_Env)
+            TabPage3.Controls.Add(btnHistoryFilter)
+            TabPage3.Controls.Add(selHistoryType)
             TabPage3.Controls.Add(Label3)
-            TabPage3.Controls.Add(Dtp_Data_Wygasniecia)
+            TabPage3.Controls.Add(datHistoryTo)
             TabPage3.Controls.Add(Label2)
-            TabPage3.Controls.Add(Dtp_Data_Pozyskania)
+            TabPage3.Controls.Add(datHistoryFrom)
             TabPage3.Controls.Add(Label21)
-            TabPage3.Controls.Add(Label14)
-            TabPage3.Controls.Add(Dgv_Envs)
+            TabPage3.Controls.Add(lblHistoryCount)
+            TabPage3.Controls.Add(dgHistoria)
             TabPage3.Location = New Point(4, 34)
             TabPage3.Name = "TabPage3"
             TabPage3.Size = New Size(921, 519)
@@ -599,66 +599,66 @@ Namespace 넆
             ' Panel3
             ' 
             Panel3.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-            Panel3.Controls.Add(RodzajSubskrypcjiIconButt)
-            Panel3.Controls.Add(RodzajLicencjiIconButton)
-            Panel3.Controls.Add(IconButton2)
+            Panel3.Controls.Add(btnHistoryExport)
+            Panel3.Controls.Add(btnFlushHistory)
+            Panel3.Controls.Add(btnHistoryRefresh)
             Panel3.Location = New Point(6, 467)
             Panel3.Name = "Panel3"
             Panel3.Size = New Size(649, 46)
             Panel3.TabIndex = 22
             ' 
-            ' RodzajSubskrypcjiIconButt
+            ' btnHistoryExport
             ' 
-            RodzajSubskrypcjiIconButt.IconChar = FontAwesome.Sharp.IconChar.FileExcel
-            RodzajSubskrypcjiIconButt.IconColor = Color.Black
-            RodzajSubskrypcjiIconButt.IconFont = FontAwesome.Sharp.IconFont.Auto
-            RodzajSubskrypcjiIconButt.IconSize = 24
-            RodzajSubskrypcjiIconButt.ImageAlign = ContentAlignment.BottomCenter
-            RodzajSubskrypcjiIconButt.Location = New Point(0, 5)
-            RodzajSubskrypcjiIconButt.Name = "RodzajSubskrypcjiIconButt"
-            RodzajSubskrypcjiIconButt.Size = New Size(36, 36)
-            RodzajSubskrypcjiIconButt.TabIndex = 13
-            RodzajSubskrypcjiIconButt.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(RodzajSubskrypcjiIconButt, "Pokaż informacje o licencji")
-            RodzajSubskrypcjiIconButt.UseVisualStyleBackColor = True
+            btnHistoryExport.IconChar = FontAwesome.Sharp.IconChar.FileExcel
+            btnHistoryExport.IconColor = Color.Black
+            btnHistoryExport.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btnHistoryExport.IconSize = 24
+            btnHistoryExport.ImageAlign = ContentAlignment.BottomCenter
+            btnHistoryExport.Location = New Point(0, 5)
+            btnHistoryExport.Name = "btnHistoryExport"
+            btnHistoryExport.Size = New Size(36, 36)
+            btnHistoryExport.TabIndex = 13
+            btnHistoryExport.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btnHistoryExport, "Pokaż informacje o licencji")
+            btnHistoryExport.UseVisualStyleBackColor = True
             ' 
-            ' RodzajLicencjiIconButton
+            ' btnFlushHistory
             ' 
-            RodzajLicencjiIconButton.IconChar = FontAwesome.Sharp.IconChar.TrashCan
-            RodzajLicencjiIconButton.IconColor = Color.Black
-            RodzajLicencjiIconButton.IconFont = FontAwesome.Sharp.IconFont.Auto
-            RodzajLicencjiIconButton.IconSize = 26
-            RodzajLicencjiIconButton.ImageAlign = ContentAlignment.BottomCenter
-            RodzajLicencjiIconButton.Location = New Point(42, 5)
-            RodzajLicencjiIconButton.Name = "RodzajLicencjiIconButton"
-            RodzajLicencjiIconButton.Size = New Size(36, 36)
-            RodzajLicencjiIconButton.TabIndex = 14
-            RodzajLicencjiIconButton.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(RodzajLicencjiIconButton, "Anuluj aktualizację")
-            RodzajLicencjiIconButton.UseVisualStyleBackColor = True
+            btnFlushHistory.IconChar = FontAwesome.Sharp.IconChar.TrashCan
+            btnFlushHistory.IconColor = Color.Black
+            btnFlushHistory.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btnFlushHistory.IconSize = 26
+            btnFlushHistory.ImageAlign = ContentAlignment.BottomCenter
+            btnFlushHistory.Location = New Point(42, 5)
+            btnFlushHistory.Name = "btnFlushHistory"
+            btnFlushHistory.Size = New Size(36, 36)
+            btnFlushHistory.TabIndex = 14
+            btnFlushHistory.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btnFlushHistory, "Anuluj aktualizację")
+            btnFlushHistory.UseVisualStyleBackColor = True
             ' 
-            ' IconButton2
+            ' btnHistoryRefresh
             ' 
-            IconButton2.IconChar = FontAwesome.Sharp.IconChar.RotateRight
-            IconButton2.IconColor = Color.Black
-            IconButton2.IconFont = FontAwesome.Sharp.IconFont.Auto
-            IconButton2.IconSize = 32
-            IconButton2.ImageAlign = ContentAlignment.TopCenter
-            IconButton2.Location = New Point(84, 5)
-            IconButton2.Name = "IconButton2"
-            IconButton2.Size = New Size(36, 36)
-            IconButton2.TabIndex = 15
-            IconButton2.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(IconButton2, "Anuluj aktualizację")
-            IconButton2.UseVisualStyleBackColor = True
+            btnHistoryRefresh.IconChar = FontAwesome.Sharp.IconChar.RotateRight
+            btnHistoryRefresh.IconColor = Color.Black
+            btnHistoryRefresh.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btnHistoryRefresh.IconSize = 32
+            btnHistoryRefresh.ImageAlign = ContentAlignment.TopCenter
+            btnHistoryRefresh.Location = New Point(84, 5)
+            btnHistoryRefresh.Name = "btnHistoryRefresh"
+            btnHistoryRefresh.Size = New Size(36, 36)
+            btnHistoryRefresh.TabIndex = 15
+            btnHistoryRefresh.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btnHistoryRefresh, "Anuluj aktualizację")
+            btnHistoryRefresh.UseVisualStyleBackColor = True
             ' 
-            ' Tb_Wyszukaj_Tylko_Env
+            ' selHistoryFilter
             ' 
-            Tb_Wyszukaj_Tylko_Env.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
-            Tb_Wyszukaj_Tylko_Env.Location = New Point(639, 5)
-            Tb_Wyszukaj_Tylko_Env.Name = "Tb_Wyszukaj_Tylko_Env"
-            Tb_Wyszukaj_Tylko_Env.Size = New Size(212, 20)
-            Tb_Wyszukaj_Tylko_Env.TabIndex = 20
+            selHistoryFilter.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
+            selHistoryFilter.Location = New Point(639, 5)
+            selHistoryFilter.Name = "selHistoryFilter"
+            selHistoryFilter.Size = New Size(212, 20)
+            selHistoryFilter.TabIndex = 20
             ' 
             ' Label9
             ' 
@@ -669,25 +669,25 @@ Namespace 넆
             Label9.TabIndex = 21
             Label9.Text = "Waluta zakupu licencji"
             ' 
-            ' Button1
+            ' btnHistoryFilter
             ' 
-            Button1.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-            Button1.Location = New Point(857, 4)
-            Button1.Name = "Button1"
-            Button1.Size = New Size(55, 23)
-            Button1.TabIndex = 21
-            Button1.Text = "Filtruj"
-            Button1.UseVisualStyleBackColor = True
+            btnHistoryFilter.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+            btnHistoryFilter.Location = New Point(857, 4)
+            btnHistoryFilter.Name = "btnHistoryFilter"
+            btnHistoryFilter.Size = New Size(55, 23)
+            btnHistoryFilter.TabIndex = 21
+            btnHistoryFilter.Text = "Filtruj"
+            btnHistoryFilter.UseVisualStyleBackColor = True
             ' 
-            ' CB_Wybierz_Typ_Env
+            ' selHistoryType
             ' 
-            CB_Wybierz_Typ_Env.DropDownStyle = ComboBoxStyle.DropDownList
-            CB_Wybierz_Typ_Env.FormattingEnabled = True
-            CB_Wybierz_Typ_Env.Items.AddRange(New Object() {"RODZAJ", "Enterprise", "Custom"})
-            CB_Wybierz_Typ_Env.Location = New Point(381, 5)
-            CB_Wybierz_Typ_Env.Name = "CB_Wybierz_Typ_Env"
-            CB_Wybierz_Typ_Env.Size = New Size(121, 21)
-            CB_Wybierz_Typ_Env.TabIndex = 19
+            selHistoryType.DropDownStyle = ComboBoxStyle.DropDownList
+            selHistoryType.FormattingEnabled = True
+            selHistoryType.Items.AddRange(New Object() {"RODZAJ", "Enterprise", "Custom"})
+            selHistoryType.Location = New Point(381, 5)
+            selHistoryType.Name = "selHistoryType"
+            selHistoryType.Size = New Size(121, 21)
+            selHistoryType.TabIndex = 19
             ' 
             ' Label3
             ' 
@@ -698,14 +698,14 @@ Namespace 넆
             Label3.TabIndex = 18
             Label3.Text = "Filtr"
             ' 
-            ' Dtp_Data_Wygasniecia
+            ' datHistoryTo
             ' 
-            Dtp_Data_Wygasniecia.CustomFormat = "dd/MM/yyyy"
-            Dtp_Data_Wygasniecia.Format = DateTimePickerFormat.Custom
-            Dtp_Data_Wygasniecia.Location = New Point(202, 5)
-            Dtp_Data_Wygasniecia.Name = "Dtp_Data_Wygasniecia"
-            Dtp_Data_Wygasniecia.Size = New Size(139, 20)
-            Dtp_Data_Wygasniecia.TabIndex = 17
+            datHistoryTo.CustomFormat = "dd/MM/yyyy"
+            datHistoryTo.Format = DateTimePickerFormat.Custom
+            datHistoryTo.Location = New Point(202, 5)
+            datHistoryTo.Name = "datHistoryTo"
+            datHistoryTo.Size = New Size(139, 20)
+            datHistoryTo.TabIndex = 17
             ' 
             ' Label2
             ' 
@@ -716,14 +716,14 @@ Namespace 넆
             Label2.TabIndex = 16
             Label2.Text = "Do:"
             ' 
-            ' Dtp_Data_Pozyskania
+            ' datHistoryFrom
             ' 
-            Dtp_Data_Pozyskania.CustomFormat = "dd/MM/yyyy"
-            Dtp_Data_Pozyskania.Format = DateTimePickerFormat.Custom
-            Dtp_Data_Pozyskania.Location = New Point(33, 5)
-            Dtp_Data_Pozyskania.Name = "Dtp_Data_Pozyskania"
-            Dtp_Data_Pozyskania.Size = New Size(139, 20)
-            Dtp_Data_Pozyskania.TabIndex = 15
+            datHistoryFrom.CustomFormat = "dd/MM/yyyy"
+            datHistoryFrom.Format = DateTimePickerFormat.Custom
+            datHistoryFrom.Location = New Point(33, 5)
+            datHistoryFrom.Name = "datHistoryFrom"
+            datHistoryFrom.Size = New Size(139, 20)
+            datHistoryFrom.TabIndex = 15
             ' 
             ' Label21
             ' 
@@ -734,25 +734,25 @@ Namespace 넆
             Label21.TabIndex = 14
             Label21.Text = "Od:"
             ' 
-            ' Label14
+            ' lblHistoryCount
             ' 
-            Label14.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
-            Label14.Font = New Font("Segoe UI", 12F, FontStyle.Bold, GraphicsUnit.Point, CByte(238))
-            Label14.Location = New Point(812, 483)
-            Label14.Name = "Label14"
-            Label14.Size = New Size(100, 20)
-            Label14.TabIndex = 11
-            Label14.Text = "Status"
-            Label14.TextAlign = ContentAlignment.MiddleRight
+            lblHistoryCount.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+            lblHistoryCount.Font = New Font("Segoe UI", 12F, FontStyle.Bold, GraphicsUnit.Point, CByte(238))
+            lblHistoryCount.Location = New Point(812, 483)
+            lblHistoryCount.Name = "lblHistoryCount"
+            lblHistoryCount.Size = New Size(100, 20)
+            lblHistoryCount.TabIndex = 11
+            lblHistoryCount.Text = "Status"
+            lblHistoryCount.TextAlign = ContentAlignment.MiddleRight
             ' 
-            ' Dgv_Envs
+            ' dgHistoria
             ' 
-            Dgv_Envs.AllowUserToAddRows = False
-            Dgv_Envs.AllowUserToDeleteRows = False
-            Dgv_Envs.AllowUserToResizeRows = False
-            Dgv_Envs.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-            Dgv_Envs.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-            Dgv_Envs.BorderStyle = BorderStyle.None
+            dgHistoria.AllowUserToAddRows = False
+            dgHistoria.AllowUserToDeleteRows = False
+            dgHistoria.AllowUserToResizeRows = False
+            dgHistoria.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+            dgHistoria.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+            dgHistoria.BorderStyle = BorderStyle.None
             DataGridViewCellStyle48.Alignment = DataGridViewContentAlignment.MiddleLeft
             DataGridViewCellStyle48.BackColor = SystemColors.Control
             DataGridViewCellStyle48.Font = New Font("Segoe UI", 8.25F, FontStyle.Regular, GraphicsUnit.Point, CByte(238))
@@ -760,9 +760,9 @@ Namespace 넆
             DataGridViewCellStyle48.SelectionBackColor = SystemColors.Highlight
             DataGridViewCellStyle48.SelectionForeColor = SystemColors.HighlightText
             DataGridViewCellStyle48.WrapMode = DataGridViewTriState.True
-            Dgv_Envs.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle48
-            Dgv_Envs.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
-            Dgv_Envs.Columns.AddRange(New DataGridViewColumn() {Env_Pozostala_Liczba_Dni, Env_Numer_Licencji, Env_Data_PozyskanialIcz, Env_Data_Wygasnia, Env_AppVer, Env_Id_Env, Env_VAT_Suma, Env_Cena_Bez_Vat, Env_Suma_Calkowita, Env_Waluta})
+            dgHistoria.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle48
+            dgHistoria.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
+            dgHistoria.Columns.AddRange(New DataGridViewColumn() {colDataWys, colTyp, colStatus, colIDX, colDokumentNr, colKlientNazwa, colTermin, colOpoznienie, colWartosc2, colWartoscPierwotna})
             DataGridViewCellStyle2.Alignment = DataGridViewContentAlignment.MiddleLeft
             DataGridViewCellStyle2.BackColor = SystemColors.Window
             DataGridViewCellStyle2.Font = New Font("Segoe UI", 8.25F, FontStyle.Regular, GraphicsUnit.Point, CByte(238))
@@ -770,10 +770,10 @@ Namespace 넆
             DataGridViewCellStyle2.SelectionBackColor = SystemColors.Highlight
             DataGridViewCellStyle2.SelectionForeColor = SystemColors.HighlightText
             DataGridViewCellStyle2.WrapMode = DataGridViewTriState.False
-            Dgv_Envs.DefaultCellStyle = DataGridViewCellStyle2
-            Dgv_Envs.Location = New Point(6, 31)
-            Dgv_Envs.Name = "Dgv_Envs"
-            Dgv_Envs.ReadOnly = True
+            dgHistoria.DefaultCellStyle = DataGridViewCellStyle2
+            dgHistoria.Location = New Point(6, 31)
+            dgHistoria.Name = "dgHistoria"
+            dgHistoria.ReadOnly = True
             DataGridViewCellStyle3.Alignment = DataGridViewContentAlignment.MiddleLeft
             DataGridViewCellStyle3.BackColor = SystemColors.Control
             DataGridViewCellStyle3.Font = New Font("Segoe UI", 8.25F, FontStyle.Regular, GraphicsUnit.Point, CByte(238))
@@ -781,88 +781,88 @@ Namespace 넆
             DataGridViewCellStyle3.SelectionBackColor = SystemColors.Highlight
             DataGridViewCellStyle3.SelectionForeColor = SystemColors.HighlightText
             DataGridViewCellStyle3.WrapMode = DataGridViewTriState.True
-            Dgv_Envs.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
-            Dgv_Envs.RowHeadersVisible = False
-            Dgv_Envs.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-            Dgv_Envs.Size = New Size(909, 430)
-            Dgv_Envs.StandardTab = True
-            Dgv_Envs.TabIndex = 0
+            dgHistoria.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+            dgHistoria.RowHeadersVisible = False
+            dgHistoria.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            dgHistoria.Size = New Size(909, 430)
+            dgHistoria.StandardTab = True
+            dgHistoria.TabIndex = 0
             ' 
-            ' Env_Pozostala_Liczba_Dni
+            ' colDataWys
             ' 
-            Env_Pozostala_Liczba_Dni.DataPropertyName = "Liczba_Dni_Pozostala_Env3"
-            Env_Pozostala_Liczba_Dni.HeaderText = "Liczba_Dni_Pozostala_Env3"
-            Env_Pozostala_Liczba_Dni.Name = "Env_Pozostala_Liczba_Dni"
-            Env_Pozostala_Liczba_Dni.ReadOnly = True
+            colDataWys.DataPropertyName = "Liczba_Dni_Pozostala_Env3"
+            colDataWys.HeaderText = "Liczba_Dni_Pozostala_Env3"
+            colDataWys.Name = "colDataWys"
+            colDataWys.ReadOnly = True
             ' 
-            ' Env_Numer_Licencji
+            ' colTyp
             ' 
-            Env_Numer_Licencji.DataPropertyName = "Numer_Licencji"
-            Env_Numer_Licencji.HeaderText = "Numer_Licencji"
-            Env_Numer_Licencji.Name = "Env_Numer_Licencji"
-            Env_Numer_Licencji.ReadOnly = True
+            colTyp.DataPropertyName = "Numer_Licencji"
+            colTyp.HeaderText = "Numer_Licencji"
+            colTyp.Name = "colTyp"
+            colTyp.ReadOnly = True
             ' 
-            ' Env_Data_PozyskanialIcz
+            ' colStatus
             ' 
-            Env_Data_PozyskanialIcz.DataPropertyName = "Data_Pozyskania"
-            Env_Data_PozyskanialIcz.HeaderText = "Data_Pozyskania"
-            Env_Data_PozyskanialIcz.Name = "Env_Data_PozyskanialIcz"
-            Env_Data_PozyskanialIcz.ReadOnly = True
+            colStatus.DataPropertyName = "Data_Pozyskania"
+            colStatus.HeaderText = "Data_Pozyskania"
+            colStatus.Name = "colStatus"
+            colStatus.ReadOnly = True
             ' 
-            ' Env_Data_Wygasnia
+            ' colIDX
             ' 
-            Env_Data_Wygasnia.DataPropertyName = "Data_Wygasnia"
-            Env_Data_Wygasnia.HeaderText = "Data_Wygasnia"
-            Env_Data_Wygasnia.Name = "Env_Data_Wygasnia"
-            Env_Data_Wygasnia.ReadOnly = True
-            Env_Data_Wygasnia.Visible = False
+            colIDX.DataPropertyName = "Data_Wygasnia"
+            colIDX.HeaderText = "Data_Wygasnia"
+            colIDX.Name = "colIDX"
+            colIDX.ReadOnly = True
+            colIDX.Visible = False
             ' 
-            ' Env_AppVer
+            ' colDokumentNr
             ' 
-            Env_AppVer.DataPropertyName = "AppVer"
-            Env_AppVer.HeaderText = "AppVer"
-            Env_AppVer.Name = "Env_AppVer"
-            Env_AppVer.ReadOnly = True
+            colDokumentNr.DataPropertyName = "AppVer"
+            colDokumentNr.HeaderText = "AppVer"
+            colDokumentNr.Name = "colDokumentNr"
+            colDokumentNr.ReadOnly = True
             ' 
-            ' Env_Id_Env
+            ' colKlientNazwa
             ' 
-            Env_Id_Env.DataPropertyName = "Id_Env"
-            Env_Id_Env.HeaderText = "Id_Env"
-            Env_Id_Env.Name = "Env_Id_Env"
-            Env_Id_Env.ReadOnly = True
+            colKlientNazwa.DataPropertyName = "Id_Env"
+            colKlientNazwa.HeaderText = "Id_Env"
+            colKlientNazwa.Name = "colKlientNazwa"
+            colKlientNazwa.ReadOnly = True
             ' 
-            ' Env_VAT_Suma
+            ' colTermin
             ' 
-            Env_VAT_Suma.DataPropertyName = "Vat_Suma"
-            Env_VAT_Suma.HeaderText = "Vat_Suma"
-            Env_VAT_Suma.Name = "Env_VAT_Suma"
-            Env_VAT_Suma.ReadOnly = True
+            colTermin.DataPropertyName = "Vat_Suma"
+            colTermin.HeaderText = "Vat_Suma"
+            colTermin.Name = "colTermin"
+            colTermin.ReadOnly = True
             ' 
-            ' Env_Cena_Bez_Vat
+            ' colOpoznienie
             ' 
-            Env_Cena_Bez_Vat.DataPropertyName = "Cena_Bez_Vat"
-            Env_Cena_Bez_Vat.HeaderText = "Cena_Bez_Vat"
-            Env_Cena_Bez_Vat.Name = "Env_Cena_Bez_Vat"
-            Env_Cena_Bez_Vat.ReadOnly = True
+            colOpoznienie.DataPropertyName = "Cena_Bez_Vat"
+            colOpoznienie.HeaderText = "Cena_Bez_Vat"
+            colOpoznienie.Name = "colOpoznienie"
+            colOpoznienie.ReadOnly = True
             ' 
-            ' Env_Suma_Calkowita
+            ' colWartosc2
             ' 
-            Env_Suma_Calkowita.DataPropertyName = "Suma_Calkowita"
-            Env_Suma_Calkowita.HeaderText = "Suma_Calkowita"
-            Env_Suma_Calkowita.Name = "Env_Suma_Calkowita"
-            Env_Suma_Calkowita.ReadOnly = True
+            colWartosc2.DataPropertyName = "Suma_Calkowita"
+            colWartosc2.HeaderText = "Suma_Calkowita"
+            colWartosc2.Name = "colWartosc2"
+            colWartosc2.ReadOnly = True
             ' 
-            ' Env_Waluta
+            ' colWartoscPierwotna
             ' 
-            Env_Waluta.DataPropertyName = "Waluta"
-            Env_Waluta.HeaderText = "Waluta"
-            Env_Waluta.Name = "Env_Waluta"
-            Env_Waluta.ReadOnly = True
+            colWartoscPierwotna.DataPropertyName = "Waluta"
+            colWartoscPierwotna.HeaderText = "Waluta"
+            colWartoscPierwotna.Name = "colWartoscPierwotna"
+            colWartoscPierwotna.ReadOnly = True
             ' 
             ' TabPage2
             ' 
             TabPage2.Controls.Add(Panel4)
-            TabPage2.Controls.Add(TextBox1)
+            TabPage2.Controls.Add(txtLogFile)
             TabPage2.Location = New Point(4, 34)
             TabPage2.Name = "TabPage2"
             TabPage2.Padding = New Padding(3)
@@ -874,76 +874,76 @@ Namespace 넆
             ' Panel4
             ' 
             Panel4.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-            Panel4.Controls.Add(IconButton3)
-            Panel4.Controls.Add(IconButton4)
+            Panel4.Controls.Add(btn_FlushLog)
+            Panel4.Controls.Add(btnGetLog)
             Panel4.Location = New Point(6, 467)
             Panel4.Name = "Panel4"
             Panel4.Size = New Size(649, 46)
             Panel4.TabIndex = 3
             ' 
-            ' IconButton3
+            ' btn_FlushLog
             ' 
-            IconButton3.IconChar = FontAwesome.Sharp.IconChar.TrashCan
-            IconButton3.IconColor = Color.Black
-            IconButton3.IconFont = FontAwesome.Sharp.IconFont.Auto
-            IconButton3.IconSize = 26
-            IconButton3.ImageAlign = ContentAlignment.BottomCenter
-            IconButton3.Location = New Point(0, 5)
-            IconButton3.Name = "IconButton3"
-            IconButton3.Size = New Size(36, 36)
-            IconButton3.TabIndex = 3
-            IconButton3.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(IconButton3, "Anuluj aktualizację")
-            IconButton3.UseVisualStyleBackColor = True
+            btn_FlushLog.IconChar = FontAwesome.Sharp.IconChar.TrashCan
+            btn_FlushLog.IconColor = Color.Black
+            btn_FlushLog.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btn_FlushLog.IconSize = 26
+            btn_FlushLog.ImageAlign = ContentAlignment.BottomCenter
+            btn_FlushLog.Location = New Point(0, 5)
+            btn_FlushLog.Name = "btn_FlushLog"
+            btn_FlushLog.Size = New Size(36, 36)
+            btn_FlushLog.TabIndex = 3
+            btn_FlushLog.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btn_FlushLog, "Anuluj aktualizację")
+            btn_FlushLog.UseVisualStyleBackColor = True
             ' 
-            ' IconButton4
+            ' btnGetLog
             ' 
-            IconButton4.IconChar = FontAwesome.Sharp.IconChar.RotateRight
-            IconButton4.IconColor = Color.Black
-            IconButton4.IconFont = FontAwesome.Sharp.IconFont.Auto
-            IconButton4.IconSize = 32
-            IconButton4.ImageAlign = ContentAlignment.TopCenter
-            IconButton4.Location = New Point(42, 5)
-            IconButton4.Name = "IconButton4"
-            IconButton4.Size = New Size(36, 36)
-            IconButton4.TabIndex = 4
-            IconButton4.TextImageRelation = TextImageRelation.ImageBeforeText
-            ToolTipInfo.SetToolTip(IconButton4, "Anuluj aktualizację")
-            IconButton4.UseVisualStyleBackColor = True
+            btnGetLog.IconChar = FontAwesome.Sharp.IconChar.RotateRight
+            btnGetLog.IconColor = Color.Black
+            btnGetLog.IconFont = FontAwesome.Sharp.IconFont.Auto
+            btnGetLog.IconSize = 32
+            btnGetLog.ImageAlign = ContentAlignment.TopCenter
+            btnGetLog.Location = New Point(42, 5)
+            btnGetLog.Name = "btnGetLog"
+            btnGetLog.Size = New Size(36, 36)
+            btnGetLog.TabIndex = 4
+            btnGetLog.TextImageRelation = TextImageRelation.ImageBeforeText
+            ToolTipInfo.SetToolTip(btnGetLog, "Anuluj aktualizację")
+            btnGetLog.UseVisualStyleBackColor = True
             ' 
-            ' TextBox1
+            ' txtLogFile
             ' 
-            TextBox1.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-            TextBox1.Location = New Point(6, 6)
-            TextBox1.Multiline = True
-            TextBox1.Name = "TextBox1"
-            TextBox1.ReadOnly = True
-            TextBox1.ScrollBars = ScrollBars.Vertical
-            TextBox1.Size = New Size(909, 455)
-            TextBox1.TabIndex = 0
+            txtLogFile.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+            txtLogFile.Location = New Point(6, 6)
+            txtLogFile.Multiline = True
+            txtLogFile.Name = "txtLogFile"
+            txtLogFile.ReadOnly = True
+            txtLogFile.ScrollBars = ScrollBars.Vertical
+            txtLogFile.Size = New Size(909, 455)
+            txtLogFile.TabIndex = 0
             ' 
             ' MenuStrip1
             ' 
             MenuStrip1.ImageScalingSize = New Size(20, 20)
-            MenuStrip1.Items.AddRange(New ToolStripItem() {PlikToolStripMenuItem, ToolStripTextBox1, InformacjeProgramuToolStripMenuItem})
+            MenuStrip1.Items.AddRange(New ToolStripItem() {ProfileToolStripMenuItem, ToolStripMenuItem1, InformacjeProgramuToolStripMenuItem})
             MenuStrip1.Location = New Point(0, 0)
             MenuStrip1.Name = "MenuStrip1"
             MenuStrip1.Size = New Size(950, 24)
             MenuStrip1.TabIndex = 1
             MenuStrip1.Text = "MenuStrip1"
             ' 
-            ' PlikToolStripMenuItem
+            ' ProfileToolStripMenuItem
             ' 
-            PlikToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {DodajNowąLicencjeToolStripMenuItem, ImportToolStripMenuItem, ToolStripSeparator1})
-            PlikToolStripMenuItem.Name = "PlikToolStripMenuItem"
-            PlikToolStripMenuItem.Size = New Size(53, 20)
-            PlikToolStripMenuItem.Text = "File"
+            ProfileToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {NowyToolStripMenuItem, ImportToolStripMenuItem, ToolStripSeparator1})
+            ProfileToolStripMenuItem.Name = "ProfileToolStripMenuItem"
+            ProfileToolStripMenuItem.Size = New Size(53, 20)
+            ProfileToolStripMenuItem.Text = "File"
             ' 
-            ' DodajNowąLicencjeToolStripMenuItem
+            ' NowyToolStripMenuItem
             ' 
-            DodajNowąLicencjeToolStripMenuItem.Name = "DodajNowąLicencjeToolStripMenuItem"
-            DodajNowąLicencjeToolStripMenuItem.Size = New Size(155, 22)
-            DodajNowąLicencjeToolStripMenuItem.Text = "Dodaj nową licencje"
+            NowyToolStripMenuItem.Name = "NowyToolStripMenuItem"
+            NowyToolStripMenuItem.Size = New Size(155, 22)
+            NowyToolStripMenuItem.Text = "Dodaj nową licencje"
             ' 
             ' ImportToolStripMenuItem
             ' 
@@ -956,12 +956,12 @@ Namespace 넆
             ToolStripSeparator1.Name = "ToolStripSeparator1"
             ToolStripSeparator1.Size = New Size(152, 6)
             ' 
-            ' ToolStripTextBox1
+            ' ToolStripMenuItem1
             ' 
-            ToolStripTextBox1.DropDownItems.AddRange(New ToolStripItem() {MigrujToolStripMenuItem, KopiaZapasowaToolStripMenuItem, InstrukcjaProgramuToolStripMenuItem, WindowsTaskToolStripMenuItem, PolskiToolStripMenuItem, EnglishToolStripMenuItem, WebbrowserToolStripMenuItem5})
-            ToolStripTextBox1.Name = "ToolStripTextBox1"
-            ToolStripTextBox1.Size = New Size(76, 20)
-            ToolStripTextBox1.Text = "Narzędzia"
+            ToolStripMenuItem1.DropDownItems.AddRange(New ToolStripItem() {MigrujToolStripMenuItem, GeneralSettingsMenuItem, InstrukcjaProgramuToolStripMenuItem, EmailSettingsMenuItem, SMSSettingsMenuItem, EnglishToolStripMenuItem, WebbrowserToolStripMenuItem5})
+            ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+            ToolStripMenuItem1.Size = New Size(76, 20)
+            ToolStripMenuItem1.Text = "Narzędzia"
             ' 
             ' MigrujToolStripMenuItem
             ' 
@@ -969,11 +969,11 @@ Namespace 넆
             MigrujToolStripMenuItem.Size = New Size(188, 22)
             MigrujToolStripMenuItem.Text = "Migruj"
             ' 
-            ' KopiaZapasowaToolStripMenuItem
+            ' GeneralSettingsMenuItem
             ' 
-            KopiaZapasowaToolStripMenuItem.Name = "KopiaZapasowaToolStripMenuItem"
-            KopiaZapasowaToolStripMenuItem.Size = New Size(188, 22)
-            KopiaZapasowaToolStripMenuItem.Text = "Kopia zapasowa"
+            GeneralSettingsMenuItem.Name = "GeneralSettingsMenuItem"
+            GeneralSettingsMenuItem.Size = New Size(188, 22)
+            GeneralSettingsMenuItem.Text = "Kopia zapasowa"
             ' 
             ' InstrukcjaProgramuToolStripMenuItem
             ' 
@@ -981,17 +981,17 @@ Namespace 넆
             InstrukcjaProgramuToolStripMenuItem.Size = New Size(188, 22)
             InstrukcjaProgramuToolStripMenuItem.Text = "Instrukcja programu"
             ' 
-            ' WindowsTaskToolStripMenuItem
+            ' EmailSettingsMenuItem
             ' 
-            WindowsTaskToolStripMenuItem.Name = "WindowsTaskToolStripMenuItem"
-            WindowsTaskToolStripMenuItem.Size = New Size(188, 22)
-            WindowsTaskToolStripMenuItem.Text = "Windows Task"
+            EmailSettingsMenuItem.Name = "EmailSettingsMenuItem"
+            EmailSettingsMenuItem.Size = New Size(188, 22)
+            EmailSettingsMenuItem.Text = "Windows Task"
             ' 
-            ' PolskiToolStripMenuItem
+            ' SMSSettingsMenuItem
             ' 
-            PolskiToolStripMenuItem.Name = "PolskiToolStripMenuItem"
-            PolskiToolStripMenuItem.Size = New Size(188, 22)
-            PolskiToolStripMenuItem.Text = "Polski"
+            SMSSettingsMenuItem.Name = "SMSSettingsMenuItem"
+            SMSSettingsMenuItem.Size = New Size(188, 22)
+            SMSSettingsMenuItem.Text = "Polski"
             ' 
             ' EnglishToolStripMenuItem
             ' 
@@ -1007,7 +1007,7 @@ Namespace 넆
             ' 
             ' InformacjeProgramuToolStripMenuItem
             ' 
-            InformacjeProgramuToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {OProgramieToolStripMenuItem, SprawdzackualizacjeToolStripMenuItem, ToolStripSeparator3, SprawdzUaktualnijToolStripMenuItem, ZapiszObecnyProgramToolStripMenuItem, PrzywróćToolStripMenuItem})
+            InformacjeProgramuToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {OProgramieToolStripMenuItem, SprawdzackualizacjeToolStripMenuItem, ToolStripSeparator3, AktualizacjaMenuItem, ZapiszObecnyProgramToolStripMenuItem, AboutToolStripMenuItem})
             InformacjeProgramuToolStripMenuItem.Name = "InformacjeProgramuToolStripMenuItem"
             InformacjeProgramuToolStripMenuItem.Size = New Size(57, 20)
             InformacjeProgramuToolStripMenuItem.Text = "Help"
@@ -1029,11 +1029,11 @@ Namespace 넆
             ToolStripSeparator3.Name = "ToolStripSeparator3"
             ToolStripSeparator3.Size = New Size(182, 6)
             ' 
-            ' SprawdzUaktualnijToolStripMenuItem
+            ' AktualizacjaMenuItem
             ' 
-            SprawdzUaktualnijToolStripMenuItem.Name = "SprawdzUaktualnijToolStripMenuItem"
-            SprawdzUaktualnijToolStripMenuItem.Size = New Size(185, 22)
-            SprawdzUaktualnijToolStripMenuItem.Text = "Sprawdz i Uaktualnij"
+            AktualizacjaMenuItem.Name = "AktualizacjaMenuItem"
+            AktualizacjaMenuItem.Size = New Size(185, 22)
+            AktualizacjaMenuItem.Text = "Sprawdz i Uaktualnij"
             ' 
             ' ZapiszObecnyProgramToolStripMenuItem
             ' 
@@ -1041,31 +1041,31 @@ Namespace 넆
             ZapiszObecnyProgramToolStripMenuItem.Size = New Size(185, 22)
             ZapiszObecnyProgramToolStripMenuItem.Text = "Zapisz obecny program"
             ' 
-            ' PrzywróćToolStripMenuItem
+            ' AboutToolStripMenuItem
             ' 
-            PrzywróćToolStripMenuItem.Name = "PrzywróćToolStripMenuItem"
-            PrzywróćToolStripMenuItem.Size = New Size(185, 22)
-            PrzywróćToolStripMenuItem.Text = "Przywróć poprzedni program"
+            AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
+            AboutToolStripMenuItem.Size = New Size(185, 22)
+            AboutToolStripMenuItem.Text = "Przywróć poprzedni program"
             ' 
-            ' LblJezyk
+            ' lblProfile
             ' 
-            LblJezyk.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-            LblJezyk.Location = New Point(734, 121)
-            LblJezyk.Name = "LblJezyk"
-            LblJezyk.Size = New Size(200, 13)
-            LblJezyk.TabIndex = 2
-            LblJezyk.Text = "Jezyk"
-            LblJezyk.TextAlign = ContentAlignment.MiddleRight
+            lblProfile.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+            lblProfile.Location = New Point(734, 121)
+            lblProfile.Name = "lblProfile"
+            lblProfile.Size = New Size(200, 13)
+            lblProfile.TabIndex = 2
+            lblProfile.Text = "Jezyk"
+            lblProfile.TextAlign = ContentAlignment.MiddleRight
             ' 
-            ' BW_Get_Detail_License_App
+            ' bgSendNow
             ' 
-            BW_Get_Detail_License_App.WorkerReportsProgress = True
-            BW_Get_Detail_License_App.WorkerSupportsCancellation = True
+            bgSendNow.WorkerReportsProgress = True
+            bgSendNow.WorkerSupportsCancellation = True
             ' 
-            ' BW_Refresh_Data_Licence_All_App
+            ' bgSendSelected
             ' 
-            BW_Refresh_Data_Licence_All_App.WorkerReportsProgress = True
-            BW_Refresh_Data_Licence_All_App.WorkerSupportsCancellation = True
+            bgSendSelected.WorkerReportsProgress = True
+            bgSendSelected.WorkerSupportsCancellation = True
             ' 
             ' Panel5
             ' 
@@ -1112,154 +1112,154 @@ Namespace 넆
             PictureBox2.TabIndex = 0
             PictureBox2.TabStop = False
             ' 
-            ' BW_Refresh_Env
+            ' bgGetSMSStatus
             ' 
-            BW_Refresh_Env.WorkerReportsProgress = True
-            BW_Refresh_Env.WorkerSupportsCancellation = True
+            bgGetSMSStatus.WorkerReportsProgress = True
+            bgGetSMSStatus.WorkerSupportsCancellation = True
             ' 
             ' LicenseInfo_Timer
             ' 
             LicenseInfo_Timer.Interval = 5000
             ' 
-            ' CheckBoxColumn
+            ' Checked
             ' 
-            CheckBoxColumn.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-            CheckBoxColumn.FalseValue = "Off"
-            CheckBoxColumn.HeaderText = "Akcja"
-            CheckBoxColumn.IndeterminateValue = "Off"
-            CheckBoxColumn.Name = "CheckBoxColumn"
-            CheckBoxColumn.Resizable = DataGridViewTriState.[False]
-            CheckBoxColumn.TrueValue = "On"
-            CheckBoxColumn.Width = 20
+            Checked.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+            Checked.FalseValue = "Off"
+            Checked.HeaderText = "Akcja"
+            Checked.IndeterminateValue = "Off"
+            Checked.Name = "Checked"
+            Checked.Resizable = DataGridViewTriState.[False]
+            Checked.TrueValue = "On"
+            Checked.Width = 20
             ' 
-            ' DataGridViewTextBoxColumn32
+            ' colId
             ' 
-            DataGridViewTextBoxColumn32.DataPropertyName = "ID"
-            DataGridViewTextBoxColumn32.HeaderText = "ID"
-            DataGridViewTextBoxColumn32.Name = "DataGridViewTextBoxColumn32"
-            DataGridViewTextBoxColumn32.Visible = False
+            colId.DataPropertyName = "ID"
+            colId.HeaderText = "ID"
+            colId.Name = "colId"
+            colId.Visible = False
             ' 
-            ' DataGridViewTextBoxColumn36
+            ' colDataWystawienia
             ' 
-            DataGridViewTextBoxColumn36.DataPropertyName = "Nazwa"
-            DataGridViewTextBoxColumn36.HeaderText = "Nazwa"
-            DataGridViewTextBoxColumn36.Name = "DataGridViewTextBoxColumn36"
+            colDataWystawienia.DataPropertyName = "Nazwa"
+            colDataWystawienia.HeaderText = "Nazwa"
+            colDataWystawienia.Name = "colDataWystawienia"
             ' 
-            ' DataGridViewTextBoxColumn11
+            ' colTerminPlatnosci
             ' 
-            DataGridViewTextBoxColumn11.DataPropertyName = "Vat_Suma"
-            DataGridViewTextBoxColumn11.HeaderText = "Vat_Suma"
-            DataGridViewTextBoxColumn11.Name = "DataGridViewTextBoxColumn11"
+            colTerminPlatnosci.DataPropertyName = "Vat_Suma"
+            colTerminPlatnosci.HeaderText = "Vat_Suma"
+            colTerminPlatnosci.Name = "colTerminPlatnosci"
             ' 
-            ' DataGridViewTextBoxColumn5
+            ' colNumer
             ' 
-            DataGridViewTextBoxColumn5.DataPropertyName = "STATUS_wiadomość"
-            DataGridViewTextBoxColumn5.HeaderText = "STATUS_wiadomość"
-            DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
+            colNumer.DataPropertyName = "STATUS_wiadomość"
+            colNumer.HeaderText = "STATUS_wiadomość"
+            colNumer.Name = "colNumer"
             ' 
-            ' NazwaCol
+            ' colKlient
             ' 
-            NazwaCol.DataPropertyName = "Id_Env"
-            NazwaCol.HeaderText = "Id_Env"
-            NazwaCol.Name = "NazwaCol"
+            colKlient.DataPropertyName = "Id_Env"
+            colKlient.HeaderText = "Id_Env"
+            colKlient.Name = "colKlient"
             ' 
-            ' URL
+            ' colEmail
             ' 
-            URL.DataPropertyName = "Opis_Licencji"
-            URL.HeaderText = "Opis_Licencji"
-            URL.Name = "URL"
+            colEmail.DataPropertyName = "Opis_Licencji"
+            colEmail.HeaderText = "Opis_Licencji"
+            colEmail.Name = "colEmail"
             ' 
-            ' DataOstatniegoOdświeżeniaStatusu
+            ' colTelefon
             ' 
-            DataOstatniegoOdświeżeniaStatusu.DataPropertyName = "Data_Ostatniego_Odswiezenia_Statusu"
-            DataOstatniegoOdświeżeniaStatusu.HeaderText = "Data_Ostatniego_Odswiezenia_Statusu"
-            DataOstatniegoOdświeżeniaStatusu.Name = "DataOstatniegoOdświeżeniaStatusu"
+            colTelefon.DataPropertyName = "Data_Ostatniego_Odswiezenia_Statusu"
+            colTelefon.HeaderText = "Data_Ostatniego_Odswiezenia_Statusu"
+            colTelefon.Name = "colTelefon"
             ' 
-            ' STATUS
+            ' colSpoznienie
             ' 
-            STATUS.DataPropertyName = "STATUS"
-            STATUS.HeaderText = "STATUS"
-            STATUS.Name = "STATUS"
+            colSpoznienie.DataPropertyName = "STATUS"
+            colSpoznienie.HeaderText = "STATUS"
+            colSpoznienie.Name = "colSpoznienie"
             ' 
-            ' DataWygasniecia
+            ' colDopuszczalne
             ' 
-            DataWygasniecia.DataPropertyName = "Data_Wygasnia"
-            DataWygasniecia.HeaderText = "Data_Wygasnia"
-            DataWygasniecia.Name = "DataWygasniecia"
+            colDopuszczalne.DataPropertyName = "Data_Wygasnia"
+            colDopuszczalne.HeaderText = "Data_Wygasnia"
+            colDopuszczalne.Name = "colDopuszczalne"
             ' 
-            ' TYP
+            ' colDoSplaty
             ' 
-            TYP.DataPropertyName = "Info_Typ"
-            TYP.HeaderText = "Info_Typ"
-            TYP.Name = "TYP"
+            colDoSplaty.DataPropertyName = "Info_Typ"
+            colDoSplaty.HeaderText = "Info_Typ"
+            colDoSplaty.Name = "colDoSplaty"
             ' 
-            ' STATUS_wiadomość
+            ' colWartosc
             ' 
-            STATUS_wiadomość.DataPropertyName = "Suma_Calkowita"
-            STATUS_wiadomość.HeaderText = "Suma_Calkowita"
-            STATUS_wiadomość.Name = "STATUS_wiadomość"
+            colWartosc.DataPropertyName = "Suma_Calkowita"
+            colWartosc.HeaderText = "Suma_Calkowita"
+            colWartosc.Name = "colWartosc"
             ' 
-            ' Plan_Subskrypcji
+            ' colDoSplatyWaluta
             ' 
-            Plan_Subskrypcji.DataPropertyName = "Plan_Subskrypcji"
+            colDoSplatyWaluta.DataPropertyName = "Plan_Subskrypcji"
             DataGridViewCellStyle4.Alignment = DataGridViewContentAlignment.MiddleRight
-            Plan_Subskrypcji.DefaultCellStyle = DataGridViewCellStyle4
-            Plan_Subskrypcji.FillWeight = 95F
-            Plan_Subskrypcji.HeaderText = "Plan_Subskrypcji"
-            Plan_Subskrypcji.Name = "Plan_Subskrypcji"
-            Plan_Subskrypcji.Visible = False
+            colDoSplatyWaluta.DefaultCellStyle = DataGridViewCellStyle4
+            colDoSplatyWaluta.FillWeight = 95F
+            colDoSplatyWaluta.HeaderText = "Plan_Subskrypcji"
+            colDoSplatyWaluta.Name = "colDoSplatyWaluta"
+            colDoSplatyWaluta.Visible = False
             ' 
-            ' Wszplan
+            ' colWartoscWaluta
             ' 
-            Wszplan.DataPropertyName = "Version"
+            colWartoscWaluta.DataPropertyName = "Version"
             DataGridViewCellStyle5.Alignment = DataGridViewContentAlignment.MiddleRight
-            Wszplan.DefaultCellStyle = DataGridViewCellStyle5
-            Wszplan.FillWeight = 95F
-            Wszplan.HeaderText = "Version"
-            Wszplan.Name = "Wszplan"
-            Wszplan.Visible = False
+            colWartoscWaluta.DefaultCellStyle = DataGridViewCellStyle5
+            colWartoscWaluta.FillWeight = 95F
+            colWartoscWaluta.HeaderText = "Version"
+            colWartoscWaluta.Name = "colWartoscWaluta"
+            colWartoscWaluta.Visible = False
             ' 
-            ' STATUS_Nr_Subskrypcji
+            ' colOdsetki
             ' 
-            STATUS_Nr_Subskrypcji.DataPropertyName = "Numer_Subskrypcji"
+            colOdsetki.DataPropertyName = "Numer_Subskrypcji"
             DataGridViewCellStyle6.Alignment = DataGridViewContentAlignment.MiddleRight
-            STATUS_Nr_Subskrypcji.DefaultCellStyle = DataGridViewCellStyle6
-            STATUS_Nr_Subskrypcji.HeaderText = "Numer_Subskrypcji"
-            STATUS_Nr_Subskrypcji.Name = "STATUS_Nr_Subskrypcji"
-            STATUS_Nr_Subskrypcji.Visible = False
+            colOdsetki.DefaultCellStyle = DataGridViewCellStyle6
+            colOdsetki.HeaderText = "Numer_Subskrypcji"
+            colOdsetki.Name = "colOdsetki"
+            colOdsetki.Visible = False
             ' 
-            ' Env_Pozostala_liczba_miesiecy
+            ' colWaluta
             ' 
-            Env_Pozostala_liczba_miesiecy.DataPropertyName = "Pozostala_liczba_miesiecy"
+            colWaluta.DataPropertyName = "Pozostala_liczba_miesiecy"
             DataGridViewCellStyle1.Alignment = DataGridViewContentAlignment.MiddleCenter
-            Env_Pozostala_liczba_miesiecy.DefaultCellStyle = DataGridViewCellStyle1
-            Env_Pozostala_liczba_miesiecy.FillWeight = 50F
-            Env_Pozostala_liczba_miesiecy.HeaderText = "Pozostala_liczba_miesiecy"
-            Env_Pozostala_liczba_miesiecy.Name = "Env_Pozostala_liczba_miesiecy"
-            Env_Pozostala_liczba_miesiecy.Visible = False
+            colWaluta.DefaultCellStyle = DataGridViewCellStyle1
+            colWaluta.FillWeight = 50F
+            colWaluta.HeaderText = "Pozostala_liczba_miesiecy"
+            colWaluta.Name = "colWaluta"
+            colWaluta.Visible = False
             ' 
-            ' Env_Pozostala_liczba_miesięcy_do_końca_env
+            ' colOstatnieEmail
             ' 
-            Env_Pozostala_liczba_miesięcy_do_końca_env.DataPropertyName = "Pozostala_liczba_miesiecy_pozostala"
-            Env_Pozostala_liczba_miesięcy_do_końca_env.FillWeight = 80F
-            Env_Pozostala_liczba_miesięcy_do_końca_env.HeaderText = "Pozostala_liczba_miesiecy_pozostala"
-            Env_Pozostala_liczba_miesięcy_do_końca_env.Name = "Env_Pozostala_liczba_miesięcy_do_końca_env"
-            Env_Pozostala_liczba_miesięcy_do_końca_env.Visible = False
+            colOstatnieEmail.DataPropertyName = "Pozostala_liczba_miesiecy_pozostala"
+            colOstatnieEmail.FillWeight = 80F
+            colOstatnieEmail.HeaderText = "Pozostala_liczba_miesiecy_pozostala"
+            colOstatnieEmail.Name = "colOstatnieEmail"
+            colOstatnieEmail.Visible = False
             ' 
-            ' DataGridViewTextBoxColumn22
+            ' colOstatniSMS
             ' 
-            DataGridViewTextBoxColumn22.DataPropertyName = "poz_liczba_miesiecy_svgv"
-            DataGridViewTextBoxColumn22.FillWeight = 80F
-            DataGridViewTextBoxColumn22.HeaderText = "poz_liczba_miesiecy_svgv"
-            DataGridViewTextBoxColumn22.Name = "DataGridViewTextBoxColumn22"
-            DataGridViewTextBoxColumn22.Visible = False
+            colOstatniSMS.DataPropertyName = "poz_liczba_miesiecy_svgv"
+            colOstatniSMS.FillWeight = 80F
+            colOstatniSMS.HeaderText = "poz_liczba_miesiecy_svgv"
+            colOstatniSMS.Name = "colOstatniSMS"
+            colOstatniSMS.Visible = False
             ' 
             ' MainForm
             ' 
             AutoScaleMode = AutoScaleMode.None
             ClientSize = New Size(950, 681)
             Controls.Add(Panel5)
-            Controls.Add(LblJezyk)
+            Controls.Add(lblProfile)
             Controls.Add(TabControl)
             Controls.Add(MenuStrip1)
             Icon = CType(resources.GetObject("$this.Icon"), Icon)
@@ -1272,17 +1272,17 @@ Namespace 넆
             TabControl.ResumeLayout(False)
             TabPage1.ResumeLayout(False)
             TabPage1.PerformLayout()
-            Panel1.ResumeLayout(False)
-            CType(NCena, ComponentModel.ISupportInitialize).EndInit()
-            CType(NVat, ComponentModel.ISupportInitialize).EndInit()
+            panelSummary.ResumeLayout(False)
+            CType(numFilterOverdueTo, ComponentModel.ISupportInitialize).EndInit()
+            CType(numFilterOverdueFrom, ComponentModel.ISupportInitialize).EndInit()
             Panel2.ResumeLayout(False)
-            CMS_EnvCommand.ResumeLayout(False)
-            CType(Dgv_Wszystkie_Licencje, ComponentModel.ISupportInitialize).EndInit()
-            CMS_Dgv_Wszystkie_Licencje.ResumeLayout(False)
+            cmsSend.ResumeLayout(False)
+            CType(dgNaleznosci, ComponentModel.ISupportInitialize).EndInit()
+            menuNaleznosci.ResumeLayout(False)
             TabPage3.ResumeLayout(False)
             TabPage3.PerformLayout()
             Panel3.ResumeLayout(False)
-            CType(Dgv_Envs, ComponentModel.ISupportInitialize).EndInit()
+            CType(dgHistoria, ComponentModel.ISupportInitialize).EndInit()
             TabPage2.ResumeLayout(False)
             TabPage2.PerformLayout()
             Panel4.ResumeLayout(False)
@@ -1297,114 +1297,32 @@ Namespace 넆
 
         Friend WithEvents TabControl As TabControl
         Friend WithEvents TabPage1 As TabPage
-        Friend WithEvents Panel1 As Panel
-        Friend WithEvents Label1 As Label
-        Friend WithEvents Label6 As Label
-        Friend WithEvents Label5 As Label
-        Friend WithEvents Label4 As Label
-        Friend WithEvents IconButton1 As FontAwesome.Sharp.IconButton
-        Friend WithEvents TB_Waluta As TextBox
         Friend WithEvents Label19 As Label
-        Friend WithEvents NCena As NumericUpDown
-        Friend WithEvents NVat As NumericUpDown
         Friend WithEvents Label7 As Label
-        Friend WithEvents DTPData_Pozyskania As DateTimePicker
-        Friend WithEvents DTPData_Wygasniecia As DateTimePicker
-        Friend WithEvents CB_Rodzaj_Env As ComboBox
         Friend WithEvents Panel2 As Panel
-        Friend WithEvents IBtAktualizujDane As FontAwesome.Sharp.IconButton
-        Friend WithEvents IBtAnulujModyfikacje As FontAwesome.Sharp.IconButton
-        Friend WithEvents BtEnvCommand As SplitButton.SplitButton
-        Friend WithEvents CMS_EnvCommand As ContextMenuStrip
-        Friend WithEvents Zapisz As ToolStripMenuItem
-        Friend WithEvents Kopiuj As ToolStripMenuItem
-        Friend WithEvents Lookup As ToolStripMenuItem
-        Friend WithEvents Notification As ToolStripMenuItem
-        Friend WithEvents LblStatus As Label
-        Friend WithEvents Dgv_Wszystkie_Licencje As DataGridView
-        Friend WithEvents CMS_Dgv_Wszystkie_Licencje As ContextMenuStrip
-        Friend WithEvents DziałańToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
-        Friend WithEvents NazwaToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents NumerLicencjiToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents URLToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents TYPToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents StatusToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents TabPage3 As TabPage
         Friend WithEvents Panel3 As Panel
-        Friend WithEvents RodzajSubskrypcjiIconButt As FontAwesome.Sharp.IconButton
-        Friend WithEvents RodzajLicencjiIconButton As FontAwesome.Sharp.IconButton
-        Friend WithEvents IconButton2 As FontAwesome.Sharp.IconButton
-        Friend WithEvents Tb_Wyszukaj_Tylko_Env As TextBox
         Friend WithEvents Label9 As Label
-        Friend WithEvents Button1 As Button
-        Friend WithEvents CB_Wybierz_Typ_Env As ComboBox
         Friend WithEvents Label3 As Label
-        Friend WithEvents Dtp_Data_Wygasniecia As DateTimePicker
         Friend WithEvents Label2 As Label
-        Friend WithEvents Dtp_Data_Pozyskania As DateTimePicker
         Friend WithEvents Label21 As Label
-        Friend WithEvents Label14 As Label
-        Friend WithEvents Dgv_Envs As DataGridView
-        Friend WithEvents Env_Pozostala_Liczba_Dni As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Numer_Licencji As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Data_PozyskanialIcz As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Data_Wygasnia As DataGridViewTextBoxColumn
-        Friend WithEvents Env_AppVer As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Id_Env As DataGridViewTextBoxColumn
-        Friend WithEvents Env_VAT_Suma As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Cena_Bez_Vat As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Suma_Calkowita As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Waluta As DataGridViewTextBoxColumn
         Friend WithEvents Panel4 As Panel
-        Friend WithEvents IconButton3 As FontAwesome.Sharp.IconButton
-        Friend WithEvents IconButton4 As FontAwesome.Sharp.IconButton
-        Friend WithEvents TextBox1 As TextBox
-        Friend WithEvents PlikToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents DodajNowąLicencjeToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents ImportToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents ToolStripTextBox1 As ToolStripMenuItem
         Friend WithEvents MigrujToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents KopiaZapasowaToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents InstrukcjaProgramuToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents WindowsTaskToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents PolskiToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents EnglishToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents WebbrowserToolStripMenuItem5 As ToolStripMenuItem
         Friend WithEvents InformacjeProgramuToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents OProgramieToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents SprawdzackualizacjeToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents SprawdzUaktualnijToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents ZapiszObecnyProgramToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents PrzywróćToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents LblJezyk As Label
-        Friend WithEvents BW_Get_Detail_License_App As System.ComponentModel.BackgroundWorker
-        Friend WithEvents BW_Refresh_Data_Licence_All_App As System.ComponentModel.BackgroundWorker
         Friend WithEvents Panel5 As Panel
         Friend WithEvents Lbl_SHOW_Error_Message As Label
         Friend WithEvents Label23 As Label
         Friend WithEvents PictureBox2 As PictureBox
-        Friend WithEvents BW_Refresh_Env As System.ComponentModel.BackgroundWorker
         Friend WithEvents BW_Get_Cities_Countries As System.ComponentModel.BackgroundWorker
         Friend WithEvents LicenseInfo_Timer As Timer
         Friend WithEvents ToolTipInfo As ToolTip
-        Friend WithEvents CheckBoxColumn As DataGridViewCheckBoxColumn
-        Friend WithEvents DataGridViewTextBoxColumn32 As DataGridViewTextBoxColumn
-        Friend WithEvents DataGridViewTextBoxColumn36 As DataGridViewTextBoxColumn
-        Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
-        Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
-        Friend WithEvents NazwaCol As DataGridViewTextBoxColumn
-        Friend WithEvents URL As DataGridViewTextBoxColumn
-        Friend WithEvents DataOstatniegoOdświeżeniaStatusu As DataGridViewTextBoxColumn
-        Friend WithEvents STATUS As DataGridViewTextBoxColumn
-        Friend WithEvents DataWygasniecia As DataGridViewTextBoxColumn
-        Friend WithEvents TYP As DataGridViewTextBoxColumn
-        Friend WithEvents STATUS_wiadomość As DataGridViewTextBoxColumn
-        Friend WithEvents Plan_Subskrypcji As DataGridViewTextBoxColumn
-        Friend WithEvents Wszplan As DataGridViewTextBoxColumn
-        Friend WithEvents STATUS_Nr_Subskrypcji As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Pozostala_liczba_miesiecy As DataGridViewTextBoxColumn
-        Friend WithEvents Env_Pozostala_liczba_miesięcy_do_końca_env As DataGridViewTextBoxColumn
-        Friend WithEvents DataGridViewTextBoxColumn22 As DataGridViewTextBoxColumn
     End Class
 End Namespace

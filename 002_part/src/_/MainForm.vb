@@ -123,27 +123,27 @@ Namespace 넆
             InitializeComponent()
         End Sub
 
-        Private Sub ShowLog(sender As Object, e As EventArgs) Handles IconButton4.Click
-            TextBox1.Text = CStr(Common.ReadLog(Common.Settings.LogFile, 1000))
+        Private Sub ShowLog(sender As Object, e As EventArgs) Handles btnGetLog.Click
+            txtLogFile.Text = CStr(Common.ReadLog(Common.Settings.LogFile, 1000))
             ' Moving the caret to the end and scrolling to it keeps the last lines of the log in
             ' view after each load.
-            TextBox1.SelectionStart = TextBox1.Text.Length
-            TextBox1.ScrollToCaret()
-            TextBox1.Refresh()
+            txtLogFile.SelectionStart = txtLogFile.Text.Length
+            txtLogFile.ScrollToCaret()
+            txtLogFile.Refresh()
         End Sub
 
-        Private Sub ClearLog(sender As Object, e As EventArgs) Handles IconButton3.Click
+        Private Sub ClearLog(sender As Object, e As EventArgs) Handles btn_FlushLog.Click
             ' Only Yes and No are offered, so any result other than No is taken as consent to
             ' clear.
             If MessageBox.Show(Strings2.ClearLogQuestion(), Strings2.ClearLogTitle(), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.No Then
                 Common.ClearLog(Common.Settings.LogFile)
                 ' The log is read again after clearing so the box shows what the file now holds
                 ' instead of the old text.
-                TextBox1.Text = CStr(Common.ReadLog(Common.Settings.LogFile, 1000))
+                txtLogFile.Text = CStr(Common.ReadLog(Common.Settings.LogFile, 1000))
             End If
         End Sub
 
-        Private Sub NewProfile(sender As Object, e As EventArgs) Handles DodajNowąLicencjeToolStripMenuItem.Click
+        Private Sub NewProfile(sender As Object, e As EventArgs) Handles NowyToolStripMenuItem.Click
             ' The limit is checked before the prompt, so the user is never asked for a name that
             ' could not be used.
             If Not Common.IsProfileCreationAllowed() Then
@@ -161,8 +161,8 @@ Namespace 넆
                     ' Each pass removes whatever sits at index 2, so the first two entries stay
                     ' and every profile entry after them goes. The bound is read once, giving
                     ' Count minus 2 passes; with two or fewer entries the loop does not run.
-                    For i As Integer = 2 To PlikToolStripMenuItem.DropDownItems.Count - 1
-                        PlikToolStripMenuItem.DropDownItems.RemoveAt(2)
+                    For i As Integer = 2 To ProfileToolStripMenuItem.DropDownItems.Count - 1
+                        ProfileToolStripMenuItem.DropDownItems.RemoveAt(2)
                     Next
                     Dim profiles As Object = Common.Settings.GetProfiles(False)
                     ' The profiles come back as Object and are enumerated late-bound, with each
@@ -174,7 +174,7 @@ Namespace 넆
                         If profileEntry = newProfileName Then
                             item.Checked = True
                         End If
-                        PlikToolStripMenuItem.DropDownItems.Add(item)
+                        ProfileToolStripMenuItem.DropDownItems.Add(item)
                         ' The old items were removed together with their handlers, so each rebuild
                         ' leaves exactly one Click handler on each current item.
                         AddHandler item.Click, AddressOf ProfileItem_Click
@@ -205,19 +205,19 @@ Namespace 넆
             End If
             For Each profileEntry As String In Common.Settings.GetProfiles(False)
                 Dim item As New ToolStripMenuItem(profileEntry) With {.Checked = (profileEntry = ProfileName)}
-                PlikToolStripMenuItem.DropDownItems.Add(item)
+                ProfileToolStripMenuItem.DropDownItems.Add(item)
                 AddHandler item.Click, AddressOf ProfileItem_Click
             Next
             ' The filters start on the last year of issue dates and the last month of history.
-            DTPData_Wygasniecia.Value = Today.AddYears(-1)
-            DTPData_Pozyskania.Value = Today
-            Dtp_Data_Pozyskania.Value = Today.AddMonths(-1)
+            dtFilterFrom.Value = Today.AddYears(-1)
+            dtFilterTo.Value = Today
+            datHistoryFrom.Value = Today.AddMonths(-1)
             Common.Settings.SetProfile(ProfileName)
             LoadProfile(True, True)
         End Sub
 
         Private Sub ProfileItem_Click(sender As Object, e As EventArgs)
-            For Each item As ToolStripItem In PlikToolStripMenuItem.DropDownItems
+            For Each item As ToolStripItem In ProfileToolStripMenuItem.DropDownItems
                 If TypeOf item Is ToolStripMenuItem Then CType(item, ToolStripMenuItem).Checked = (item Is sender)
             Next
             Common.Settings.SetProfile(CType(sender, ToolStripMenuItem).Text)
@@ -232,7 +232,7 @@ Namespace 넆
         Public Sub LoadProfile(loadGrids As Boolean, loadLog As Boolean)
             Profile = Common.CurrentProfile
             ProfileName = Profile.PluginName
-            LblJezyk.Text = ProfileName
+            lblProfile.Text = ProfileName
             Parameters.Clear()
             For Each mode As String In {StringTable.ModeAll, StringTable.Email, StringTable.Sms, StringTable.ModeList, StringTable.ModeGroupedAll, StringTable.ModeGroupedEmail, StringTable.ModeGroupedSms}
                 Parameters.Add(mode, Strings2.ModeLabel(mode))
@@ -251,29 +251,29 @@ Namespace 넆
         ''' <summary>
         ''' Counts the checked receivables after a check box changes.
         ''' </summary>
-        Private Sub UpdateTotals(sender As Object, e As EventArgs) Handles Dgv_Wszystkie_Licencje.CellValueChanged
-            LblStatus.Text = Common.GetSelected(Dgv_Wszystkie_Licencje, 0, True) & Strings2.CounterSeparator & Dgv_Wszystkie_Licencje.RowCount
+        Private Sub UpdateTotals(sender As Object, e As EventArgs) Handles dgNaleznosci.CellValueChanged
+            lblNaleznosciCount.Text = Common.GetSelected(dgNaleznosci, 0, True) & Strings2.CounterSeparator & dgNaleznosci.RowCount
         End Sub
 
-        Private Sub dgNaleznosci_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) Handles Dgv_Wszystkie_Licencje.CurrentCellDirtyStateChanged
-            If Dgv_Wszystkie_Licencje.CurrentCell IsNot Nothing AndAlso Dgv_Wszystkie_Licencje.CurrentCell.ColumnIndex = 0 Then Dgv_Wszystkie_Licencje.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        Private Sub dgNaleznosci_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) Handles dgNaleznosci.CurrentCellDirtyStateChanged
+            If dgNaleznosci.CurrentCell IsNot Nothing AndAlso dgNaleznosci.CurrentCell.ColumnIndex = 0 Then dgNaleznosci.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
 
         ''' <summary>
         ''' Shows what was sent for the receivable under the cursor.
         ''' </summary>
-        Private Sub menuHistory_Click(sender As Object, e As EventArgs) Handles DziałańToolStripMenuItem.Click
-            If Dgv_Wszystkie_Licencje.CurrentRow Is Nothing Then Return
+        Private Sub menuHistory_Click(sender As Object, e As EventArgs) Handles menuHistory.Click
+            If dgNaleznosci.CurrentRow Is Nothing Then Return
             Dim history As New FormHistoria
-            history.dgHistoria.DataSource = Common.SentLog.ForInvoice(CInt(Dgv_Wszystkie_Licencje.CurrentRow.Cells(1).Value))
+            history.dgHistoria.DataSource = Common.SentLog.ForInvoice(CInt(dgNaleznosci.CurrentRow.Cells(1).Value))
             history.ShowDialog()
         End Sub
 
-        Private Sub GeneralSettings_Click(sender As Object, e As EventArgs) Handles KopiaZapasowaToolStripMenuItem.Click, TYPToolStripMenuItem.Click
+        Private Sub GeneralSettings_Click(sender As Object, e As EventArgs) Handles GeneralSettingsMenuItem.Click, menuListSettings.Click
             My.Forms.ContactSourceSettingsForm.ShowDialog()
         End Sub
 
-        Private Sub SMSSettingsMenuItem_Click(sender As Object, e As EventArgs) Handles PolskiToolStripMenuItem.Click
+        Private Sub SMSSettingsMenuItem_Click(sender As Object, e As EventArgs) Handles SMSSettingsMenuItem.Click
             My.Forms.Form_sms.ShowDialog()
         End Sub
     End Class
