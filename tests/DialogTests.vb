@@ -16,12 +16,12 @@ Public Class DialogTests
 
     <Fact>
     Public Sub MailSettingsSaveReloadAndSendATestMail()
-        Dim dialog As 넆.MailSettingsForm = Opened(Of 넆.MailSettingsForm)()
+        Dim dialog As ConfigTool.MailSettingsForm = Opened(Of ConfigTool.MailSettingsForm)()
         Assert.Equal("2525", dialog.txtMailPort.Text)
         dialog.txtMailCC.Text = "cc@example.com;bad-address"
         dialog.btnSave.PerformClick()
         Assert.Equal("cc@example.com;bad-address", Common.Settings.GetValue("MailCC"))
-        dialog = Opened(Of 넆.MailSettingsForm)()
+        dialog = Opened(Of ConfigTool.MailSettingsForm)()
         Assert.Equal("cc@example.com;bad-address", dialog.txtMailCC.Text)
         Answer(DialogResult.OK)
         dialog.btnMailTest.PerformClick()
@@ -71,7 +71,7 @@ Public Class DialogTests
         Common.Settings.SetValue("selBankAcct", "PL00 1111 2222 3333")
         Common.Settings.Save(False)
         MainWindow().LoadProfile(False, False)
-        Dim dialog As 넆.ContactSourceSettingsForm = Opened(Of 넆.ContactSourceSettingsForm)()
+        Dim dialog As ConfigTool.ContactSourceSettingsForm = Opened(Of ConfigTool.ContactSourceSettingsForm)()
         dialog.TabControl1.SelectedTab = dialog.TabPage2
         For Each address As String In {"reminders@example.com", "accounts@example.com"}
             dialog.chkClientContactSupplemental.Checked = True
@@ -83,7 +83,7 @@ Public Class DialogTests
         dialog.txtMaxOverdue.Value = 30
         dialog.btnSave.PerformClick()
         Assert.Equal("reminders@example.com,accounts@example.com", Common.Settings.GetValue("supplementalEmails"))
-        dialog = Opened(Of 넆.ContactSourceSettingsForm)()
+        dialog = Opened(Of ConfigTool.ContactSourceSettingsForm)()
         dialog.TabControl1.SelectedTab = dialog.TabPage2
         Assert.Equal("reminders@example.com", dialog.listSupplementalSources.GetItemText(dialog.listSupplementalSources.Items(0)))
         dialog.listSupplementalSources.SelectedIndex = 0
@@ -102,12 +102,12 @@ Public Class DialogTests
 
     <Fact>
     Public Sub BankAccountAndUpdateSettingsAreStored()
-        Dim selector As 넆.BankAccountSelector = Opened(Of 넆.BankAccountSelector)()
+        Dim selector As ConfigTool.BankAccountSelector = Opened(Of ConfigTool.BankAccountSelector)()
         Part(Of ComboBox)(selector, "selCompany").SelectedItem = "Seller Ltd"
         Part(Of ComboBox)(selector, "selAccount").SelectedIndex = 0
         Click(selector, "btnSave")
         Assert.Equal("PL00 1111 2222 3333", Common.Settings.GetValue("selBankAcct"))
-        Dim updates As 넆.UpdateSettingsForm = Opened(Of 넆.UpdateSettingsForm)()
+        Dim updates As ConfigTool.UpdateSettingsForm = Opened(Of ConfigTool.UpdateSettingsForm)()
         Part(Of TextBox)(updates, "txtUpdateUrl").Text = "http://127.0.0.1/updates"
         Click(updates, "btnSave")
         Assert.Equal("http://127.0.0.1/updates", Common.Settings.GetValue("UpdateUrl"))
@@ -115,7 +115,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub NewMailIsSent()
-        Dim dialog As 넆.NewMailForm = Opened(Of 넆.NewMailForm)()
+        Dim dialog As ConfigTool.NewMailForm = Opened(Of ConfigTool.NewMailForm)()
         Part(Of TextBox)(dialog, "txtTo").Text = "beta@example.com"
         Part(Of TextBox)(dialog, "txtSubject").Text = "Hello"
         Answer(DialogResult.OK)

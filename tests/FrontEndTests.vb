@@ -6,7 +6,7 @@ Imports System.Reflection
 Public Class FrontEndTests
     Implements IDisposable
 
-    Private ReadOnly window As 넆.MainForm
+    Private ReadOnly window As ConfigTool.MainForm
 
     Public Sub New()
         ResetProfile()
@@ -47,7 +47,7 @@ Public Class FrontEndTests
 
     <Fact>
     Public Sub EditedContactsAreCheckedBeforeTheyAreStored()
-        Dim edit As MethodInfo = GetType(넆.MainForm).GetMethod("dataGridViewMails_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim edit As MethodInfo = GetType(ConfigTool.MainForm).GetMethod("dataGridViewMails_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim row As Integer = 0
         window.dgNaleznosci.Rows(row).Cells(6).Value = "new@example.com; bad"
         edit.Invoke(window, {window.dgNaleznosci, New DataGridViewCellEventArgs(6, row)})
@@ -156,14 +156,14 @@ Public Class FrontEndTests
         Assert.False(Common.IsProfileCreationAllowed())
         Assert.False(Text.RegularExpressions.Regex.IsMatch("bad/name", Strings2.ProfileNamePattern))
         Dim item As New ToolStripMenuItem("CiOther")
-        GetType(넆.MainForm).GetMethod("ProfileItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {item, EventArgs.Empty})
+        GetType(ConfigTool.MainForm).GetMethod("ProfileItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {item, EventArgs.Empty})
         Assert.Equal("CiOther", window.lblProfile.Text)
         Assert.Equal("CiOther", Common.CurrentProfile.PluginName)
         Directory.Delete(Program.Config.pluginRoot & StringTable.뎨됐() & "CiOther", True)
         File.Delete(Program.Config.pluginRoot & StringTable.뎨됐() & "CiOther" & StringTable.뎨돳())
         ' A start on a missing profile opens the first one and makes none.
         window.Close()
-        Dim reopened As 넆.MainForm = MainWindow()
+        Dim reopened As ConfigTool.MainForm = MainWindow()
         reopened.ProfileName = "CiMissing"
         reopened.Show()
         Assert.DoesNotContain("CiMissing", Common.Settings.GetProfiles(False))

@@ -49,14 +49,14 @@ Public Class LibraryTests
     <Fact>
     Public Sub IniFileWritesAndReadsValues()
         Dim ini As String = Path.GetTempFileName()
-        넆.IniFile.WriteValue("Mail", "Server", "smtp.example.com", ini)
-        Assert.Equal("smtp.example.com", 넆.IniFile.ReadValue("Mail", "Server", ini))
-        Assert.Equal("", 넆.IniFile.ReadValue("Mail", "Missing", ini))
+        ConfigTool.IniFile.WriteValue("Mail", "Server", "smtp.example.com", ini)
+        Assert.Equal("smtp.example.com", ConfigTool.IniFile.ReadValue("Mail", "Server", ini))
+        Assert.Equal("", ConfigTool.IniFile.ReadValue("Mail", "Missing", ini))
     End Sub
 
     <Fact>
     Public Sub SafeDictionaryIgnoresMissingKeys()
-        Dim values As New 넆.SafeDictionary(Of String, Integer)
+        Dim values As New ConfigTool.SafeDictionary(Of String, Integer)
         values.Add("a", 1)
         Assert.Equal(0, values("missing"))
         values.Remove("missing")
@@ -65,8 +65,8 @@ Public Class LibraryTests
 
     <Fact>
     Public Sub CheckContainsAnyFindsASubstring()
-        Assert.True(넆.Extensions.CheckContainsAny("a@b.pl;c@d.pl", " ", ";", ","))
-        Assert.False(넆.Extensions.CheckContainsAny("a@b.pl", " ", ";", ","))
+        Assert.True(ConfigTool.Extensions.CheckContainsAny("a@b.pl;c@d.pl", " ", ";", ","))
+        Assert.False(ConfigTool.Extensions.CheckContainsAny("a@b.pl", " ", ";", ","))
     End Sub
 
     <Fact>
@@ -84,7 +84,7 @@ Public Class LibraryTests
             Next
             cases(#6/3/2019#) = 20 * ((Today - newer).Days + 1) + 10 * ((newer.AddDays(-1) - #1/1/2020#).Days + 1)
             For Each item In cases
-                Assert.Equal(item.Value, New 넆.OdpisWartosci().WyliczOdpis(item.Key, 36500D))
+                Assert.Equal(item.Value, New ConfigTool.OdpisWartosci().WyliczOdpis(item.Key, 36500D))
                 Assert.Equal(item.Value, New InterestCalculator().Calculate(item.Key, 36500D))
             Next
             Assert.Equal(0D, New InterestCalculator().Calculate(Today.AddDays(1), 36500D))

@@ -118,9 +118,9 @@ Public Module FormAccess
     ''' The program's own main window (My.Forms.MainForm), the one ProgressForm's Interrupt and the
     ''' dialogs reach.
     ''' </summary>
-    Public Function MainWindow() As 넆.MainForm
-        Dim forms As Object = GetType(넆.MainForm).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty("MainForm").GetValue(forms), 넆.MainForm)
+    Public Function MainWindow() As ConfigTool.MainForm
+        Dim forms As Object = GetType(ConfigTool.MainForm).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty("MainForm").GetValue(forms), ConfigTool.MainForm)
     End Function
 
     Public Sub Click(form As Object, name As String)

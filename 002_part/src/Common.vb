@@ -326,7 +326,7 @@ Public Module Globals
     End Sub
 End Module
 
-Namespace 넆
+Namespace ConfigTool
     ''' <summary>
     ''' An SMTP client that asks the server for delivery status notifications of success, failure
     ''' and delay for every recipient.

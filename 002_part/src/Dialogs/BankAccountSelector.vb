@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
     ''' <summary>
     ''' Picks the company and its bank account into the front end's settings store.
     ''' </summary>

@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
     ''' <summary>
     ''' The common frame of the small code-built dialogs (fixed border, Escape and Cancel close,
     ''' main button bottom right).

@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
     ''' <summary>
     ''' Writes a new e-mail and sends it with the sender's mail settings (App.Mailer).
     ''' </summary>

@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
     ''' <summary>
     ''' Whether the program checks for updates at start and the address it checks, in the front
     ''' end's settings store.

@@ -12,7 +12,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.넆.MainForm
+            Me.MainForm = Global.ConfigTool.MainForm
         End Sub
     End Class
 End Namespace

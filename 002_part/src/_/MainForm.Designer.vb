@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
     Partial Class MainForm
         Inherits System.Windows.Forms.Form
 

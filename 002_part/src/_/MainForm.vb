@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports System.Text.RegularExpressions
 
-Namespace 넆
+Namespace ConfigTool
     <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
     Partial Public Class MainForm
         Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Namespace 넆
+Namespace ConfigTool
 Public Class OdpisWartosci
 
     Private _DOWC As New Dictionary(Of DateTime, Decimal)

@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FormHistoria
     Inherits System.Windows.Forms.Form

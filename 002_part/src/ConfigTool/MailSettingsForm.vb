@@ -4,7 +4,7 @@ Imports MailKit.Net.Smtp
 Imports MailKit.Security
 Imports MimeKit
 
-Namespace 넆
+Namespace ConfigTool
     Public Class MailSettingsForm
         Sub New()
             InitializeComponent()

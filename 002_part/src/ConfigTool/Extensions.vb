@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
 Module Extensions
 
     ''' <summary>

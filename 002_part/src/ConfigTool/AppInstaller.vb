@@ -3,7 +3,7 @@ Imports System.Configuration.Install
 Imports System.IO
 Imports System.Security.AccessControl
 
-Namespace 넆
+Namespace ConfigTool
 ''' <summary>
 ''' RunInstaller(True) lets InstallUtil and setup custom actions find and run this installer.
 ''' </summary>

@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
 Public Class IniFile
     ''' <summary>
     ''' These are the ANSI entry points, so text passes through the system code page and characters

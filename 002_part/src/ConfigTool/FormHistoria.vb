@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
 Public Class FormHistoria
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click

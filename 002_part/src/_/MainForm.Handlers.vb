@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.IO
 Imports System.Runtime.InteropServices
 
-Namespace 넆
+Namespace ConfigTool
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 

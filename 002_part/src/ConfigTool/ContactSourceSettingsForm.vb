@@ -1,4 +1,4 @@
-Namespace 넆
+Namespace ConfigTool
     ''' <summary>
     ''' Settings dialog for overdue reminders. It loads from Common.Settings on Load, and OK writes
     ''' everything back and reloads the main window's profile.
