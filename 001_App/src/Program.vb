@@ -38,7 +38,7 @@ Public Module Program
         End
     End Sub
     Sub Main(ByVal args As String())
-        Dim data As Object
+        Dim data As DataTable
         ' Setting TreatControlCAsInput can throw when console input is not available. The empty
         ' catch lets the run go on, and handlers added before the failure stay registered.
         Try
@@ -131,8 +131,7 @@ Public Module Program
                     End If
                     ManualInput = True
                     ManualRun = True
-                    ' data is declared Object, so the row count is read through late-bound calls.
-                    Log(StringTable.LogManualRun & CallByName(CallByName(data, StringTable.RowsMember, CallType.Get), StringTable.CountMember, CallType.Get))
+                    Log(StringTable.LogManualRun & data.Rows.Count)
                 Else
                     data = invoiceSource.LoadInvoices(False)
                 End If
@@ -174,7 +173,7 @@ Public Module Program
     Public Sub ListInvoices(table As DataTable)
         Dim total As Decimal = 0
         For Each row As DataRow In table.Rows
-            Dim age As Object, customer As Object, email As Object, phone As Object
+            Dim age As TimeSpan, customer As Object, email As Object, phone As Object
             ' TimeSpan.Days truncates toward zero. At 15:00, a date-only due date of tomorrow
             ' gives minus 9 hours, so Days is 0 and the row counts as due today. Only due dates
             ' two or more days ahead give a negative value.
@@ -184,13 +183,12 @@ Public Module Program
             phone = IIf(IsDBNull(row(StringTable.ColPhone)), StringTable.Blank, row(StringTable.ColPhone).ToString())
             Dim attachment As Object = IIf(IsDBNull(row(StringTable.ColAttachment)), StringTable.Blank, row(StringTable.ColAttachment).ToString())
             Dim state As String = StringTable.Blank, lastSent As String = StringTable.Blank
-            ' Days is already whole, so rounding leaves it unchanged. All comparisons are in whole
-            ' days.
-            If GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) = 0 Then
+            ' All comparisons are in whole days.
+            If age.Days = 0 Then
                 state = StringTable.DueToday
-            ElseIf GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) < 0 Then
+            ElseIf age.Days < 0 Then
                 state = StringTable.NotYetDue
-            ElseIf GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) >= Integer.Parse(Settings(StringTable.KeyOverdueDays)) Then
+            ElseIf age.Days >= Integer.Parse(Settings(StringTable.KeyOverdueDays)) Then
                 state = StringTable.Overdue
             Else
                 state = StringTable.Overdue
@@ -256,23 +254,23 @@ Public Module Program
 
             For Each invoice As DataRow In table.Rows
                 If invoice(StringTable.ColCustomerId) = customer.Key Then
-                    Dim age As Object = Now - DateTime.Parse(CStr(invoice(StringTable.ColDueDate)))
+                    Dim age As TimeSpan = Now - DateTime.Parse(CStr(invoice(StringTable.ColDueDate)))
                     ' An invoice is skipped only when per-customer days is on, the run is not
                     ' manual, and its age in days is at or below the invoice's ReminderDays. With
                     ' ReminderDays 7, an invoice 8 days past due is included and one 7 days past
                     ' due is left out.
-                    If (CBool(Settings(StringTable.KeyPerCustomerDays)) And Not ManualRun) = False OrElse Not (CallByName(age, StringTable.DaysMember, CallType.Get) <= invoice(StringTable.ColReminderDays)) Then
+                    If (CBool(Settings(StringTable.KeyPerCustomerDays)) And Not ManualRun) = False OrElse Not (age.Days <= invoice(StringTable.ColReminderDays)) Then
 
                         Dim label As String,
                             text3 As String,
                             text2 As String,
                             text4 As String
-                        If GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) = 0 Then
+                        If age.Days = 0 Then
                             label = StringTable.DueToday
                             text2 = StringTable.DueTodayText2
                             text3 = StringTable.DueTodayText3
                             text4 = StringTable.DueTodayText4
-                        ElseIf GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) < 0 Then
+                        ElseIf age.Days < 0 Then
                             label = StringTable.NotYetDue
                             text2 = StringTable.NotYetDueText2
                             text3 = StringTable.NotYetDueText3
@@ -316,8 +314,8 @@ Public Module Program
             text3ShortItems.Add(StringTable.SummaryRow7 & Common.FormatTotals(currencyTotals) & StringTable.SummaryRowSuffix)
             text4ShortItems.Add(StringTable.SummaryRow8 & Common.FormatTotals(currencyTotals) & StringTable.SummaryRowSuffix)
             values.Add(StringTable.TplList1, StringTable.ListOpen1 & String.Join(StringTable.ItemSeparator, labelItems) & StringTable.ListClose)
-            ' TplList2 gets the text3 items and TplList3 gets the text2 items. The short lists at
-            ' 267 and 268 follow the same mapping.
+            ' TplList2 gets the text3 items and TplList3 gets the text2 items. The short lists
+            ' follow the same mapping.
             values.Add(StringTable.TplList2, StringTable.ListOpen2 & String.Join(StringTable.ItemSeparator, text3Items) & StringTable.ListClose)
             values.Add(StringTable.TplList3, StringTable.ListOpen3 & String.Join(StringTable.ItemSeparator, text2Items) & StringTable.ListClose)
             values.Add(StringTable.TplList4, StringTable.ListOpen4 & String.Join(StringTable.ItemSeparator, text4Items) & StringTable.ListClose)
@@ -340,7 +338,7 @@ Public Module Program
             If invoiceNumbers.Count Then
                 If withEmail And (Settings(StringTable.KeyMode) = StringTable.ModeGroupedAll Or Settings(StringTable.KeyMode) = StringTable.ModeGroupedEmail) Then
                     If email.ToString.Length > 0 Then
-                        result = CType(Mailer.Send(email.ToString, customerName.ToString, subject, body, attachment.ToString), String())
+                        result = Mailer.Send(email.ToString, customerName.ToString, subject, body, attachment.ToString)
                         ' This is counted whether the send succeeded or failed.
                         sent += 1
                         Dim status As String = StringTable.Blank
@@ -364,7 +362,7 @@ Public Module Program
                 If withSms And (Settings(StringTable.KeyMode) = StringTable.ModeGroupedAll Or Settings(StringTable.KeyMode) = StringTable.ModeGroupedSms) Then
                     ' Validation uses the normalized number, but the modem branch sends the raw
                     ' phone text.
-                    If CBool(SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(CStr(phone)))) Then
+                    If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(CStr(phone))) Then
                         Dim smsStatus As String
                         smsStatus = StringTable.Blank
                         ' The provider setting chooses API or modem. For the API, KeySmsApi must
@@ -373,14 +371,14 @@ Public Module Program
                         If Settings(StringTable.KeySmsProvider) = StringTable.SmsApiA Or Settings(StringTable.KeySmsProvider) = StringTable.SmsApiB Then
                             Select Case Settings(StringTable.KeySmsApi).ToString.ToLower()
                                 Case StringTable.SmsApiA
-                                    result = CType(SmsGateway.Send(SmsGateway.NormalizeNumber(CStr(phone)), smsText), String())
+                                    result = SmsGateway.Send(SmsGateway.NormalizeNumber(CStr(phone)), smsText)
                                     If result(0) = StringTable.ResultOk Then
                                         smsStatus = StringTable.StatusSent
                                     Else
                                         smsStatus = StringTable.SmsErrorPrefix & SmsGateway.DescribeError(result(1)) & StringTable.SmsErrorSuffix
                                     End If
                                 Case StringTable.SmsApiB
-                                    result = CType(SmsGatewayAlt.Send(SmsGatewayAlt.NormalizeNumber(CStr(phone)), smsText), String())
+                                    result = SmsGatewayAlt.Send(SmsGatewayAlt.NormalizeNumber(CStr(phone)), smsText)
                                     If result(0) = StringTable.ResultOk Then
                                         smsStatus = StringTable.StatusSent
                                     Else
@@ -392,10 +390,9 @@ Public Module Program
                             ' Each message opens and closes its own modem connection.
                             Dim modem As New GsmModem(Settings(StringTable.KeyModemPort), Settings(StringTable.KeyModemOption1), Settings(StringTable.KeyModemOption2))
                             modem.Open()
-                            Dim modemResult As Object = modem.Send(CStr(phone), smsText)
+                            Dim modemResult As Boolean = modem.Send(CStr(phone), smsText)
                             modem.Close()
-                            ' The modem result is Object, so it is compared to True late-bound.
-                            If modemResult = True Then
+                            If modemResult Then
                                 smsStatus = StringTable.StatusSent
                                 result = New String() {StringTable.ResultOk, StringTable.Blank}
                             Else
@@ -433,7 +430,7 @@ Public Module Program
                 If Settings(StringTable.KeyLimitSends) AndAlso sent = Settings(StringTable.KeySendLimit) Then Log(StringTable.SendLimitReached) : Exit For
                 If Settings(StringTable.KeyThrottle) Then Thread.Sleep(CInt(Settings(StringTable.KeyThrottleSeconds)) * 1000)
                 counter += 1
-                Dim age As Object = Now - DateTime.Parse(CStr(row(StringTable.ColDueDate))),
+                Dim age As TimeSpan = Now - DateTime.Parse(CStr(row(StringTable.ColDueDate))),
                     customer As Object = row(StringTable.ColCustomer),
                     email As Object = IIf(IsDBNull(row(StringTable.Email)), StringTable.Blank, row(StringTable.Email).ToString()),
                     phone As Object = IIf(IsDBNull(row(StringTable.ColPhone)), StringTable.Blank, row(StringTable.ColPhone).ToString()),
@@ -442,28 +439,28 @@ Public Module Program
                 ' Per-customer days replaces the global minimum for this row. Integer.Parse throws
                 ' if the column is empty or not numeric.
                 If Settings(StringTable.KeyPerCustomerDays) Then threshold = Integer.Parse(CStr(row(StringTable.ColReminderDays)))
-                ' threshold holds a String, so this comparison is late-bound and numeric.
+                ' threshold holds a String, which this comparison converts to a number.
                 ' ManualRun bypasses the age check entirely, so a manual run handles upcoming
                 ' invoices too. With threshold 5, an automatic run handles invoices 5 or more days
                 ' past due.
-                If GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) >= threshold Or ManualRun Then
+                If age.Days >= threshold Or ManualRun Then
                     Dim body, subject, smsText, label As String, result As String() = {}
                     ' This chooses among four templates. Negative age means not yet due, 0 means
                     ' due today, OverdueDays or more means overdue, and anything between means
                     ' recently overdue. With OverdueDays 30, an age of 12 uses the
                     ' recently-overdue texts and an age of 30 uses the overdue texts. Both overdue
                     ' kinds share one label.
-                    If GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) = 0 Then
+                    If age.Days = 0 Then
                         subject = Templates.Fill(Settings(StringTable.KeySubjectDueToday), row, templateValues)
                         body = Templates.FillFile(StringTable.MailTemplateDueToday, row, templateValues)
                         smsText = Templates.Fill(Settings(StringTable.KeySmsDueToday), row, templateValues)
                         label = StringTable.DueToday
-                    ElseIf GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) < 0 Then
+                    ElseIf age.Days < 0 Then
                         subject = Templates.Fill(Settings(StringTable.KeySubjectNotYetDue), row, templateValues)
                         body = Templates.FillFile(StringTable.MailTemplateNotYetDue, row, templateValues)
                         smsText = Templates.Fill(Settings(StringTable.KeySmsNotYetDue), row, templateValues)
                         label = StringTable.NotYetDue
-                    ElseIf GetType(Math).InvokeMember(StringTable.RoundMethod, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, {CallByName(age, StringTable.DaysMember, CallType.Get)}) >= Integer.Parse(Settings(StringTable.KeyOverdueDays)) Then
+                    ElseIf age.Days >= Integer.Parse(Settings(StringTable.KeyOverdueDays)) Then
                         subject = Templates.Fill(Settings(StringTable.KeySubjectOverdue), row, templateValues)
                         body = Templates.FillFile(StringTable.MailTemplateOverdue, row, templateValues)
                         smsText = Templates.Fill(Settings(StringTable.KeySmsOverdue), row, templateValues)
@@ -479,7 +476,7 @@ Public Module Program
                         ' the resend-days setting.
                         If Not InvoiceData.WasSent(CStr(row(StringTable.ColInvoiceNumber)), StringTable.EmailKind) Then
                             If email.ToString.Length > 0 Then
-                                result = CType(Mailer.Send(email.ToString, customer.ToString, subject, body, CStr(attachment)), String())
+                                result = Mailer.Send(email.ToString, customer.ToString, subject, body, CStr(attachment))
                                 sent += 1
                                 Dim status As String
                                 If result(0) = StringTable.ResultOk Then status = StringTable.StatusSent Else status = StringTable.StatusFailed
@@ -496,19 +493,19 @@ Public Module Program
                     End If
                     If withSms And (Settings(StringTable.KeyMode) = StringTable.ModeAll Or Settings(StringTable.KeyMode) = StringTable.Sms) Then
                         If Not InvoiceData.WasSent(CStr(row(StringTable.ColInvoiceNumber)), StringTable.Sms) Then
-                            If CBool(SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(CStr(phone)))) Then
+                            If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(CStr(phone))) Then
                                 Dim smsStatus As String = StringTable.Blank
                                 If Settings(StringTable.KeySmsProvider) = StringTable.SmsApiA Or Settings(StringTable.KeySmsProvider) = StringTable.SmsApiB Then
                                     Select Case Settings(StringTable.KeySmsApi).ToString.ToLower()
                                         Case StringTable.SmsApiA
-                                            result = CType(SmsGateway.Send(SmsGateway.NormalizeNumber(CStr(phone)), smsText), String())
+                                            result = SmsGateway.Send(SmsGateway.NormalizeNumber(CStr(phone)), smsText)
                                             If result(0) = StringTable.ResultOk Then
                                                 smsStatus = StringTable.StatusSent
                                             Else
                                                 smsStatus = StringTable.SmsErrorPrefix & SmsGateway.DescribeError(result(1)) & StringTable.SmsErrorSuffix
                                             End If
                                         Case StringTable.SmsApiB
-                                            result = CType(SmsGatewayAlt.Send(SmsGatewayAlt.NormalizeNumber(CStr(phone)), smsText), String())
+                                            result = SmsGatewayAlt.Send(SmsGatewayAlt.NormalizeNumber(CStr(phone)), smsText)
                                             If result(0) = StringTable.ResultOk Then
                                                 smsStatus = StringTable.StatusSent
                                             Else
@@ -519,9 +516,9 @@ Public Module Program
                                 If Settings(StringTable.KeySmsProvider) = StringTable.SmsModem Then
                                     Dim modem As New GsmModem(Settings(StringTable.KeyModemPort), Settings(StringTable.KeyModemOption1), Settings(StringTable.KeyModemOption2))
                                     modem.Open()
-                                    Dim modemResult As Object = modem.Send(CStr(phone), smsText)
+                                    Dim modemResult As Boolean = modem.Send(CStr(phone), smsText)
                                     modem.Close()
-                                    If modemResult = True Then
+                                    If modemResult Then
                                         smsStatus = StringTable.StatusSent
                                         result = New String() {StringTable.ResultOk, StringTable.Blank}
                                     Else

@@ -125,11 +125,7 @@ Namespace Text
         Public Const ColAttachment As String = "Attachment"
         Public Const ListSeparator As String = ","
 
-        ' Late-bound type and member names
-        Public Const RowsMember As String = "Rows"
-        Public Const CountMember As String = "Count"
-        Public Const DaysMember As String = "Days"
-        Public Const RoundMethod As String = "Round"
+        ' Type and member names of the Mono runtime
         Public Const MonoRuntimeType As String = "Mono.Runtime"
         Public Const UnixSignalType As String = "Mono.Unix.UnixSignal"
         Public Const SignumType As String = "Mono.Unix.Native.Signum"
