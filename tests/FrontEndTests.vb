@@ -47,7 +47,7 @@ Public Class FrontEndTests
 
     <Fact>
     Public Sub EditedContactsAreCheckedBeforeTheyAreStored()
-        Dim edit As MethodInfo = GetType(ConfigTool.MainForm).GetMethod("dataGridViewMails_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim edit As MethodInfo = GetType(ConfigTool.MainForm).GetMethod("dgNaleznosci_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim row As Integer = 0
         window.dgNaleznosci.Rows(row).Cells(6).Value = "new@example.com; bad"
         edit.Invoke(window, {window.dgNaleznosci, New DataGridViewCellEventArgs(6, row)})

@@ -247,7 +247,7 @@ Public Module Common
         ''' filterIndex: 0 all, 1 not yet due, 2 overdue, 3 not reminded. filter (or Nothing) has
         ''' DateFrom and DateTo (issue dates), OverdueFrom, OverdueTo (days) and Text.
         ''' </summary>
-        Public Shared Function LoadMails(filterIndex As Integer, filter As Object) As DataTable
+        Public Shared Function LoadReceivables(filterIndex As Integer, filter As Object) As DataTable
             Dim sql As String = Strings2.ReceivablesSql & {Strings2.EmptyText, Strings2.NotDueSql, Strings2.OverdueSql, Strings2.NotRemindedSql}(Math.Max(0, filterIndex))
             Dim values As New List(Of Object) From {Today}
             If filter IsNot Nothing Then
@@ -264,29 +264,29 @@ Public Module Common
             Return table
         End Function
 
-        Public Shared Sub SetOutboxRecipient(id As String, value As String)
+        Public Shared Sub SetEmail(id As String, value As String)
             Database.Execute(Strings2.SetEmailSql, value, CInt(id))
         End Sub
 
         ''' <summary>
         ''' The queue setters change the contact of every receivable of the customer.
         ''' </summary>
-        Public Shared Sub SetQueueRecipient(id As String, value As String)
+        Public Shared Sub SetCustomerEmail(id As String, value As String)
             Database.Execute(Strings2.SetCustomerEmailSql, value, CInt(id))
         End Sub
 
-        Public Shared Sub SetOutboxSendDate(id As String, value As String)
+        Public Shared Sub SetPhone(id As String, value As String)
             Database.Execute(Strings2.SetPhoneSql, value, CInt(id))
         End Sub
 
-        Public Shared Sub SetQueueSendDate(id As String, value As String)
+        Public Shared Sub SetCustomerPhone(id As String, value As String)
             Database.Execute(Strings2.SetCustomerPhoneSql, value, CInt(id))
         End Sub
 
         ''' <summary>
         ''' Sets the days a receivable may be overdue before it is reminded.
         ''' </summary>
-        Public Shared Sub SetPriority(id As String, value As String)
+        Public Shared Sub SetReminderDays(id As String, value As String)
             Database.Execute(Strings2.SetReminderDaysSql, CInt(value), CInt(id))
         End Sub
 

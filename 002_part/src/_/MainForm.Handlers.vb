@@ -21,7 +21,7 @@ Partial Public Class MainForm
     ''' </summary>
     Public progressWindow As ConfigTool.ProgressForm
 
-    Private Sub btnLoadOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFilter.Click, btnRefreshSettlements.Click  'LOAD OUTBOX Button
+    Private Sub btnFilter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFilter.Click, btnRefreshSettlements.Click  'LOAD OUTBOX Button
         Dim filterText As Object = New Object
         If TabPage1.Enabled Then filterText = New With {.DateFrom = dtFilterFrom.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .DateTo = dtFilterTo.Value.ToString(Strings2.DateFilterFormat, System.Globalization.CultureInfo.InvariantCulture), .OverdueFrom = numFilterOverdueFrom.Value, .OverdueTo = numFilterOverdueTo.Value, .Text = txtFilter.Text}
         Try
@@ -30,10 +30,10 @@ Partial Public Class MainForm
             dgNaleznosci.DataSource = Nothing
             ' The filter is passed only while the filter group is enabled. Otherwise Nothing means
             ' no filtering.
-            Dim OdebraneMaile As DataTable = Common.MailDb.LoadMails(cbNaleznosciFilter.SelectedIndex, If(TabPage1.Enabled, filterText, Nothing))
-            If OdebraneMaile.Rows.Count > 0 Then
-                dgNaleznosci.DataSource = OdebraneMaile
-                ' These indexes assume the column layout returned by LoadMails. Hidden column 1
+            Dim receivables As DataTable = Common.MailDb.LoadReceivables(cbNaleznosciFilter.SelectedIndex, If(TabPage1.Enabled, filterText, Nothing))
+            If receivables.Rows.Count > 0 Then
+                dgNaleznosci.DataSource = receivables
+                ' These indexes assume the column layout returned by LoadReceivables. Hidden column 1
                 ' holds the id that the edit handlers read.
                 dgNaleznosci.Columns(1).Visible = False
                 dgNaleznosci.Columns(4).FillWeight = 150
@@ -54,24 +54,24 @@ Partial Public Class MainForm
                 ' stored 2 becomes Descending.
                 dgNaleznosci.Sort(column, order - 1)
 
-                Dim sumOdeslane As Decimal = 0
-                Dim sumOdeslaneSaved As Decimal = 0
-                Dim sumZasobnik As Decimal = 0
-                Dim sumZasobnikSaved As Decimal = 0
+                Dim sumToPay As Decimal = 0
+                Dim sumTotal As Decimal = 0
+                Dim sumToPayCurrency As Decimal = 0
+                Dim sumTotalCurrency As Decimal = 0
 
-                For Each dr As DataRow In OdebraneMaile.Rows
+                For Each dr As DataRow In receivables.Rows
                     ' Each of table columns 9 to 12 is summed over every loaded row. A value that
                     ' cannot convert to Decimal throws and ends up in the Catch.
-                    sumOdeslane += dr(9)
-                    sumOdeslaneSaved += dr(10)
-                    sumZasobnik += dr(11)
-                    sumZasobnikSaved += dr(12)
+                    sumToPay += dr(9)
+                    sumTotal += dr(10)
+                    sumToPayCurrency += dr(11)
+                    sumTotalCurrency += dr(12)
                 Next
 
-                txtSumToPay.Text = sumOdeslane
-                txtSumTotal.Text = sumOdeslaneSaved
-                txtSumToPayCurrency.Text = sumZasobnik
-                txtSumTotalCurrency.Text = sumZasobnikSaved
+                txtSumToPay.Text = sumToPay
+                txtSumTotal.Text = sumTotal
+                txtSumToPayCurrency.Text = sumToPayCurrency
+                txtSumTotalCurrency.Text = sumTotalCurrency
 
                 UpdateTotals(Nothing, Nothing)
             Else
@@ -85,7 +85,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub btnExportOutbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettlementsExport.Click  'EXPORT EXCEL button
+    Private Sub btnSettlementsExport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettlementsExport.Click  'EXPORT EXCEL button
         Dim sfD As New SaveFileDialog
         sfD.Filter = Strings2.ExcelFilter
         sfD.Title = Strings2.ExportDialogTitle
@@ -98,7 +98,7 @@ Partial Public Class MainForm
         sfD.Dispose()
     End Sub
 
-    Private Sub dataGridViewMails_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgNaleznosci.SelectionChanged  'COUNTER current
+    Private Sub dgNaleznosci_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgNaleznosci.SelectionChanged  'COUNTER current
         lblNaleznosciCount.Text = Common.GetSelected(dgNaleznosci, 0, True) & Strings2.CounterSeparator & dgNaleznosci.RowCount
     End Sub
 
@@ -137,7 +137,7 @@ Partial Public Class MainForm
         btnSend_Click(sender, e)
     End Sub
 
-    Private Sub dataGridViewMails_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgNaleznosci.CellEndEdit 'editing results
+    Private Sub dgNaleznosci_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgNaleznosci.CellEndEdit 'editing results
         If e.RowIndex = -1 Then Exit Sub 'click on column header
         Dim typMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(4).Value.ToString
         Dim nowaWartosc As String = dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
@@ -159,20 +159,20 @@ Partial Public Class MainForm
                 Exit Sub
             End If
             ' Column 4's prefix decides whether the outbox or the queue record is updated.
-            If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxRecipient(idMaila, nowaWartosc) Else Common.MailDb.SetQueueRecipient(idMaila, nowaWartosc)
+            If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetEmail(idMaila, nowaWartosc) Else Common.MailDb.SetCustomerEmail(idMaila, nowaWartosc)
         End If
         If e.ColumnIndex = 7 Then
             ' Validation runs on the normalized text, but the trimmed text as typed is what gets
             ' stored.
             If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(nowaWartosc)) Then
-                If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxSendDate(idMaila, nowaWartosc) Else Common.MailDb.SetQueueSendDate(idMaila, nowaWartosc)
+                If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetPhone(idMaila, nowaWartosc) Else Common.MailDb.SetCustomerPhone(idMaila, nowaWartosc)
             End If
         End If
         Try
             ' AndAlso keeps CInt from running on other columns. Non-numeric text throws and is
             ' swallowed, negative numbers are skipped, and 0 or more is stored.
             If e.ColumnIndex = 9 AndAlso CInt(nowaWartosc) >= 0 Then
-                Common.MailDb.SetPriority(idMaila, nowaWartosc)
+                Common.MailDb.SetReminderDays(idMaila, nowaWartosc)
             End If
         Catch ex As Exception
         End Try
@@ -181,7 +181,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Uses the same recipient handling as CellEndEdit. This handler does not store priority.
     ''' </summary>
-    Private Sub dataGridViewMails_CellEditSm(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) 'editing SM results
+    Private Sub dgNaleznosci_CellEditSm(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) 'editing SM results
         Dim typMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(4).Value.ToString
         Dim nowaWartosc As String = dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue.ToString.Trim
         Dim idMaila As String = dgNaleznosci.Rows(e.RowIndex).Cells(1).EditedFormattedValue.ToString
@@ -198,24 +198,24 @@ Partial Public Class MainForm
                 dgNaleznosci.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Strings2.EmptyText
                 Exit Sub
             End If
-            If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetOutboxRecipient(idMaila, nowaWartosc) Else Common.MailDb.SetQueueRecipient(idMaila, nowaWartosc)
+            If typMaila.StartsWith(Strings2.OutboxPrefix) Then Common.MailDb.SetEmail(idMaila, nowaWartosc) Else Common.MailDb.SetCustomerEmail(idMaila, nowaWartosc)
         End If
         If e.ColumnIndex = 7 Then
             If SmsGateway.IsValidNumber(SmsGateway.NormalizeNumber(nowaWartosc)) Then
                 If typMaila.StartsWith(Strings2.OutboxPrefix) Then
-                    Common.MailDb.SetOutboxSendDate(idMaila, nowaWartosc)
+                    Common.MailDb.SetPhone(idMaila, nowaWartosc)
                 Else
-                    Common.MailDb.SetQueueSendDate(idMaila, nowaWartosc)
+                    Common.MailDb.SetCustomerPhone(idMaila, nowaWartosc)
                 End If
             End If
         End If
     End Sub
 
-    Private Sub dgvHistory_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgHistoria.SelectionChanged 'counter search
+    Private Sub dgHistoria_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgHistoria.SelectionChanged 'counter search
         lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.Rows.Count
     End Sub
 
-    Private Sub dgvHistory_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgHistoria.DataBindingComplete  'SEARCH Button
+    Private Sub dgHistoria_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgHistoria.DataBindingComplete  'SEARCH Button
         lblHistoryCount.Text = dgHistoria.SelectedRows.Count & Strings2.CounterSeparator & dgHistoria.Rows.Count
         dgHistoria.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         dgHistoria.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -243,12 +243,12 @@ Partial Public Class MainForm
         Next
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryFilter.Click 'SEARCH Button 
-        Dim OdebraneMaile As DataTable = Common.SentLog.Search(datHistoryFrom.Value, datHistoryTo.Value, selHistoryFilter.Text, selHistoryType.Text)
+    Private Sub btnHistoryFilter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryFilter.Click 'SEARCH Button 
+        Dim history As DataTable = Common.SentLog.Search(datHistoryFrom.Value, datHistoryTo.Value, selHistoryFilter.Text, selHistoryType.Text)
         ' When there are no matches, the grid keeps the previous results and only the counter is
         ' refreshed.
-        If OdebraneMaile.Rows.Count > 0 Then
-            dgHistoria.DataSource = OdebraneMaile
+        If history.Rows.Count > 0 Then
+            dgHistoria.DataSource = history
             dgHistoria.Columns(1).FillWeight = 50
             dgHistoria.Columns(3).Visible = False
             dgHistoria.Columns(5).FillWeight = 250
@@ -274,7 +274,7 @@ Partial Public Class MainForm
         bgSendNow.RunWorkerAsync()
     End Sub
 
-    Private Sub btnExportHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryExport.Click  'EXPORT EXCEL button 
+    Private Sub btnHistoryExport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistoryExport.Click  'EXPORT EXCEL button 
         Dim sfD As New SaveFileDialog
         sfD.Filter = Strings2.ExcelFilter
         sfD.Title = Strings2.ExportDialogTitle
@@ -286,7 +286,7 @@ Partial Public Class MainForm
         sfD.Dispose()
     End Sub
 
-    Private Sub btnDeleteHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFlushHistory.Click  'DELETE ALL button
+    Private Sub btnFlushHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFlushHistory.Click  'DELETE ALL button
         ' Only No aborts. Yes clears the whole sent log for good.
         If MessageBox.Show(Strings2.DeleteHistoryQuestion, Strings2.DeleteHistoryTitle, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
         Common.SentLog.Clear()
@@ -306,17 +306,17 @@ Partial Public Class MainForm
 
     Private Sub sendAllWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgSendNow.DoWork
         senderProcess = New Process()
-        Dim exeGViewsInfo As ProcessStartInfo = New ProcessStartInfo()
+        Dim startInfo As ProcessStartInfo = New ProcessStartInfo()
         ' LocalPath turns the file URI into a plain path. The sender name is appended with no
         ' separator added.
-        exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
-        exeGViewsInfo.Arguments = Strings2.SendAllArguments & Common.CurrentProfile.PluginName & Strings2.Quote
+        startInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
+        startInfo.Arguments = Strings2.SendAllArguments & Common.CurrentProfile.PluginName & Strings2.Quote
         ' UseShellExecute must be False for standard output to be redirected. CreateNoWindow keeps
         ' the sender's console hidden.
-        exeGViewsInfo.UseShellExecute = False
-        exeGViewsInfo.RedirectStandardOutput = True
-        exeGViewsInfo.CreateNoWindow = True
-        senderProcess.StartInfo = exeGViewsInfo
+        startInfo.UseShellExecute = False
+        startInfo.RedirectStandardOutput = True
+        startInfo.CreateNoWindow = True
+        senderProcess.StartInfo = startInfo
         senderProcess.Start()
 
         ' The Using block disposes the reader when output ends and also on the Exit Sub taken
@@ -326,7 +326,7 @@ Partial Public Class MainForm
             ' far. For example, 10 of 40 reports 25. Math.Round rounds halves to even, so 1 of 8
             ' (12.5) reports 12. A total of 0 makes the ratio infinite or NaN, and the conversion
             ' to Integer throws.
-            Dim val1 = Integer.Parse(reader.ReadLine())
+            Dim total = Integer.Parse(reader.ReadLine())
             Dim line = reader.ReadLine
             While line IsNot Nothing
                 If bgSendNow.CancellationPending Then
@@ -353,7 +353,7 @@ Partial Public Class MainForm
                 End If
                 ' Cancellation is only checked when a new line arrives. If the sender prints
                 ' nothing, the request waits until it does.
-                bgSendNow.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                bgSendNow.ReportProgress(Math.Round(Integer.Parse(line) / total * 100))
                 line = reader.ReadLine
             End While
         End Using
@@ -397,33 +397,28 @@ Partial Public Class MainForm
 
         ' The history is refreshed first and then the outbox, so both grids show what the sender
         ' changed.
-        btnSearch_Click(sender, e)
-        btnLoadOutbox_Click(sender, e)
+        btnHistoryFilter_Click(sender, e)
+        btnFilter_Click(sender, e)
 
 
     End Sub
 
     Private Sub sendWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgSendSelected.DoWork
-        Dim arr As New List(Of String)
+        Dim ids As New List(Of String)
         ' Column 0 of the selected rows is joined and written to a temporary file. Only that
         ' file's path goes on the command line, not the list itself.
         For Each item As Object In Common.GetSelected(dgNaleznosci, 0)
-            Dim a As String
-
-            a = item
-            arr.Add(a.ToString)
+            ids.Add(CStr(item))
         Next
-        Dim joined As String = String.Join(Strings2.AddressSeparator3, arr)
+        Dim joined As String = String.Join(Strings2.AddressSeparator3, ids)
 
         ' Write the string to a file.
         Dim tempFile As String = System.IO.Path.GetTempPath & System.IO.Path.GetRandomFileName()
         System.IO.File.WriteAllText(tempFile, joined)
 
-        joined = Strings2.Quote & tempFile & Strings2.Quote
-
         ' With nothing selected, no sender is started. RunWorkerCompleted still runs, so the
         ' progress window is disposed and both grids are reloaded.
-        If arr.Count = 0 Then
+        If ids.Count = 0 Then
             MsgBox(Strings2.NoSelectionMessage, MsgBoxStyle.Exclamation)
             System.IO.File.Delete(tempFile)
             bgSendSelected.CancelAsync()
@@ -441,18 +436,18 @@ Partial Public Class MainForm
         End Select
 
         senderProcess = New Process()
-        Dim exeGViewsInfo As ProcessStartInfo = New ProcessStartInfo()
-        exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
+        Dim startInfo As ProcessStartInfo = New ProcessStartInfo()
+        startInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
         ' The sender gets the mode, the profile name and the path of the selection file.
-        exeGViewsInfo.Arguments = typMailaText & Strings2.ProfileArgument & Common.CurrentProfile.PluginName & Strings2.FileArgument & tempFile & Strings2.Quote
-        exeGViewsInfo.UseShellExecute = False
-        exeGViewsInfo.RedirectStandardOutput = True
-        exeGViewsInfo.CreateNoWindow = True
-        senderProcess.StartInfo = exeGViewsInfo
+        startInfo.Arguments = typMailaText & Strings2.ProfileArgument & Common.CurrentProfile.PluginName & Strings2.FileArgument & tempFile & Strings2.Quote
+        startInfo.UseShellExecute = False
+        startInfo.RedirectStandardOutput = True
+        startInfo.CreateNoWindow = True
+        senderProcess.StartInfo = startInfo
         senderProcess.Start()
 
         Using reader As StreamReader = senderProcess.StandardOutput
-            Dim val1 = Integer.Parse(reader.ReadLine())
+            Dim total = Integer.Parse(reader.ReadLine())
             Dim line = reader.ReadLine
             While line IsNot Nothing
                 If bgSendSelected.CancellationPending Then
@@ -470,7 +465,7 @@ Partial Public Class MainForm
                     SetConsoleCtrlHandler(Nothing, False)
                     Exit Sub
                 End If
-                bgSendSelected.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                bgSendSelected.ReportProgress(Math.Round(Integer.Parse(line) / total * 100))
                 line = reader.ReadLine
             End While
         End Using
@@ -486,8 +481,8 @@ Partial Public Class MainForm
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
         txtLogFile.Text = Common.ReadLog(Common.Settings.LogFile, 1000)
-        btnSearch_Click(sender, e)
-        btnLoadOutbox_Click(sender, e)
+        btnHistoryFilter_Click(sender, e)
+        btnFilter_Click(sender, e)
     End Sub
 
     Private Sub CloseProgressWindow(sender As Object, e As EventArgs)
@@ -503,7 +498,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub dataGridViewMails_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgNaleznosci.DataBindingComplete
+    Private Sub dgNaleznosci_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgNaleznosci.DataBindingComplete
         dgNaleznosci.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         dgNaleznosci.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         dgNaleznosci.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -531,21 +526,21 @@ Partial Public Class MainForm
     Private Sub checkWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles bgGetSMSStatus.DoWork
         Try
 
-            Dim itemOkna = New Process()
-            Dim exeGViewsInfo As New ProcessStartInfo()
-            exeGViewsInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
-            exeGViewsInfo.Arguments = Strings2.CheckArguments & Common.CurrentProfile.PluginName & Strings2.Quote
-            exeGViewsInfo.UseShellExecute = False
-            exeGViewsInfo.RedirectStandardOutput = True
-            exeGViewsInfo.CreateNoWindow = True
-            itemOkna.StartInfo = exeGViewsInfo
-            itemOkna.Start()
+            Dim statusProcess = New Process()
+            Dim startInfo As New ProcessStartInfo()
+            startInfo.FileName = New Uri(Common.ExecutableUri).LocalPath & Strings2.SenderExeName
+            startInfo.Arguments = Strings2.CheckArguments & Common.CurrentProfile.PluginName & Strings2.Quote
+            startInfo.UseShellExecute = False
+            startInfo.RedirectStandardOutput = True
+            startInfo.CreateNoWindow = True
+            statusProcess.StartInfo = startInfo
+            statusProcess.Start()
 
-            Using reader As System.IO.StreamReader = itemOkna.StandardOutput
-                Dim val1 = Integer.Parse(reader.ReadLine())
+            Using reader As System.IO.StreamReader = statusProcess.StandardOutput
+                Dim total = Integer.Parse(reader.ReadLine())
                 Dim line = reader.ReadLine
                 While line IsNot Nothing
-                    bgGetSMSStatus.ReportProgress(Math.Round(Integer.Parse(line) / val1 * 100))
+                    bgGetSMSStatus.ReportProgress(Math.Round(Integer.Parse(line) / total * 100))
                     line = reader.ReadLine
                 End While
             End Using
@@ -563,14 +558,14 @@ Partial Public Class MainForm
     Private Sub checkWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgGetSMSStatus.RunWorkerCompleted
         Threading.Thread.Sleep(500)
         progressWindow.Dispose()
-        btnSearch_Click(sender, e)
+        btnHistoryFilter_Click(sender, e)
     End Sub
 
-    Private Sub btnRefreshHistory_Click(sender As Object, e As EventArgs) Handles btnHistoryRefresh.Click
-        btnSearch_Click(sender, e)
+    Private Sub btnHistoryRefresh_Click(sender As Object, e As EventArgs) Handles btnHistoryRefresh.Click
+        btnHistoryFilter_Click(sender, e)
     End Sub
 
-    Private Sub txtLog_TextChanged(sender As Object, e As EventArgs) Handles txtLogFile.TextChanged
+    Private Sub txtLogFile_TextChanged(sender As Object, e As EventArgs) Handles txtLogFile.TextChanged
         ' Moving the caret to the end and scrolling keeps the newest log text in view.
         txtLogFile.SelectionStart = txtLogFile.Text.Length
         txtLogFile.ScrollToCaret()

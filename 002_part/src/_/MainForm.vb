@@ -242,8 +242,8 @@ Namespace ConfigTool
                 If Program.Settings.ContainsKey(source) AndAlso Common.EmailValidator.IsValid(Program.Settings(source)) Then Replacements(Program.Settings(source)) = Program.Settings(source)
             Next
             If loadGrids Then
-                btnLoadOutbox_Click(Me, EventArgs.Empty)
-                btnSearch_Click(Me, EventArgs.Empty)
+                btnFilter_Click(Me, EventArgs.Empty)
+                btnHistoryFilter_Click(Me, EventArgs.Empty)
             End If
             If loadLog Then ShowLog(Me, EventArgs.Empty)
         End Sub
