@@ -10,15 +10,15 @@ Public Class LibraryTests
 
     <Fact>
     Public Sub ConfigDictionaryFollowsTheProfileGroup()
-        For Each group As String In {Strings2.ProfileGroup1A, Strings2.ProfileGroup1B, Strings2.ProfileGroup1C}
+        For Each group As String In {Strings2.ProfileHtml, Strings2.ProfilePlain, Strings2.ProfileTemplate}
             Common.Settings.SetValue(Strings2.ProfileKey, group)
             TranscodingSettings.SetConfigDictionary()
             Assert.Equal(8, TranscodingSettings.ConfigControlDefaultDictionary.Count)
         Next
-        For Each group As String In {Strings2.ProfileGroup2A, Strings2.ProfileGroup2B, Strings2.ProfileGroup2C}
+        For Each group As String In {Strings2.ProfileSmsApiA, Strings2.ProfileSmsApiB, Strings2.ProfileSmsModem}
             Common.Settings.SetValue(Strings2.ProfileKey, group)
             TranscodingSettings.SetConfigDictionary()
-            Assert.Equal({Strings2.Config9Key, Strings2.Config10Key}, TranscodingSettings.ConfigControlDefaultDictionary.Keys.ToArray())
+            Assert.Equal({Strings2.SmsCharsetTemplateKey, Strings2.SmsMaxLengthKey}, TranscodingSettings.ConfigControlDefaultDictionary.Keys.ToArray())
         Next
         Common.Settings.SetValue(Strings2.ProfileKey, Strings2.ProfileEmpty)
         TranscodingSettings.SetConfigDictionary()
@@ -28,21 +28,21 @@ Public Class LibraryTests
 
     <Fact>
     Public Sub ConfigsAreSeededWrittenReadAndRestored()
-        Common.Settings.SetValue(Strings2.ProfileKey, Strings2.ProfileGroup1C)
+        Common.Settings.SetValue(Strings2.ProfileKey, Strings2.ProfileTemplate)
         TranscodingSettings.SetConfigDictionary()
-        Dim seeded As Dictionary(Of String, String) = TranscodingSettings.ReadConfig(Strings2.Config1Key)
-        Assert.Equal(Strings2.ControlType1, seeded(Strings2.TypeKey))
-        Assert.Equal(File.ReadAllText(Path.Combine(ExeFolder, Strings2.Config1File)), seeded(Strings2.AttributesKey))
-        TranscodingSettings.WriteConfig(Strings2.Config5Key, "latin2", "")
-        TranscodingSettings.WriteConfig(Strings2.Config1Key, "on", "<div>")
-        Assert.Equal("latin2", TranscodingSettings.ReadConfig(Strings2.Config5Key)(Strings2.ValueKey))
-        Assert.Equal("<div>" & Environment.NewLine, TranscodingSettings.ReadConfig(Strings2.Config1Key)(Strings2.AttributesKey))
-        Assert.True(TranscodingSettings.ImportDefault(Strings2.Config5Key))
-        Assert.Equal(Strings2.Config5Default, Common.Settings.GetValue(Strings2.Config5Key))
-        Assert.Equal(Strings2.Config1Default, TranscodingSettings.GetDefaultValues()(Strings2.Config1Key))
+        Dim seeded As Dictionary(Of String, String) = TranscodingSettings.ReadConfig(Strings2.HeaderTemplateKey)
+        Assert.Equal(Strings2.ControlTypeFile, seeded(Strings2.TypeKey))
+        Assert.Equal(File.ReadAllText(Path.Combine(ExeFolder, Strings2.HeaderTemplateFile)), seeded(Strings2.AttributesKey))
+        TranscodingSettings.WriteConfig(Strings2.CharsetKey, "latin2", "")
+        TranscodingSettings.WriteConfig(Strings2.HeaderTemplateKey, "on", "<div>")
+        Assert.Equal("latin2", TranscodingSettings.ReadConfig(Strings2.CharsetKey)(Strings2.ValueKey))
+        Assert.Equal("<div>" & Environment.NewLine, TranscodingSettings.ReadConfig(Strings2.HeaderTemplateKey)(Strings2.AttributesKey))
+        Assert.True(TranscodingSettings.ImportDefault(Strings2.CharsetKey))
+        Assert.Equal(Strings2.CharsetDefault, Common.Settings.GetValue(Strings2.CharsetKey))
+        Assert.Equal(Strings2.HeaderTemplateDefault, TranscodingSettings.GetDefaultValues()(Strings2.HeaderTemplateKey))
         Answer(DialogResult.OK)
-        File.Delete(Path.Combine(Program.Config.PluginPath, Strings2.Config1File))
-        Assert.True(TranscodingSettings.ImportDefault(Strings2.Config1Key))
+        File.Delete(Path.Combine(Program.Config.PluginPath, Strings2.HeaderTemplateFile))
+        Assert.True(TranscodingSettings.ImportDefault(Strings2.HeaderTemplateKey))
         Assert.False(TranscodingSettings.ImportDefault("NoSuchConfig"))
     End Sub
 

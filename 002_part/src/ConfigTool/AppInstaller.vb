@@ -46,8 +46,7 @@ Namespace ConfigTool
         ' The folder is not created here, so it must already exist under CommonApplicationData.
         Dim dpaths = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Cysatra\"
         Dim dirinfo As New DirectoryInfo(dpaths)
-        Dim dirsec As New DirectorySecurity
-        dirsec = dirinfo.GetAccessControl()
+        Dim dirsec As DirectorySecurity = dirinfo.GetAccessControl()
         ' Grants read, write, append, delete and attribute rights, but not ChangePermissions or
         ' TakeOwnership. NoPropagateInherit limits inheritance to the folder's direct files and
         ' subfolders, not deeper levels.

@@ -34,9 +34,7 @@ Namespace ConfigTool
                 dtSource.Rows.Add(i.Key, i.Value, False)
             Next
 
-            dtDestination = New DataTable
             ' Clone copies the columns and the key but no rows, so the destination starts empty.
-            ' This replaces the table created on the line above.
             dtDestination = dtSource.Clone
 
             selContactSource.DataSource = New BindingSource(My.Forms.MainForm.Replacements, Nothing)

@@ -29,11 +29,11 @@ Public Class FormHistoria
             ' The check ignores case. Only "ok" and "nowy" are shown green; every other status is
             ' shown red.
             If Convert.ToString(dgHistoria.Rows(i).Cells(2).Value).ToLower = "ok" Or Convert.ToString(dgHistoria.Rows(i).Cells(2).Value).ToLower = "nowy" Then
-                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(CType(CType(223, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(191, Byte), Integer))
-                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(CType(CType(79, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(16, Byte), Integer))
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(223, 242, 191)
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
             Else
-                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
-                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(12, Byte), Integer))
+                dgHistoria.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(255, 186, 186)
+                dgHistoria.Rows(i).Cells(2).Style.ForeColor = Color.FromArgb(216, 0, 12)
             End If
 
             ' A positive delay is shown red and a negative one green. Zero keeps the default

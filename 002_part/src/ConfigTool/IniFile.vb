@@ -32,8 +32,6 @@ Public Class IniFile
 
     Public Shared Function WriteValue(ByVal section As String, ByVal key As String, ByVal value As String, Optional ByVal iniPath As String = "Default") As Boolean
         If iniPath = "Default" Then iniPath = Common.Settings.IniPath
-        Dim buffer As String = New String(" "c, 150)
-        Dim result As String = New String(" "c, 150)
 
         ' The API returns 0 when the write fails.
         Return IniFile.WritePrivateProfileString(section, key, value, iniPath) <> 0

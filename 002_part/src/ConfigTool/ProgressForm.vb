@@ -5,7 +5,7 @@ Namespace ConfigTool
 Public Class ProgressForm
 
     ''' <summary>
-    ''' The caller sets this to WorkerName1 or WorkerName2; with NoValue the interrupt button
+    ''' The caller sets this to SendAllWorkerName or SendSelectedWorkerName; with NoValue the interrupt button
     ''' changes nothing.
     ''' </summary>
     Public ActiveWorker As String = Strings2.NoValue
@@ -48,11 +48,11 @@ Public Class ProgressForm
 
         If MessageBox.Show(Strings2.InterruptQuestion, Strings2.InterruptTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes And ActiveWorker <> Strings2.NoValue Then
 
-            If ActiveWorker = Strings2.WorkerName1 Then
+            If ActiveWorker = Strings2.SendAllWorkerName Then
                 ' CancelAsync only requests cancellation; the worker must check
                 ' CancellationPending and end itself.
                 My.Forms.MainForm.bgSendNow.CancelAsync()
-            ElseIf ActiveWorker = Strings2.WorkerName2 Then
+            ElseIf ActiveWorker = Strings2.SendSelectedWorkerName Then
                 My.Forms.MainForm.bgSendSelected.CancelAsync()
             End If
             ' Disabled so the cancel request is sent only once.

@@ -33,19 +33,19 @@ Public Class TranscodingSettings
 
         ' If the profile matches none of the groups, the dictionary ends up empty and
         ' ConfigControlList keeps its previous value.
-        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1A Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1B Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup1C Then
+        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileHtml Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfilePlain Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileTemplate Then
 
-            SetsDictionary.Add(Strings2.Config1Key, {Strings2.Config1File, Strings2.ControlType1, Strings2.Config1Default})
-            SetsDictionary.Add(Strings2.Config2Key, {Strings2.Config2File, Strings2.ControlType1, Strings2.Config2Default})
-            SetsDictionary.Add(Strings2.Config3Key, {Strings2.Config3File, Strings2.ControlType1, Strings2.Config3Default})
+            SetsDictionary.Add(Strings2.HeaderTemplateKey, {Strings2.HeaderTemplateFile, Strings2.ControlTypeFile, Strings2.HeaderTemplateDefault})
+            SetsDictionary.Add(Strings2.FooterTemplateKey, {Strings2.FooterTemplateFile, Strings2.ControlTypeFile, Strings2.FooterTemplateDefault})
+            SetsDictionary.Add(Strings2.SignatureTemplateKey, {Strings2.SignatureTemplateFile, Strings2.ControlTypeFile, Strings2.SignatureTemplateDefault})
 
-            SetsDictionary.Add(Strings2.Config4Key, {Strings2.Config4File, Strings2.ControlType1, Strings2.Config4Default})
-            ' ControlType2 entries carry NoValue as file name; ReadConfig and WriteConfig touch a
+            SetsDictionary.Add(Strings2.StyleTemplateKey, {Strings2.StyleTemplateFile, Strings2.ControlTypeFile, Strings2.StyleTemplateDefault})
+            ' ControlTypeText entries carry NoValue as file name; ReadConfig and WriteConfig touch a
             ' file only when that name has nonzero length.
-            SetsDictionary.Add(Strings2.Config5Key, {Strings2.NoValue, Strings2.ControlType2, Strings2.Config5Default})
-            SetsDictionary.Add(Strings2.Config6Key, {Strings2.NoValue, Strings2.ControlType2, Strings2.Config6Default})
-            SetsDictionary.Add(Strings2.Config7Key, {Strings2.NoValue, Strings2.ControlType2, Strings2.Config7Default})
-            SetsDictionary.Add(Strings2.Config8Key, {Strings2.NoValue, Strings2.ControlType2, Strings2.Config8Default})
+            SetsDictionary.Add(Strings2.CharsetKey, {Strings2.NoValue, Strings2.ControlTypeText, Strings2.CharsetDefault})
+            SetsDictionary.Add(Strings2.LineEndingKey, {Strings2.NoValue, Strings2.ControlTypeText, Strings2.LineEndingDefault})
+            SetsDictionary.Add(Strings2.EncodingKey, {Strings2.NoValue, Strings2.ControlTypeText, Strings2.EncodingDefault})
+            SetsDictionary.Add(Strings2.MaxLineLengthKey, {Strings2.NoValue, Strings2.ControlTypeText, Strings2.MaxLineLengthDefault})
 
             ' Order here does not matter because the list is sorted at the end of the method.
             ConfigControlList = {Strings2.NoValue, Strings2.ConfigName01, Strings2.ConfigName02, Strings2.ConfigName03, Strings2.ConfigName04, Strings2.ConfigName05, Strings2.ConfigName06, Strings2.ConfigName07, Strings2.ConfigName08, Strings2.ConfigName09, Strings2.ConfigName10, Strings2.ConfigName11, Strings2.ConfigName12, Strings2.ConfigName13, Strings2.ConfigName14, Strings2.ConfigName15,
@@ -53,10 +53,10 @@ Public Class TranscodingSettings
              Strings2.ConfigName32, Strings2.ConfigName33, Strings2.ConfigName34, Strings2.ConfigName35, Strings2.ConfigName36, Strings2.ConfigName37, Strings2.ConfigName38, Strings2.ConfigName39, Strings2.ConfigName40, Strings2.ConfigName41, Strings2.ConfigName42, Strings2.ConfigName43, Strings2.ConfigName44, Strings2.ConfigName45, Strings2.ConfigName46, Strings2.ConfigName47, Strings2.ConfigName48, Strings2.ConfigName49, Strings2.ConfigName50, Strings2.ConfigName51, Strings2.ConfigName52}
         End If
 
-        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup2A Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup2B Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileGroup2C Then
+        If Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileSmsApiA Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileSmsApiB Or Common.Settings.GetValue(Strings2.ProfileKey) = Strings2.ProfileSmsModem Then
 
-            SetsDictionary.Add(Strings2.Config9Key, {Strings2.Config9File, Strings2.ControlType1, Strings2.Config9Default})
-            SetsDictionary.Add(Strings2.Config10Key, {Strings2.NoValue, Strings2.ControlType2, Strings2.Config10Default})
+            SetsDictionary.Add(Strings2.SmsCharsetTemplateKey, {Strings2.SmsCharsetTemplateFile, Strings2.ControlTypeFile, Strings2.SmsCharsetTemplateDefault})
+            SetsDictionary.Add(Strings2.SmsMaxLengthKey, {Strings2.NoValue, Strings2.ControlTypeText, Strings2.SmsMaxLengthDefault})
 
             ConfigControlList = {Strings2.NoValue, Strings2.ConfigName01, Strings2.ConfigName03, Strings2.ConfigName53, Strings2.ConfigName54, Strings2.ConfigName55, Strings2.ConfigName56, Strings2.ConfigName57, Strings2.ConfigName58, Strings2.ConfigName59, Strings2.ConfigName60, Strings2.ConfigName61, Strings2.ConfigName62, Strings2.ConfigName63, Strings2.ConfigName64, Strings2.ConfigName14,
              Strings2.ConfigName20, Strings2.ConfigName21, Strings2.ConfigName22, Strings2.ConfigName23, Strings2.ConfigName24, Strings2.ConfigName25, Strings2.ConfigName26, Strings2.ConfigName27, Strings2.ConfigName28, Strings2.ConfigName29, Strings2.ConfigName30, Strings2.ConfigName31, Strings2.ConfigName32, Strings2.ConfigName33, Strings2.ConfigName34, Strings2.ConfigName36,
@@ -99,7 +99,7 @@ Public Class TranscodingSettings
             Dim configGroup() As String = ConfigControlDefaultDictionary(File)
 
             ' Copy config files
-            If File.Contains(Strings2.ProfileGroup1C) Then
+            If File.Contains(Strings2.ProfileTemplate) Then
                 If IO.File.Exists(strExeFilePath & Strings2.PathSeparator & configGroup(0)) Then
                     ' Delete comes first because CopyFile without overwrite throws when the target
                     ' already exists; a missing target has nothing to delete.

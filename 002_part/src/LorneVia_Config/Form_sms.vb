@@ -82,10 +82,10 @@ Public Class Form_sms
             Try
                 ' The login data comes from the saved settings. Only the target is taken from the
                 ' unsaved text box.
-                Dim fbMessage = New GsmModem(Common.Settings.GetValue(My.Resources.config_sms_account_user), Common.Settings.GetValue(My.Resources.config_sms_account_password), Common.Settings.GetValue(My.Resources.config_sms_account_token), 5000)
-                fbMessage.Open()
-                Dim isSuccess = fbMessage.Send(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
-                fbMessage.Close()
+                Dim modem = New GsmModem(Common.Settings.GetValue(My.Resources.config_sms_account_user), Common.Settings.GetValue(My.Resources.config_sms_account_password), Common.Settings.GetValue(My.Resources.config_sms_account_token), 5000)
+                modem.Open()
+                Dim isSuccess = modem.Send(txtSMSPhone.Text, My.Resources.sms_test & DateTime.Now.ToString(My.Resources.log_timestamp_format) & My.Resources.sms_test_end)
+                modem.Close()
                 If isSuccess = True Then
                     MsgBox(My.Resources.sms_success, MsgBoxStyle.Information)
                 Else

@@ -116,7 +116,7 @@ Partial Public Class MainForm
         ' The window must exist before the worker starts, because the ProgressChanged handlers
         ' write straight to its bar.
         progressWindow = New ConfigTool.ProgressForm
-        progressWindow.ActiveWorker = Strings2.WorkerName2
+        progressWindow.ActiveWorker = Strings2.SendSelectedWorkerName
         progressWindow.Show()
         progressWindow.TopMost = True
         bgSendSelected.RunWorkerAsync()
@@ -268,7 +268,7 @@ Partial Public Class MainForm
         End If
         If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.PluginName, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         progressWindow = New ConfigTool.ProgressForm
-        progressWindow.ActiveWorker = Strings2.WorkerName1
+        progressWindow.ActiveWorker = Strings2.SendAllWorkerName
         progressWindow.Show()
         progressWindow.TopMost = True
         bgSendNow.RunWorkerAsync()
@@ -589,7 +589,7 @@ Partial Public Class MainForm
         If MessageBox.Show(Strings2.SendAllQuestion + Common.CurrentProfile.PluginName, Strings2.SendAllTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
         progressWindow = New ConfigTool.ProgressForm
-        progressWindow.ActiveWorker = Strings2.WorkerName1
+        progressWindow.ActiveWorker = Strings2.SendAllWorkerName
         progressWindow.Message = Strings2.ProgressTitle
         progressWindow.Show()
         progressWindow.TopMost = True
