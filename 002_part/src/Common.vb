@@ -331,7 +331,7 @@ Namespace ConfigTool
     ''' An SMTP client that asks the server for delivery status notifications of success, failure
     ''' and delay for every recipient.
     ''' </summary>
-    Public Class Is_SmtpClient
+    Public Class DsnSmtpClient
         Inherits MailKit.Net.Smtp.SmtpClient
 
         Protected Overrides Function GetDeliveryStatusNotifications(message As MimeKit.MimeMessage, mailbox As MimeKit.MailboxAddress) As MailKit.DeliveryStatusNotification?

@@ -94,7 +94,7 @@ Namespace ConfigTool
                 If chkRequireDSN.Checked Then
                     ' The DSN checkbox only decides which client class is used. Nothing on the
                     ' message itself changes.
-                    client = New Is_SmtpClient
+                    client = New DsnSmtpClient
                 Else
                     client = New SmtpClient
                 End If

@@ -22,7 +22,6 @@ Namespace ConfigTool
         Public LastFilter As String = Strings2.DefaultText()
 
         Private components As IContainer
-        Friend WithEvents TabControl1 As Windows.Forms.TabControl
         Friend WithEvents TabPage2 As Windows.Forms.TabPage
         Friend WithEvents txtLogFile As Windows.Forms.TextBox
         Dim HeaderCheckBox As New CheckBox
@@ -32,14 +31,9 @@ Namespace ConfigTool
         Friend WithEvents MenuStrip1 As Windows.Forms.MenuStrip
         Friend WithEvents ProfileToolStripMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents NowyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents HelpToolStripMenuItem As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents IndexToolStripMenuItem As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents toolStripSeparator5 As Windows.Forms.ToolStripSeparator
         Friend WithEvents AboutToolStripMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents ToolStripSeparator1 As Windows.Forms.ToolStripSeparator
-        Friend WithEvents TabPage5 As Windows.Forms.TabPage
         Friend WithEvents dgNaleznosci As Windows.Forms.DataGridView
-        Friend WithEvents TabPage6 As Windows.Forms.TabPage
         Friend WithEvents dgHistoria As Windows.Forms.DataGridView
         Friend WithEvents lblNaleznosciCount As Windows.Forms.Label
         Friend WithEvents lblHistoryCount As Windows.Forms.Label
@@ -47,18 +41,11 @@ Namespace ConfigTool
         Friend WithEvents LicencjaToolStripMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents bgSendNow As BackgroundWorker
         Friend WithEvents bgSendSelected As BackgroundWorker
-        Friend WithEvents Panel As Windows.Forms.Panel
-        Friend WithEvents Label17 As Windows.Forms.Label
-        Friend WithEvents PictureBox1 As Windows.Forms.PictureBox
         Friend WithEvents Label18 As Windows.Forms.Label
-        Friend WithEvents TematyPomocyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents btnHistoryFilter As Windows.Forms.Button
         Friend WithEvents selHistoryType As Windows.Forms.ComboBox
-        Friend WithEvents Label28 As Windows.Forms.Label
         Friend WithEvents datHistoryTo As Windows.Forms.DateTimePicker
-        Friend WithEvents Label27 As Windows.Forms.Label
         Friend WithEvents datHistoryFrom As Windows.Forms.DateTimePicker
-        Friend WithEvents Label26 As Windows.Forms.Label
         Friend WithEvents bgGetSMSStatus As BackgroundWorker
         Friend WithEvents AktualizacjaMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents btnSend As SplitButton.SplitButton
@@ -69,8 +56,6 @@ Namespace ConfigTool
         Friend WithEvents menuSendSelectedSMS As Windows.Forms.ToolStripMenuItem
         Friend WithEvents selHistoryFilter As Windows.Forms.TextBox
         Friend WithEvents Label22 As Windows.Forms.Label
-        Friend WithEvents UpdateCheckWorker As BackgroundWorker
-        Friend WithEvents UpdateCheck As Windows.Forms.Timer
         Friend WithEvents menuNaleznosci As Windows.Forms.ContextMenuStrip
         Friend WithEvents menuHistory As Windows.Forms.ToolStripMenuItem
         Friend WithEvents ToolStripSeparator2 As Windows.Forms.ToolStripSeparator
@@ -87,32 +72,19 @@ Namespace ConfigTool
         Friend WithEvents colOpoznienie As Windows.Forms.DataGridViewTextBoxColumn
         Friend WithEvents colWartosc2 As Windows.Forms.DataGridViewTextBoxColumn
         Friend WithEvents colWartoscPierwotna As Windows.Forms.DataGridViewTextBoxColumn
-        Friend WithEvents PanelNaleznosci As Windows.Forms.Panel
-        Friend WithEvents PanelHistory As Windows.Forms.Panel
-        Friend WithEvents PanelLog As Windows.Forms.Panel
         Friend WithEvents cbNaleznosciFilter As Windows.Forms.ComboBox
-        Friend WithEvents Label34 As Windows.Forms.Label
         Friend WithEvents txtFilter As Windows.Forms.TextBox
-        Friend WithEvents Label38 As Windows.Forms.Label
         Friend WithEvents numFilterOverdueTo As Windows.Forms.NumericUpDown
         Friend WithEvents numFilterOverdueFrom As Windows.Forms.NumericUpDown
-        Friend WithEvents Label37 As Windows.Forms.Label
         Friend WithEvents dtFilterTo As Windows.Forms.DateTimePicker
         Friend WithEvents dtFilterFrom As Windows.Forms.DateTimePicker
-        Friend WithEvents Label36 As Windows.Forms.Label
-        Friend WithEvents ToolTip1 As Windows.Forms.ToolTip
         Friend WithEvents ToolStripSeparator3 As Windows.Forms.ToolStripSeparator
         Friend WithEvents menuListSettings As Windows.Forms.ToolStripMenuItem
         Friend WithEvents menuRefresh As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents ProfileManagerMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents ToolStripMenuItem1 As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents DatabseMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents GeneralSettingsMenuItem As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents TemplatesMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents EmailSettingsMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents SMSSettingsMenuItem As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents SchedulerMenuItem As Windows.Forms.ToolStripMenuItem
-        Friend WithEvents PasswordMenuItem As Windows.Forms.ToolStripMenuItem
         Friend WithEvents btnSettlementsExport As FontAwesome.Sharp.IconButton
 
         ''' <summary>
