@@ -14,9 +14,10 @@ Public Module ConsoleInterrupt
         Dim signal As Object = Activator.CreateInstance(Type.GetType(StringTable.UnixSignalType & StringTable.MonoPosixAssembly),
                                                         [Enum].Parse(Type.GetType(StringTable.SignumType & StringTable.MonoPosixAssembly), StringTable.SigInt))
         Dim waiter As New Thread(Sub()
+                                     ' The wait times out now and then, so the thread is back in managed code
+                                     ' when the process ends; a wait without end can stop Mono's shutdown.
                                      Do
-                                         signal.WaitOne()
-                                         GetType(Console).GetMethod(StringTable.CancelEventMethod, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+                                         If signal.WaitOne(500, False) Then GetType(Console).GetMethod(StringTable.CancelEventMethod, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
                                      Loop
                                  End Sub) With {.IsBackground = True}
         waiter.Start()
