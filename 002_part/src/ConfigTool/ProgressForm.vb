@@ -5,8 +5,8 @@ Namespace ConfigTool
 Public Class ProgressForm
 
     ''' <summary>
-    ''' The caller sets this to SendAllWorkerName or SendSelectedWorkerName; with NoValue the interrupt button
-    ''' changes nothing.
+    ''' The caller sets this to SendAllWorkerName or SendSelectedWorkerName; with NoValue the
+    ''' interrupt button changes nothing.
     ''' </summary>
     Public ActiveWorker As String = Strings2.NoValue
 
